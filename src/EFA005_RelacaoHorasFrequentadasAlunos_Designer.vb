@@ -1,0 +1,151 @@
+Imports CrystalDecisions.ReportSource
+
+''' <summary>
+''' Typed wrapper over the embedded EFA005_RelacaoHorasFrequentadasAlunos.rpt layout. The section
+''' properties below address its sections by position.
+''' </summary>
+Public Class EFA005_RelacaoHorasFrequentadasAlunos
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "EFA005_RelacaoHorasFrequentadasAlunos.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            ' Has to match the manifest name of the embedded .rpt, which is the root namespace
+            ' plus the file name. Renaming either without updating this string breaks loading of
+            ' the report.
+            Return "EducacaoFormacaoAdultos.EFA005_RelacaoHorasFrequentadasAlunos.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+     Global.System.ComponentModel.Browsable(False)> _
+    Public ReadOnly Property ReportHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(0)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+     Global.System.ComponentModel.Browsable(False)> _
+    Public ReadOnly Property PageHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+     Global.System.ComponentModel.Browsable(False)> _
+    Public ReadOnly Property DetailSection3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            ' Indexes 0 to 5 follow the section order inside the .rpt. DetailSection3 comes first,
+            ' at index 2, and DetailSection2 follows at index 3. Adding, removing or reordering
+            ' sections in the designer makes these properties return the wrong section.
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(False), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property DetailSection2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(3)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+     Global.System.ComponentModel.Browsable(False)> _
+    Public ReadOnly Property ReportFooterSection2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(4)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.Browsable(False), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property PageFooterSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(5)
+        End Get
+    End Property
+
+End Class
+
+''' <summary>
+''' Component through which the web report viewer obtains and caches this report.
+''' </summary>
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(CrystalDecisions.[Shared].ExportOptions), "report.bmp")> _
+Public Class CachedEFA005_RelacaoHorasFrequentadasAlunos
+    Inherits Global.System.ComponentModel.Component
+    Implements ICachedReport
+
+    <Global.System.ComponentModel.Browsable(False)> _
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' False means database logon information is not shared across cached reports.
+    ''' </summary>
+    <Global.System.ComponentModel.Browsable(False)> _
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set(ByVal value As Boolean)
+
+        End Set
+    End Property
+
+    <Global.System.ComponentModel.Browsable(False)> _
+    Public Overridable Property CacheTimeOut() As Global.System.TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set(ByVal value As Global.System.TimeSpan)
+
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' A new report instance is created on every call. Site is copied so the report lives in the
+    ''' same container as this wrapper.
+    ''' </summary>
+    Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements ICachedReport.CreateReport
+        Dim rpt As New EFA005_RelacaoHorasFrequentadasAlunos
+        rpt.Site = Me.Site
+        Return rpt
+    End Function
+
+    ''' <summary>
+    ''' Nothing is returned whatever the request, so no request-specific cache key is supplied.
+    ''' </summary>
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As Global.CrystalDecisions.[Shared].RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        Dim key As String = Nothing
+        Return key
+    End Function
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class EFA007_RelacaoHorasFrequentadasAlunosAnual
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+End Class

@@ -1,0 +1,31 @@
+Imports Gizmox.WebGUI.Forms
+Imports Gizmox.WebGUI.Common
+Imports InovarDal
+
+Partial Public Class JConfigEFA04
+    Inherits InovarMais.Core.Web.FormBase
+
+    Private _action As Action(Of DateTime, DateTime, Boolean)
+
+
+    ''' <summary>
+    ''' Call before the button can be clicked, because the click invokes this stored action.
+    ''' </summary>
+    Public Sub Populate(ByVal act As Action(Of DateTime, DateTime, Boolean))
+        _action = act
+
+        ' Pickers open with the Turma's Inicio and Fim.
+        Dim _Turma As New DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
+        dtpInicio.Value = _Turma.Inicio
+        dtpTermo.Value = _Turma.Fim
+    End Sub
+
+
+    Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
+
+        _action.Invoke(dtpInicio.Value, dtpTermo.Value, ckbExcluirPRA.Checked)
+
+    End Sub
+
+
+End Class

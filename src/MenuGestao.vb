@@ -1,0 +1,17 @@
+''' <summary>
+''' Single "Filtros" tab; PopulateForm only forwards loading to MenuFiltros1.
+''' </summary>
+Public Class MenuGestao
+    Inherits MilaLia.Core.Web.UserControlBase
+
+    ''' <summary>
+    ''' Carrega dados no ecrã
+    ''' </summary>
+    Public Sub PopulateForm()
+
+        ' popular menu
+        Me.MenuFiltros1.PopulateForm()
+
+    End Sub
+
+End Class
