@@ -1,13 +1,13 @@
-Imports GalmelioMais.Auxilio
-Imports GalmelioMais.Reporting
+Imports InovarMais.Auxilio
+Imports InovarMais.Reporting
 Imports Telerik.Reporting
 Imports System.IO
-Imports GalmelioDal.Utility
-Imports GalmelioMais.Core.Web.UserControls
-Imports GalmelioMais.Core.BusinessLayer
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarDal.Utility
+Imports InovarMais.Core.Web.UserControls
+Imports InovarMais.Core.BusinessLayer
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Public Class ButtonTelerik
     Inherits ButtonReportGUI

@@ -1,8 +1,8 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioServices.EducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
 
 Public Class ConteudoClausula
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
 
     Public idRegulamento As Integer

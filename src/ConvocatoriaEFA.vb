@@ -1,7 +1,7 @@
 Imports Gizmox.WebGUI.Forms
 Imports InovarDal.DALEducacaoFormacaoAdultos
-Imports MilaLia.Core.Extensions
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web
 Imports InovarServices
 Imports InovarServices.DALDTOs
 Imports InovarServices.EMAIL

@@ -26,11 +26,11 @@ Public Class DadosConfiguracoes
         ' the form dirty. They are turned back on just before Preenchido is set.
         dirtyWarning.SetWarningsToEnableTo(False)
         dirtyWarning.SetOriginalWarningControlTemplate()
-        Dim Escola As New GalmelioDal.DALIDENT.Escola(1)
+        Dim Escola As New InovarDal.DALIDENT.Escola(1)
         ' The transfer tool is shown only when school 1 has this Nif.
         Button1.Visible = Escola.Nif = "600077454"
-        Dim servDIV As New GalmelioServices.EducacaoFormacaoAdultos.DiversosService()
-        Dim _dtoCfg As GalmelioServices.DALDTOs.DTOConfiguracoes
+        Dim servDIV As New InovarServices.EducacaoFormacaoAdultos.DiversosService()
+        Dim _dtoCfg As InovarServices.DALDTOs.DTOConfiguracoes
         _dtoCfg = servDIV.DaConfiguracoes
         ' With no configuration, the form stays empty, warnings stay off and Preenchido stays
         ' false, so the next call tries again.
@@ -61,7 +61,7 @@ Public Class DadosConfiguracoes
     End Sub
 
     Private Sub btGravar_Click(sender As Object, e As EventArgs) Handles btGravar.Click
-        Dim servDIV As New GalmelioServices.EducacaoFormacaoAdultos.DiversosService()
+        Dim servDIV As New InovarServices.EducacaoFormacaoAdultos.DiversosService()
         Dim numeracaoSim As Boolean = rbtNumeracaoSim.Checked
         Dim gestrec As Boolean = ckbUsoGestRec.Checked
         Dim gestrecP As Boolean = ckbUsoGestRecP.Checked
@@ -71,7 +71,7 @@ Public Class DadosConfiguracoes
         Dim sumarprocessoordem As Boolean = rbtAlfabeticamente.Checked
         ' The grid is saved even when ckbGrelha is unchecked. ckbGrelha.Checked is sent
         ' separately.
-        Dim grelhahoraria As GalmelioServices.EducacaoFormacaoAdultos.ConfigTurmaGrelhaHoraria = CcGrelhaHoraria1.Save()
+        Dim grelhahoraria As InovarServices.EducacaoFormacaoAdultos.ConfigTurmaGrelhaHoraria = CcGrelhaHoraria1.Save()
         Dim numMinutos As Integer = CcGrelhaHoraria1.GetNumMinutos()
         servDIV.GuardaConfiguracoes(_Pk, numeracaoSim, gestrec, gestrecP, _
                                     txtServidorSMTP.Text, txtLoginSMTP.Text, txtPasswordSMTP.Text, _

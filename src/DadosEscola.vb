@@ -1,5 +1,5 @@
 Imports System.Math
-Imports MilaLia.InovarTasks
+Imports InovarTasks
 Imports InovarServices.GLOBAL_
 Imports InovarServices.DALDTOs
 Imports InovarDal.DALIDENT
@@ -7,8 +7,8 @@ Imports InovarDal
 Imports System.Data
 Imports System.Data.SqlClient
 Imports SubSonic
-Imports MilaLia.Core
-Imports MilaLia.Core.Web
+Imports InovarMais.Core
+Imports InovarMais.Core.Web
 Imports Gizmox.WebGUI.Forms
 Imports System
 

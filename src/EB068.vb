@@ -1,13 +1,13 @@
 Imports System.Data.SqlClient
 Imports System.Data
 Imports System.IO
-Imports GalmelioDal
-Imports GalmelioServices
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.[Shared]
+Imports InovarDal
+Imports InovarServices
+Imports InovarMais.Core
+Imports InovarMais.Core.[Shared]
 
 Public Class EB068
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     ''' <summary>
     ''' Sends the error text as a PDF download and also writes a copy to nomeFicheiro under the

@@ -1,10 +1,10 @@
 Imports Telerik.Reporting
-Imports GalmelioMais.Core.Shared.Enums
+Imports InovarMais.Core.Shared.Enums
 Imports ICSharpCode.SharpZipLib
 Imports EducacaoFormacaoAdultos.Helper
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports Relatorios.EFA
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 
 
 ''' <summary>
@@ -23,7 +23,7 @@ Public Class EFA014
     Private _send As Boolean = True
     Private _pdf() As Byte
 
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 #End Region
 
 
@@ -100,11 +100,11 @@ Public Class EFA014
 
     Private Sub PreencheReport(idTurma As Integer)
 
-        Dim DTurma As New GalmelioDal.DALENSINOBASICO.Turma(idTurma)
+        Dim DTurma As New InovarDal.DALENSINOBASICO.Turma(idTurma)
 
         Dim dtCartaoEstudante As DataTable
 
-        dtCartaoEstudante = New GalmelioServices.EducacaoFormacaoAdultos.EFAService().cartaoEstudante(idTurma)
+        dtCartaoEstudante = New InovarServices.EducacaoFormacaoAdultos.EFAService().cartaoEstudante(idTurma)
 
         Dim report As New Relatorios.EFA.EFA022
 
@@ -126,7 +126,7 @@ Public Class EFA014
     ''' when that logo is not printed.
     ''' </summary>
     Private Function CarregaLogotiposRelatorios() As DataTable
-        Dim helperLogo = New GalmelioServices.EnsinoBasico.ImagensService().DaLogotiposRelatoriosByte(1)
+        Dim helperLogo = New InovarServices.EnsinoBasico.ImagensService().DaLogotiposRelatoriosByte(1)
         Dim dtLogotipos As New DataTable
 
         dtLogotipos.Columns.Add("SecretariaRegional", GetType(Byte()))

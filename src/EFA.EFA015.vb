@@ -1,10 +1,10 @@
 Imports Telerik.Reporting
-Imports GalmelioMais.Core.Shared.Enums
+Imports InovarMais.Core.Shared.Enums
 Imports ICSharpCode.SharpZipLib
 Imports EducacaoFormacaoAdultos.Helper
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports Relatorios.EFA
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 
 
 ''' <summary>
@@ -21,7 +21,7 @@ Public Class EFA015
     Private _send As Boolean = True
     Private _pdf() As Byte
 
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 #End Region
 
 
@@ -101,13 +101,13 @@ Public Class EFA015
 
     Private Sub ImprimeMapa(ByVal fkTurma As Integer, inicio As Date, termo As Date, ByVal numMinutos As Integer)
 
-        Dim e16 As New GalmelioServices.EducacaoFormacaoAdultos.EFA015e16
+        Dim e16 As New InovarServices.EducacaoFormacaoAdultos.EFA015e16
 
         ' Generate must run first because curso, nomeTurma, lDisciplinas and ReportTable15 are
         ' read from e16 afterwards.
         e16.Generate(fkTurma, inicio, termo, numMinutos)
 
-        Dim dT As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
+        Dim dT As New InovarDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
 
         Dim constructor As Relatorios.EFA.EFA015_RelacaoHorasFrequentadasAlunosComPercentagemETempos.Construtor =
                 New Relatorios.EFA.EFA015_RelacaoHorasFrequentadasAlunosComPercentagemETempos.Construtor() _
@@ -146,7 +146,7 @@ Public Class EFA015
         Loop While i <= 5
 
 
-        Dim util As New GalmelioServices.GLOBAL_.UtilService
+        Dim util As New InovarServices.GLOBAL_.UtilService
 
         Dim tstHeaders As New Relatorios.EFA.EFA015_RelacaoHorasFrequentadasAlunosComPercentagemETempos.NomeDisciplina
 

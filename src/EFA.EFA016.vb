@@ -1,10 +1,10 @@
 Imports Telerik.Reporting
-Imports GalmelioMais.Core.Shared.Enums
+Imports InovarMais.Core.Shared.Enums
 Imports ICSharpCode.SharpZipLib
 Imports EducacaoFormacaoAdultos.Helper
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports Relatorios.EFA
-Imports GalmelioMais.Core.Shared
+Imports InovarMais.Core.Shared
 
 ''' <summary>
 ''' Report button for the absence map of one subject, split across pages of 11 modules each,
@@ -20,7 +20,7 @@ Public Class EFA016
     Private _send As Boolean = True
     Private _pdf() As Byte
 
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 #End Region
 
 
@@ -98,11 +98,11 @@ Public Class EFA016
 
     Private Sub ImprimeMapa(ByVal fkTurma As Integer, inicio As Date, termo As Date, ByVal numMinutos As Integer, nomeD As String, tipo As DownloadContentType)
 
-        Dim e16 As New GalmelioServices.EducacaoFormacaoAdultos.EFA015e16
+        Dim e16 As New InovarServices.EducacaoFormacaoAdultos.EFA015e16
 
         e16.Generate(fkTurma, inicio, termo, numMinutos)
 
-        Dim dT As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
+        Dim dT As New InovarDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
 
         ' First throws if no subject in lDisciplinas has the name chosen in the dialog.
         Dim ultimoModulo As Integer = e16.lDisciplinas.First(Function(x) x.nome = nomeD).modulos.Count
@@ -149,9 +149,9 @@ Public Class EFA016
 
             ' Uses the same 11-module window as the headers so that the table columns line up
             ' with them.
-            Dim modulos As IEnumerable(Of GalmelioServices.EducacaoFormacaoAdultos.EFA015e16.Modulo) = e16.lDisciplinas.First(Function(x) x.nome = nomeD).modulos.Skip(((r - 1) * 11)).Take(11)
+            Dim modulos As IEnumerable(Of InovarServices.EducacaoFormacaoAdultos.EFA015e16.Modulo) = e16.lDisciplinas.First(Function(x) x.nome = nomeD).modulos.Skip(((r - 1) * 11)).Take(11)
 
-            Dim util As New GalmelioServices.GLOBAL_.UtilService
+            Dim util As New InovarServices.GLOBAL_.UtilService
 
             Dim tstHeaders As New Relatorios.EFA.EFA016_MapaFaltasModulos.NomeDisciplina
 

@@ -1,19 +1,19 @@
 Imports System.Data.SqlClient
-Imports GalmelioDal
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioDal.DALIDENT
-Imports GalmelioServices
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioMais.Core.[Shared]
+Imports InovarDal
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarDal.DALIDENT
+Imports InovarServices
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
+Imports InovarMais.Core.[Shared]
 Imports Gizmox.WebGUI.Common.Resources
 Imports Gizmox.WebGUI.Common
 Imports Gizmox.WebGUI.Forms
 Imports TabalhoNocturnoRegimenAssiduidade
-Imports GalmelioMais.Core
+Imports InovarMais.Core
 
 Partial Public Class EFA01
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
     Implements IAmReportButton
 
 #Region "EFA01"
@@ -67,7 +67,7 @@ Partial Public Class EFA01
         'Obter o nome do director de turma:
         Dim prof = New Professor(turma.Fk_ProfessorDirectorTurma)
 
-        Dim dtAlunos = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService()).DaDadosReportEFA01(PkTurma, soMatriculados, _conclusao, _ordenaPorOrdem)
+        Dim dtAlunos = (New InovarServices.EducacaoFormacaoAdultos.ReportService()).DaDadosReportEFA01(PkTurma, soMatriculados, _conclusao, _ordenaPorOrdem)
         Dim dtLogos = LogotiposHelper.GetDTLogos(turma.Financiamento)
 
         Using report As New EFA001_RelacaoDeTurma
@@ -88,7 +88,7 @@ Partial Public Class EFA01
             Dim b() As Byte = Nothing
             ' The rows from GetDTLogos are kept, so Subreports(1) gets them plus this row of six
             ' empty image columns and the resized image.
-            dtLogos.Rows.Add(b, b, b, b, b, b, GalmelioServices.Extensions.TryResizeImage(UserHelper.ImagemFundoSocialEuropeu, 300))
+            dtLogos.Rows.Add(b, b, b, b, b, b, InovarServices.Extensions.TryResizeImage(UserHelper.ImagemFundoSocialEuropeu, 300))
             report.Subreports(1).Database.Tables(0).SetDataSource(dtLogos)
 
             ' Only the format and the file extension differ between the Word and PDF outputs.
@@ -109,7 +109,7 @@ Partial Public Class EFA01
         'Obter o nome do director de turma:
         Dim prof = New Professor(turma.Fk_ProfessorDirectorTurma)
 
-        Dim dtAlunos = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService()).DaDadosReportEFA01(PkTurma, soMatriculados, _conclusao, _ordenaPorOrdem)
+        Dim dtAlunos = (New InovarServices.EducacaoFormacaoAdultos.ReportService()).DaDadosReportEFA01(PkTurma, soMatriculados, _conclusao, _ordenaPorOrdem)
         Dim dtLogos = LogotiposHelper.GetDTLogos(turma.Financiamento)
 
         Using report As New EFA001_RelacaoDeTurmaComNumeroOrdemTurma

@@ -1,12 +1,12 @@
-Imports GalmelioMais.Auxilio
-Imports GalmelioDal
+Imports InovarMais.Auxilio
+Imports InovarDal
 Imports Telerik.Reporting
 Imports Telerik.Reporting.Processing
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioServices
-Imports GalmelioServices.GLOBAL_
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
+Imports InovarServices
+Imports InovarServices.GLOBAL_
 
 ''' <summary>
 ''' Enrolment certificate for the selected class and enrolment. A dialog chooses the format and
@@ -21,7 +21,7 @@ Public Class EFA010
     ''' </summary>
     Private _send As Boolean = True
     Private _pdf As Byte()
-    Private ReadOnly sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private ReadOnly sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 
     Private _IDAluno As Integer = 0
     Private _IDTurma As Integer = 0
@@ -118,7 +118,7 @@ Public Class EFA010
     End Sub
 
     Private Sub ImprimeMapa10(pkTurma As Integer, pkMatricula As Integer)
-        Dim util As New GalmelioServices.GLOBAL_.UtilService
+        Dim util As New InovarServices.GLOBAL_.UtilService
         Dim turma As New DALEducacaoFormacaoAdultos.Turma(pkTurma)
         Dim curso As New DALEducacaoFormacaoAdultos.Curso(turma.Fk_Curso)
         Dim nomeCurso As String = curso.Designacao
@@ -220,7 +220,7 @@ Public Class EFA010
     ''' texts must be changed in both.
     ''' </summary>
     Private Sub ImprimeMapa10b(pkTurma As Integer, pkMatricula As Integer)
-        Dim util As New GalmelioServices.GLOBAL_.UtilService
+        Dim util As New InovarServices.GLOBAL_.UtilService
         Dim turma As New DALEducacaoFormacaoAdultos.Turma(pkTurma)
         Dim curso As New DALEducacaoFormacaoAdultos.Curso(turma.Fk_Curso)
         Dim nomeCurso As String = curso.Designacao

@@ -3,10 +3,10 @@ Imports Relatorios.EFA
 Imports InovarServices.DALDTOs
 Imports InovarServices.EducacaoFormacaoAdultos
 Imports InovarServices.GLOBAL_
-Imports MilaLia.Core
-Imports MilaLia.Core.Shared
-Imports MilaLia.Core.Extensions
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 ''' <summary>
 ''' Button that prints the class council meeting notice for the acta chosen in ReportHelper. PDF

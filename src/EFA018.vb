@@ -4,10 +4,10 @@ Imports InovarServices.GLOBAL_
 Imports Relatorios.EFA
 Imports InovarDal.DALIDENT
 Imports InovarServices.EducacaoFormacaoAdultos
-Imports MilaLia.Core
-Imports MilaLia.Core.Shared
-Imports MilaLia.Core.Extensions
-Imports MilaLia.Core.Extensions.Data
+Imports InovarMais.Core
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 ''' <summary>
 ''' Button that asks for the layout, output type and members, then prints the council minutes as

@@ -1,13 +1,13 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioMais.Core.Web.UserControlBase
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioMais.Core.Shared
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioDal
-Imports GalmelioDal.DALMISI
+Imports InovarMais.Core.Web.UserControlBase
+Imports InovarMais.Core.Web.Extensions
+Imports InovarMais.Core.Shared
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarDal
+Imports InovarDal.DALMISI
 Imports Telerik.Reporting.Interfaces
 Imports System.Data
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
+Imports InovarDal.DALEducacaoFormacaoAdultos
 ''' <summary>
 ''' Report button for the lesson summary register of the selected class, by module or, when
 ''' summaries are kept by area, by subject area.
@@ -76,7 +76,7 @@ Public Class EFA02
         ImprimeMapa02Disciplina(ReportHelper.Reporting_DisciplinaTurma_Sumario, ReportHelper.Reporting_FK_Turma_Sumarios, UserHelper.UtilizadorProgramaPKProfessor)
     End Sub
 
-    Private Sub ImprimeMapa02(ByVal Modulo As GalmelioServices.DALDTOs.DTOModulosPorTurma, ByVal idTurma As Integer, Optional ByVal idProf As Integer = 0)
+    Private Sub ImprimeMapa02(ByVal Modulo As InovarServices.DALDTOs.DTOModulosPorTurma, ByVal idTurma As Integer, Optional ByVal idProf As Integer = 0)
         Dim oTurma As New DALEducacaoFormacaoAdultos.Turma(idTurma)
 
         Dim oModulo As New DALEducacaoFormacaoAdultos.Modulo(Modulo.Fk_Modulo)
@@ -127,7 +127,7 @@ Public Class EFA02
         End Using
     End Sub
 
-    Private Sub ImprimeMapa02Disciplina(ByVal disciplina As GalmelioServices.DALDTOs.DTODisciplinasEFA, ByVal idTurma As Integer, Optional ByVal idProf As Integer = 0)
+    Private Sub ImprimeMapa02Disciplina(ByVal disciplina As InovarServices.DALDTOs.DTODisciplinasEFA, ByVal idTurma As Integer, Optional ByVal idProf As Integer = 0)
         Dim oTurma As New DALEducacaoFormacaoAdultos.Turma(idTurma)
         Dim DTRelatorioFinal As DataTable
         Dim disciplinaStr As String = ""

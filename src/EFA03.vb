@@ -1,10 +1,10 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioMais.Core.Web.UserControlBase
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioMais.Core.Shared
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioDal
+Imports InovarMais.Core.Web.UserControlBase
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web.Extensions
+Imports InovarMais.Core.Shared
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarDal
 ''' <summary>
 ''' Report button for the hours each teacher taught in the selected class, over a period picked in
 ''' JConfigEFA03.

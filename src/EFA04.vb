@@ -1,7 +1,7 @@
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports CrystalDecisions.CrystalReports.Engine
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
 
 ''' <summary>
 ''' Report button for EFA04. It validates the class, opens JConfigEFA04 for the period, and streams
@@ -11,7 +11,7 @@ Public Class EFA04
     Inherits UserControlBase
     Implements IAmReportButton
     'DADOS PARA O RELATÓRIO-------------------
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
     Private Sub btEFA04_Click(sender As System.Object, e As EventArgs) Handles btEFA04.Click
 
         'VALIDACOES
@@ -33,7 +33,7 @@ Public Class EFA04
 
         'INFO DA TURMA
         Dim fkTurma As Integer = ReportHelper.Reporting_FK_Turma_Sumarios
-        Dim oT As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
+        Dim oT As New InovarDal.DALEducacaoFormacaoAdultos.Turma(fkTurma)
 
         'DADOS DO REPORT
         Dim dTDadosMapa As System.Data.DataTable = sReports.DaDadosReport04(fkTurma, inicio, fim, excluirPRA, False)
@@ -93,7 +93,7 @@ Public Class EFA04
             'EMPRESA
             r.Subreports(1).Database.Tables(0).SetDataSource(dTLogos)
 
-            SendFile(r, "EFA04.pdf", GalmelioMais.Core.[Shared].DownloadContentType.Pdf)
+            SendFile(r, "EFA04.pdf", InovarMais.Core.[Shared].DownloadContentType.Pdf)
         End Using
 
     End Sub

@@ -1,11 +1,11 @@
 Imports MyButtonsReportsNEFORMATIVA
 Imports MyButtonsReportsJT
-Imports GalmelioMais.Reporting
+Imports InovarMais.Reporting
 Imports Relatorios.EFA.EFA004b
-Imports GalmelioDestaques
+Imports InovarDestaques
 
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Data
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Data
 
 Public Class EFA04b
     Inherits ButtonReport_Profissional_Telerik
@@ -14,7 +14,7 @@ Public Class EFA04b
 #Region "atributos"
     Private _send As Boolean = True
     Private _pdf As Byte()
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
     Dim _IDAluno As Integer = 0
     Dim _IDTurma As Integer = 0
     Dim _conclusao As Boolean
@@ -81,7 +81,7 @@ Public Class EFA04b
 
     Private Sub ImprimeMapa(inicio As Date, fim As Date, excluirPRA As Boolean)
         Dim idTurma As Integer = ReportHelper.Reporting_FK_Turma_Sumarios
-        Dim turma = New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(idTurma)
+        Dim turma = New InovarDal.DALEducacaoFormacaoAdultos.Turma(idTurma)
 
         Dim tablePerson As DataTable = sReports.DaDadosReport04(idTurma, inicio, fim, excluirPRA)
         Dim tableDisciplinas As DataTable = sReports.DaDisciplinasDaTurma(idTurma)
@@ -115,14 +115,14 @@ Public Class EFA04b
             End If
 
         Next
-        Dim bagging = New GalmelioServices.GLOBAL_.UtilService
+        Dim bagging = New InovarServices.GLOBAL_.UtilService
         Dim nomeBuilder = New Relatorios.EFA.EFA004b.NomeDisciplina
         bagging.SetValuesOfDictionaryTo(mydic, nomeBuilder)
         mr.SetCabecalhoDaTabela(nomeBuilder)
         mr.AddSource(list)
 
         ' Kept so the PDF property can return it. It stays Nothing until a report is built.
-        _pdf = PublishWithFileName(mr, _send, GalmelioMais.Core.Shared.DownloadContentType.PDF, ".pdf", "EFA04b")
+        _pdf = PublishWithFileName(mr, _send, InovarMais.Core.Shared.DownloadContentType.PDF, ".pdf", "EFA04b")
 
 
     End Sub

@@ -1,7 +1,7 @@
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Extensions
 Imports CrystalDecisions.CrystalReports.Engine
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
 
 ''' <summary>
 ''' Report button for EFA05, a monthly attendance map, with an optional receivable-days variant.
@@ -10,7 +10,7 @@ Public Class EFA05
     Inherits UserControlBase
     Implements IAmReportButton
     'DADOS PARA O RELATÓRIO-------------------
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
     Private Sub btEFA05_Click(sender As Object, e As EventArgs) Handles btEFA05.Click
         If ReportHelper.Reporting_FK_Turma_Sumarios = 0 Then
             MyMsg.W("Tem que selecionar uma turma antes de tentar imprimir o documento.")
@@ -54,7 +54,7 @@ Public Class EFA05
         'DADOS DO REPORT
         Dim dT As System.Data.DataTable = sReports.DaDadosReport05(ReportHelper.Reporting_FK_Turma_Sumarios, l.Take(23).ToList, False, excluirPRA, False)
         'INFO DA TURMA
-        Dim oT As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
+        Dim oT As New InovarDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
         Dim dTLogos As DataTable = LogotiposHelper.GetDTLogos(oT.Financiamento)
 
         'IMPRIMIR
@@ -73,7 +73,7 @@ Public Class EFA05
             'MES
             r.SetFormula("Ano", Ano.ToString)
             ' The month name comes from the same ReportHelper value used to build the day list.
-            r.SetFormula("Mes", (New GalmelioServices.GLOBAL_.UtilService).DaNomeMes(ReportHelper.Reporting_Mes_Escolhido_Para_Impressao, False))
+            r.SetFormula("Mes", (New InovarServices.GLOBAL_.UtilService).DaNomeMes(ReportHelper.Reporting_Mes_Escolhido_Para_Impressao, False))
             'DIAS'
             For Indice As Integer = 1 To 23
                 Dim diaMes As String = ""
@@ -95,7 +95,7 @@ Public Class EFA05
             'EMPRESA
             r.Subreports(1).Database.Tables(0).SetDataSource(dTLogos)
 
-            SendFile(r, "EFA05.pdf", GalmelioMais.Core.[Shared].DownloadContentType.Pdf)
+            SendFile(r, "EFA05.pdf", InovarMais.Core.[Shared].DownloadContentType.Pdf)
         End Using
     End Sub
 
@@ -120,7 +120,7 @@ Public Class EFA05
         'DADOS DO REPORT
         Dim dT As System.Data.DataTable = sReports.DaDadosReport05(ReportHelper.Reporting_FK_Turma_Sumarios, l.Take(23).ToList, True, excluirPRA, False)
         'INFO DA TURMA
-        Dim oT As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
+        Dim oT As New InovarDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
         Dim dTLogos As DataTable = LogotiposHelper.GetDTLogos(oT.Financiamento)
 
         'IMPRIMIR
@@ -139,7 +139,7 @@ Public Class EFA05
             ''''--------------parte 2 EFA_4------------------------
             'MES
             r.SetFormula("Ano", Ano.ToString)
-            r.SetFormula("Mes", (New GalmelioServices.GLOBAL_.UtilService).DaNomeMes(ReportHelper.Reporting_Mes_Escolhido_Para_Impressao, False))
+            r.SetFormula("Mes", (New InovarServices.GLOBAL_.UtilService).DaNomeMes(ReportHelper.Reporting_Mes_Escolhido_Para_Impressao, False))
             'DIAS'
             For Indice As Integer = 1 To 23
                 Dim diaMes As String = ""
@@ -159,7 +159,7 @@ Public Class EFA05
             'EMPRESA
             r.Subreports(1).Database.Tables(0).SetDataSource(dTLogos)
 
-            SendFile(r, "EFA05.pdf", GalmelioMais.Core.[Shared].DownloadContentType.Pdf)
+            SendFile(r, "EFA05.pdf", InovarMais.Core.[Shared].DownloadContentType.Pdf)
         End Using
     End Sub
 

@@ -1,10 +1,10 @@
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web.Extensions
 
 Public Class EFA06
     Implements IAmReportButton
 
-    Dim sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Dim sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 
     Private Sub btEFA06_Click(sender As System.Object, e As System.EventArgs) Handles btEFA06.Click
         ' Zero means no class is selected, so warn and stop before the year dialog opens.
@@ -17,7 +17,7 @@ Public Class EFA06
         f.ShowDialog()
     End Sub
     Private Sub ImprimeMapa()
-        Dim t As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
+        Dim t As New InovarDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
         Dim dtLogos As DataTable = LogotiposHelper.GetDTLogos(t.Financiamento)
         Dim dt As DataTable = sReports.DaDadosReport06(t.Pk_Turma, ReportHelper.Reporting_Ano_Escolhido_Para_Impressao, False)
 
@@ -47,7 +47,7 @@ Public Class EFA06
             r.Subreports(1).Database.Tables(0).SetDataSource(dtLogos)
             ''''''''''''''''''''''LICENCIAMENTO SUBREPORT[1]''''''''''''''
 
-            SendFile(r, "EFA06.pdf", GalmelioMais.Core.Shared.DownloadContentType.PDF)
+            SendFile(r, "EFA06.pdf", InovarMais.Core.Shared.DownloadContentType.PDF)
         End Using
     End Sub
 

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web.Extensions
 
 Public Class EFA07
     Implements IAmReportButton
@@ -15,10 +15,10 @@ Public Class EFA07
         f.ShowDialog()
     End Sub
     Private Sub ImprimeMapa()
-        Dim t As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
+        Dim t As New InovarDal.DALEducacaoFormacaoAdultos.Turma(ReportHelper.Reporting_FK_Turma_Sumarios)
         Dim dtLogos As DataTable = LogotiposHelper.GetDTLogos(t.Financiamento)
 
-        Dim dt As DataTable = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService).DaDadosReport07(ReportHelper.Reporting_FK_Turma_Sumarios, ReportHelper.Reporting_Ano_Escolhido_Para_Impressao)
+        Dim dt As DataTable = (New InovarServices.EducacaoFormacaoAdultos.ReportService).DaDadosReport07(ReportHelper.Reporting_FK_Turma_Sumarios, ReportHelper.Reporting_Ano_Escolhido_Para_Impressao)
         Using r As New EFA006_RelacaoHorasLeccionadasDocentesAnual
             r.Subreports(0).Database.Tables(0).SetDataSource(dtLogos)
             r.Subreports(0).SetFormula("NomeEscola", UserHelper.EscolaNomeEscolaImpressao)
@@ -43,7 +43,7 @@ Public Class EFA07
             r.Subreports(1).Database.Tables(0).SetDataSource(dtLogos)
             ''''''''''''''''''''''LICENCIAMENTO SUBREPORT[1]''''''''''''''
 
-            SendFile(r, "EFA07.pdf", GalmelioMais.Core.Shared.DownloadContentType.PDF)
+            SendFile(r, "EFA07.pdf", InovarMais.Core.Shared.DownloadContentType.PDF)
         End Using
     End Sub
 

@@ -1,5 +1,5 @@
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web.Extensions
 
 Public Class EFA08
     Implements IAmReportButton
@@ -18,11 +18,11 @@ Public Class EFA08
         ' The id is read once, so the class, its director and the roster rows all use the same
         ' selection.
         Dim FK_Turma As Integer = ReportHelper.Reporting_FK_Turma
-        Dim t As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(FK_Turma)
+        Dim t As New InovarDal.DALEducacaoFormacaoAdultos.Turma(FK_Turma)
         ' The director comes from the class record, and only the name reaches the DirectorTurma
         ' formula.
-        Dim p As New GalmelioDal.DALIDENT.Professor(t.Fk_ProfessorDirectorTurma)
-        Dim dt As DataTable = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService).DaDadosReportEFA08(FK_Turma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
+        Dim p As New InovarDal.DALIDENT.Professor(t.Fk_ProfessorDirectorTurma)
+        Dim dt As DataTable = (New InovarServices.EducacaoFormacaoAdultos.ReportService).DaDadosReportEFA08(FK_Turma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
         Dim dtLogos As DataTable = LogotiposHelper.GetDTLogos(t.Financiamento)
         Using r As New EFA008_RelacaoDeTurma2
 
@@ -52,7 +52,7 @@ Public Class EFA08
             r.Subreports(1).Database.Tables(0).SetDataSource(dtLogos)
             ''''''''''''''''''''''LICENCIAMENTO SUBREPORT[1]''''''''''''''
 
-            SendFile(r, "EFA08.pdf", GalmelioMais.Core.Shared.DownloadContentType.PDF)
+            SendFile(r, "EFA08.pdf", InovarMais.Core.Shared.DownloadContentType.PDF)
         End Using
     End Sub
     ''' <summary>
@@ -61,9 +61,9 @@ Public Class EFA08
     ''' </summary>
     Private Sub ImprimeMapa08ComComNumero()
         Dim FK_Turma As Integer = ReportHelper.Reporting_FK_Turma
-        Dim t As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(FK_Turma)
-        Dim p As New GalmelioDal.DALIDENT.Professor(t.Fk_ProfessorDirectorTurma)
-        Dim dt As DataTable = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService).DaDadosReportEFA08(FK_Turma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
+        Dim t As New InovarDal.DALEducacaoFormacaoAdultos.Turma(FK_Turma)
+        Dim p As New InovarDal.DALIDENT.Professor(t.Fk_ProfessorDirectorTurma)
+        Dim dt As DataTable = (New InovarServices.EducacaoFormacaoAdultos.ReportService).DaDadosReportEFA08(FK_Turma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
         Dim dtLogos As DataTable = LogotiposHelper.GetDTLogos(t.Financiamento)
         Using r As New EFA008_RelacaoDeTurma2ComNumeroOrdemTurma
 
@@ -89,7 +89,7 @@ Public Class EFA08
             r.Subreports(1).Database.Tables(0).SetDataSource(dtLogos)
             ''''''''''''''''''''''LICENCIAMENTO SUBREPORT[1]''''''''''''''
 
-            SendFile(r, "EFA08.pdf", GalmelioMais.Core.Shared.DownloadContentType.PDF)
+            SendFile(r, "EFA08.pdf", InovarMais.Core.Shared.DownloadContentType.PDF)
         End Using
     End Sub
 

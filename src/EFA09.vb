@@ -1,6 +1,6 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal
-Imports GalmelioMais.Core.Web.Extensions
+Imports InovarDal
+Imports InovarMais.Core.Web.Extensions
 
 Public Class EFA09
     Implements IAmReportButton
@@ -17,7 +17,7 @@ Public Class EFA09
     End Sub
 
     Private Sub ImprimeMapa09(ByVal pkTurma As Integer)
-        Dim dt As DataTable = (New GalmelioServices.EducacaoFormacaoAdultos.ReportService).ImprimirMapa09(pkTurma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
+        Dim dt As DataTable = (New InovarServices.EducacaoFormacaoAdultos.ReportService).ImprimirMapa09(pkTurma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
         Dim cargo As String = "O(A) Director(a) de Turma"
 
         Dim oAno As New DALEducacaoFormacaoAdultos.Turma(pkTurma)
@@ -48,7 +48,7 @@ Public Class EFA09
             rpt.Subreports(1).SetFormula("EscolaLicenciada", UserHelper.EscolaNomeEscolaImpressao)
             rpt.Subreports(1).SetFormula("MostraLicenciamento", True)
             rpt.Subreports(1).Database.Tables(0).SetDataSource(myLogos)
-            SendFile(rpt, "EFA09.pdf", GalmelioMais.Core.Shared.DownloadContentType.PDF)
+            SendFile(rpt, "EFA09.pdf", InovarMais.Core.Shared.DownloadContentType.PDF)
         End Using
 
     End Sub

@@ -1,8 +1,8 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarDal.DALEducacaoFormacaoAdultos
 
 ''' <summary>
 ''' Report button that prints the training contract for the enrolment selected in
@@ -59,7 +59,7 @@ Public Class EFA11
 
         Dim IDCU As Integer = 0
         Dim dataAProduzirEfeito As DateTime
-        Dim _US As New GalmelioServices.GLOBAL_.UtilService
+        Dim _US As New InovarServices.GLOBAL_.UtilService
 
         ' When the enrolment is new, the date fields stay empty and IDCU stays 0, so the class is
         ' loaded with id 0.
@@ -75,7 +75,7 @@ Public Class EFA11
             IDCU = _Mat.Fk_Turma
         End If
 
-        Dim _Aluno As New GalmelioDal.DALIDENT.IdentAluno(_Mat.Fk_Aluno)
+        Dim _Aluno As New InovarDal.DALIDENT.IdentAluno(_Mat.Fk_Aluno)
 
         _Dic("NomeAluno") = _Aluno.Nome
         _Dic("MoradaAluno") = _Aluno.Residencia
@@ -114,7 +114,7 @@ Public Class EFA11
                 rpt.Subreports(1).SetFormula("FaxEscola", UserHelper.EscolaFaxEscola)
                 rpt.Subreports(1).SetFormula("EmailEscola", UserHelper.EscolaEmailEscola)
 
-                SendFile(rpt, "EFA011.pdf", GalmelioMais.Core.[Shared].DownloadContentType.Pdf)
+                SendFile(rpt, "EFA011.pdf", InovarMais.Core.[Shared].DownloadContentType.Pdf)
 
             End Using
         End Using
@@ -144,7 +144,7 @@ Public Class EFA11
     ''' Builds a one-row table of logo images for the current school.
     ''' </summary>
     Private Function DaDTLogotipos() As DataTable
-        Dim tabLog As GalmelioServices.DALDTOs.DTOLogotiposRelatoriosByte = New GalmelioServices.EnsinoBasico.ImagensService() _
+        Dim tabLog As InovarServices.DALDTOs.DTOLogotiposRelatoriosByte = New InovarServices.EnsinoBasico.ImagensService() _
                    .DaLogotiposRelatoriosByte(UserHelper.IDDaEscola)
 
         Dim dt As New DataTable

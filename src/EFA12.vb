@@ -38,38 +38,38 @@ Implements IAmReportButton.NomeReduzidoRelatorio
 
         Using rpt As New SEC008_Requerimento
 
-            Dim ALU As GalmelioDal.DALIDENT.IdentAluno
+            Dim ALU As InovarDal.DALIDENT.IdentAluno
             Dim CodFreguesia As String
             Dim ESC013 As String
-            Dim Freguesia As GalmelioDal.DALMISI.Freguesias_Misi
+            Dim Freguesia As InovarDal.DALMISI.Freguesias_Misi
             Dim PriParteTexto As String = ""
             Dim SegParteTexto As String = ""
-            Dim Concelho As GalmelioDal.DALMISI.Concelhos_Misi
+            Dim Concelho As InovarDal.DALMISI.Concelhos_Misi
             Dim tipoEE As String = ""
             Dim NomeEE As String = ""
-            Dim Escola As GalmelioDal.DALIDENT.Escola
-            Dim Turma As GalmelioDal.DALEducacaoFormacaoAdultos.Turma
+            Dim Escola As InovarDal.DALIDENT.Escola
+            Dim Turma As InovarDal.DALEducacaoFormacaoAdultos.Turma
 
             ESC013 = ""
 
 
-            Escola = New GalmelioDal.DALIDENT.Escola(1)
+            Escola = New InovarDal.DALIDENT.Escola(1)
 
-            Dim _Mat As New GalmelioDal.DALEducacaoFormacaoAdultos.Matricula(idMatricula)
+            Dim _Mat As New InovarDal.DALEducacaoFormacaoAdultos.Matricula(idMatricula)
 
-            ALU = New GalmelioDal.DALIDENT.IdentAluno(_Mat.Fk_Aluno)
+            ALU = New InovarDal.DALIDENT.IdentAluno(_Mat.Fk_Aluno)
 
-            Turma = New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(_Mat.Fk_Turma)
+            Turma = New InovarDal.DALEducacaoFormacaoAdultos.Turma(_Mat.Fk_Turma)
 
             Dim dt As DataTable = GetDTLogos(Turma.Financiamento)
             ' Without a linked guardian, the guardian name and type are sent as empty strings.
             If _Mat.Fk_EncarregadoEducHasValue Then
-                Dim _eeduc As New GalmelioDal.DALIDENT.EncarregadoEducacao(_Mat.Fk_EncarregadoEduc)
+                Dim _eeduc As New InovarDal.DALIDENT.EncarregadoEducacao(_Mat.Fk_EncarregadoEduc)
                 NomeEE = _eeduc.Nome
                 tipoEE = _eeduc.Tipo
             End If
 
-            Dim _UTIL As New GalmelioServices.GLOBAL_.UtilService
+            Dim _UTIL As New InovarServices.GLOBAL_.UtilService
 
             ' A missing birthplace id becomes 0 before the parish code lookup.
             CodFreguesia = _UTIL.DaCodFreguesia(_UTIL.TryGetValue(ALU.Id_Naturalidade, 0))
@@ -78,8 +78,8 @@ Implements IAmReportButton.NomeReduzidoRelatorio
             Dim CPConc As String = Mid(CodFreguesia, 1, 4)
             Dim CPFreg As String = Mid(CodFreguesia, 1, 2)
 
-            Concelho = New GalmelioDal.DALMISI.Concelhos_Misi(_UTIL.DaIDConcelho(CPConc))
-            Freguesia = New GalmelioDal.DALMISI.Freguesias_Misi(_UTIL.DaIDFreguesia(CodFreguesia))
+            Concelho = New InovarDal.DALMISI.Concelhos_Misi(_UTIL.DaIDConcelho(CPConc))
+            Freguesia = New InovarDal.DALMISI.Freguesias_Misi(_UTIL.DaIDFreguesia(CodFreguesia))
 
             rpt.Subreports(0).SetFormula("NomeEscola", UserHelper.EscolaNomeEscolaImpressao)
 
@@ -108,7 +108,7 @@ Implements IAmReportButton.NomeReduzidoRelatorio
             rpt.SetFormula("CargoDireccao", UserHelper.EscolaTipoOrgaoGestao)
 
             rpt.SetFormula("Estrangeiro", ALU.Id_Nacionalidade <> 620)
-            Dim nacionalidade As New GalmelioDal.DALMISI.Nacionalidade_Misi(ALU.Id_Naturalidade)
+            Dim nacionalidade As New InovarDal.DALMISI.Nacionalidade_Misi(ALU.Id_Naturalidade)
             rpt.SetFormula("Naturalidade", nacionalidade.Nacionalidade)
 
 
@@ -123,7 +123,7 @@ Implements IAmReportButton.NomeReduzidoRelatorio
 
 
             ' The Using block disposes the report after SendFile returns.
-            SendFile(rpt, "anulacaomatricula.pdf", GalmelioMais.Core.[Shared].DownloadContentType.Pdf)
+            SendFile(rpt, "anulacaomatricula.pdf", InovarMais.Core.[Shared].DownloadContentType.Pdf)
         End Using
         Cursor = Gizmox.WebGUI.Forms.Cursors.Default
     End Sub

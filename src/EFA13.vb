@@ -6,15 +6,15 @@ Imports System.Drawing.Printing
 
 
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.Utils
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioServices
+Imports InovarDal.Utils
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
+Imports InovarServices
 
-Imports GalmelioServices.GLOBAL_
+Imports InovarServices.GLOBAL_
 
-Imports GalmelioDal
-Imports GalmelioMais.Core.Extensions
+Imports InovarDal
+Imports InovarMais.Core.Extensions
 
 ''' <summary>
 ''' Report button that prints the enrolment-cancellation request for the enrolment currently held in
@@ -92,7 +92,7 @@ Public Class EFA13
             rptDoc.Subreports(1).SetFormula("NomeMod", btEFA12.Text)
 
             ' The file is sent inside Using, so the document is disposed only after sending.
-            SendFile(rptDoc, "anulacaomatricula.pdf", GalmelioMais.Core.Shared.DownloadContentType.Pdf)
+            SendFile(rptDoc, "anulacaomatricula.pdf", InovarMais.Core.Shared.DownloadContentType.Pdf)
         End Using
 
         Me.Cursor = Cursors.Default

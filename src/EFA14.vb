@@ -6,14 +6,14 @@ Imports System.Drawing.Printing
 
 
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.Utils
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioServices
+Imports InovarDal.Utils
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
+Imports InovarServices
 
-Imports GalmelioServices.GLOBAL_
+Imports InovarServices.GLOBAL_
 
-Imports GalmelioDal
+Imports InovarDal
 
 ''' <summary>
 ''' Report button that prints student cards for the class held in ReportHelper.Reporting_FK_Turma.
@@ -33,7 +33,7 @@ Public Class EFA14
         Using rptDoc As New EB081_CartaoAutorizacaoDeSaida_Fotografias
 
             Dim turma As New DALENSINOBASICO.Turma(idTurma)
-            Dim ds As DataTable = (New GalmelioServices.EducacaoFormacaoAdultos.EFAService).cartaoEstudante(idTurma)
+            Dim ds As DataTable = (New InovarServices.EducacaoFormacaoAdultos.EFAService).cartaoEstudante(idTurma)
 
             rptDoc.SetFormula("AnoLectivo", UserHelper.AnoLectivoTexto)
             rptDoc.SetFormula("Data", ConstroiDataExtenso(Now, False))
@@ -46,7 +46,7 @@ Public Class EFA14
             rptDoc.Database.Tables(0).SetDataSource(ds)
             rptDoc.Database.Tables(1).SetDataSource(LogotiposHelper.GetDTLogosAlunos)
 
-            SendFile(rptDoc, "cartao_estudante.pdf", GalmelioMais.Core.Shared.DownloadContentType.Pdf)
+            SendFile(rptDoc, "cartao_estudante.pdf", InovarMais.Core.Shared.DownloadContentType.Pdf)
         End Using
 
         ' Reached only if building and sending the report raised no exception.

@@ -1,8 +1,8 @@
 Imports EducacaoFormacaoAdultos.Helpers
-Imports GalmelioDal
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioMais.Core.Extensions
+Imports InovarDal
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Web.Extensions
+Imports InovarMais.Core.Extensions
 
 ''' <summary>
 ''' Report button for a class's attendance-hours summary over a date range chosen in a dialog.
@@ -11,7 +11,7 @@ Public Class EFA15
     Inherits UserControlBase
     Implements IAmReportButton
 
-    Private sReports As New GalmelioServices.EducacaoFormacaoAdultos.ReportService
+    Private sReports As New InovarServices.EducacaoFormacaoAdultos.ReportService
 
 #Region "IAmReportButton"
     Public ReadOnly Property NomeExtensoRelatorio As String Implements IAmReportButton.NomeExtensoRelatorio
@@ -53,7 +53,7 @@ Public Class EFA15
 
     Private Sub ImprimeMapa(ByVal fkTurma As Integer, ByVal inicio As Date, ByVal termo As Date, ByVal numMinutos As Integer)
 
-        Dim MapaHelper As New GalmelioServices.EducacaoFormacaoAdultos.EFA015e16
+        Dim MapaHelper As New InovarServices.EducacaoFormacaoAdultos.EFA015e16
         ' Generate must run first; curso, nomeTurma, lDisciplinas and ReportTable15 are read from
         ' it afterwards.
         MapaHelper.Generate(fkTurma, inicio, termo, numMinutos, False)
@@ -89,7 +89,7 @@ Public Class EFA15
             RptDoc.Subreports(1).SetFormula("MostraLicenciamento", True)
             RptDoc.Subreports(1).Database.Tables(0).SetDataSource(dtlogos)
 
-            SendFile(RptDoc, "EFA15.pdf", GalmelioMais.Core.Shared.DownloadContentType.Pdf)
+            SendFile(RptDoc, "EFA15.pdf", InovarMais.Core.Shared.DownloadContentType.Pdf)
         End Using
     End Sub
 

@@ -1,17 +1,17 @@
 Imports System.IO
 Imports CrystalDecisions.Shared
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioServices
-Imports GalmelioServices.GLOBAL_
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports D2 = GalmelioServices.EducacaoFormacaoAdultos.EFA015e16
-Imports GalmelioDal
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Web.Extensions
+Imports InovarServices
+Imports InovarServices.GLOBAL_
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports D2 = InovarServices.EducacaoFormacaoAdultos.EFA015e16
+Imports InovarDal
 
 Partial Public Class EFA16
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
     Implements IAmReportButton
 
 #Region "Fields"

@@ -1,17 +1,17 @@
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Web.Extensions
-Imports GalmelioServices
-Imports GalmelioServices.GLOBAL_
-Imports GalmelioServices.DALDTOs
-Imports D1 = GalmelioServices.EducacaoFormacaoAdultos.EFA017e09
-Imports GalmelioDal
-Imports GalmelioMais.Core.Shared
-Imports GalmelioServices.EducacaoFormacaoAdultos
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Web.Extensions
+Imports InovarServices
+Imports InovarServices.GLOBAL_
+Imports InovarServices.DALDTOs
+Imports D1 = InovarServices.EducacaoFormacaoAdultos.EFA017e09
+Imports InovarDal
+Imports InovarMais.Core.Shared
+Imports InovarServices.EducacaoFormacaoAdultos
 
 Partial Public Class EFA17
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
     Implements IAmReportButton
 
 

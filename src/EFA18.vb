@@ -1,19 +1,19 @@
 Imports System.Data
-Imports GalmelioDal.DALCurso.Methods
+Imports InovarDal.DALCurso.Methods
 Imports System.Web.UI.WebControls
-Imports GalmelioMais.UI.Academica.Theme
-Imports GalmelioDal
-Imports GalmelioDal.DALIDENT
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioDal.DALEducacaoFormacaoAdultos.Methods
+Imports InovarMais.UI.Academica.Theme
+Imports InovarDal
+Imports InovarDal.DALIDENT
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarDal.DALEducacaoFormacaoAdultos.Methods
 Imports System.Collections.Generic
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports GalmelioMais.Core.Web
-Imports GalmelioMais.Core
-Imports GalmelioServices
-Imports GalmelioMais.Core.Shared
-Imports GalmelioMais.Core.Extensions
+Imports InovarMais.Core.Web
+Imports InovarMais.Core
+Imports InovarServices
+Imports InovarMais.Core.Shared
+Imports InovarMais.Core.Extensions
 
 Partial Public Class EFA18
     Inherits UserControlBase
@@ -219,7 +219,7 @@ Partial Public Class EFA18
 
         For Each r As DataRow In q2.Rows
             ' DataRows.Try reads each column by name from the row.
-            dt.Rows.Add(GalmelioMais.Core.Extensions.Data.DataRows.Try(r, EquipaPedagogicaActasOutrosElementos.Columns.Disciplina), GalmelioMais.Core.Extensions.Data.DataRows.Try(r, EquipaPedagogicaActasOutrosElementos.Columns.Professor))
+            dt.Rows.Add(InovarMais.Core.Extensions.Data.DataRows.Try(r, EquipaPedagogicaActasOutrosElementos.Columns.Disciplina), InovarMais.Core.Extensions.Data.DataRows.Try(r, EquipaPedagogicaActasOutrosElementos.Columns.Professor))
         Next
 
         Return dt

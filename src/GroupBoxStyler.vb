@@ -1,12 +1,12 @@
 Imports System.Drawing
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 Imports Gizmox.WebGUI.Forms
 
 Public Class GroupBoxStyler
-    Inherits MilaLia.Core.Web.Style.BaseStyle(Of GroupBox)
-    Implements MilaLia.Core.Web.Style.IStyle
+    Inherits InovarMais.Core.Web.Style.BaseStyle(Of GroupBox)
+    Implements InovarMais.Core.Web.Style.IStyle
 
     ''' <summary>
     ''' Only a blue fore color is reset to black. Any other color set on the group box is kept as it
@@ -18,11 +18,11 @@ Public Class GroupBoxStyler
         End If
     End Sub
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
 
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

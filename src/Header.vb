@@ -1,8 +1,8 @@
 Imports Gizmox.WebGUI.Forms
 Imports System.Web.Security
-Imports MilaLia.Core
-Imports MilaLia.Core.Bus
-Imports MilaLia.Core.Web
+Imports InovarMais.Core
+Imports InovarMais.Core.Bus
+Imports InovarMais.Core.Web
 ''' <summary>
 ''' Shows one entry panel at a time under the menu bar, chosen by the main-menu item that arrives as
 ''' a bus message.

@@ -4,8 +4,8 @@ Imports System.Data.SqlClient
 
 Public Class JAnexos
 
-    Dim service As New GalmelioServices.EducacaoFormacaoAdultos.SumarioService
-    Dim Linhas As New List(Of GalmelioServices.DALDTOs.DTODocumentosAnexoSumario)
+    Dim service As New InovarServices.EducacaoFormacaoAdultos.SumarioService
+    Dim Linhas As New List(Of InovarServices.DALDTOs.DTODocumentosAnexoSumario)
 
     Dim dirtyWarning As New WarningOnDirty
 
@@ -45,7 +45,7 @@ Public Class JAnexos
     Private Sub ApagaDocumento()
         Cursor = Cursors.WaitCursor
 
-        Dim anexo As GalmelioServices.DALDTOs.DTODocumentosAnexoSumario = DGAnexos.CurrentRow.Tag
+        Dim anexo As InovarServices.DALDTOs.DTODocumentosAnexoSumario = DGAnexos.CurrentRow.Tag
         service.ApagaDocumentoSumario(anexo.Pk_Documentosumario)
 
         PreencheTabela()
@@ -125,7 +125,7 @@ Public Class JAnexos
         If DGAnexos.Rows.Count = 0 Then Exit Sub
         Cursor = Cursors.WaitCursor
         For Each row As DataGridViewRow In DGAnexos.Rows
-            Dim anexo As GalmelioServices.DALDTOs.DTODocumentosAnexoSumario = row.Tag
+            Dim anexo As InovarServices.DALDTOs.DTODocumentosAnexoSumario = row.Tag
             ' Cells(1) is the description column, second in the grid's column order.
             service.GuardaDescricaoAnexoSumario(anexo.Pk_Documentosumario, row.Cells(1).Value.ToString)
         Next

@@ -1,7 +1,7 @@
 Imports Gizmox.WebGUI.Forms
 
 Public Class JConfigContratos
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     ''' <summary>
     ''' Each call adds another MenuContratos to PA1, so call it once per window.

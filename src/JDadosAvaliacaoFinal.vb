@@ -1,10 +1,10 @@
 Public Class JDadosAvaliacaoFinal
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
 
     Private _Pk_LinhasMatricula As Integer
     Private _Pk_Matricula As Integer
-    Private Service As GalmelioServices.EducacaoFormacaoAdultos.EFAService
+    Private Service As InovarServices.EducacaoFormacaoAdultos.EFAService
     Private dirtyWarning As New WarningOnDirty
 
     Public Sub PopulateForm(ByVal Pk_LinhaMatricula As Integer, ByVal Tipo As String)
@@ -16,7 +16,7 @@ Public Class JDadosAvaliacaoFinal
 
         Me._Pk_LinhasMatricula = Pk_LinhaMatricula
 
-        Service = New GalmelioServices.EducacaoFormacaoAdultos.EFAService
+        Service = New InovarServices.EducacaoFormacaoAdultos.EFAService
 
         ' The notes are read and saved against this enrolment key, not against the line key passed
         ' in.
@@ -29,7 +29,7 @@ Public Class JDadosAvaliacaoFinal
     End Sub
 
     Private Sub PreencheTextBox()
-        Dim m As GalmelioDal.DALEducacaoFormacaoAdultos.Matricula
+        Dim m As InovarDal.DALEducacaoFormacaoAdultos.Matricula
 
         m = Service.DaLinhaMatricula(_Pk_Matricula)
 

@@ -1,5 +1,5 @@
 Public Class JDadosCertificacao
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     Dim _Pk_LinhaMatricula As Integer
     Dim _Tipo As String
@@ -54,14 +54,14 @@ Public Class JDadosCertificacao
             Exit Sub
         End If
 
-        Dim EFAS As New GalmelioServices.EducacaoFormacaoAdultos.EFAService
+        Dim EFAS As New InovarServices.EducacaoFormacaoAdultos.EFAService
         EFAS.GuardaDadosCertificacao(_Pk_LinhaMatricula, lblData.Text, txtAvaliacaoDescritiva.Text, _Tipo, _Habilitacao)
         Me.Close()
         Dispose()
     End Sub
 
     Private Sub btnApagar_Click(sender As Object, e As EventArgs) Handles btnApagar.Click
-        Dim EFAS As New GalmelioServices.EducacaoFormacaoAdultos.EFAService
+        Dim EFAS As New InovarServices.EducacaoFormacaoAdultos.EFAService
         EFAS.ApagaDadosCertificacao(_Pk_LinhaMatricula, _Tipo)
         Me.Close()
         Dispose()

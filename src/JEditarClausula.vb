@@ -1,10 +1,10 @@
 Imports System
 Imports System.Collections.Generic
 Imports Gizmox.WebGUI.Forms
-Imports TalroZo.EducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
 
 Partial Public Class JEditarClausula
-    Inherits MilaLia.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     Public idRegulamento As Integer
     Public idMatricula As Integer
@@ -13,7 +13,7 @@ Partial Public Class JEditarClausula
     Public descricaoClausula As String
     Public tipoRegulamento As String
     Public Event GravouDados(id As Integer, Clausula As String, Titulo As String, Descricao As String, ByVal novo As Boolean)
-    Dim sContratos As New TalroZo.EducacaoFormacaoAdultos.ContratosService
+    Dim sContratos As New InovarServices.EducacaoFormacaoAdultos.ContratosService
     Private dirtyWarning As New WarningOnDirty()
 
 

@@ -1,6 +1,6 @@
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioDal
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarDal
+Imports InovarDal.DALEducacaoFormacaoAdultos
 Imports Gizmox.WebGUI.Forms
 
 Public Class JEscolheData

@@ -1,4 +1,4 @@
-Imports GalmelioServices.EducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
 
 Public Class JEscolheIntervaloDeDatas
 
@@ -19,7 +19,7 @@ Public Class JEscolheIntervaloDeDatas
 
         ' Both dates default to today. The designer value of 45 minutes stays unless the settings
         ' use the grid, in which case NumMinutos replaces it.
-        Dim dtoConf As GalmelioServices.DALDTOs.DTOConfiguracoes = New DiversosService().DaConfiguracoes()
+        Dim dtoConf As InovarServices.DALDTOs.DTOConfiguracoes = New DiversosService().DaConfiguracoes()
         If dtoConf.UsaGrelha Then
             TextBox1.Text = dtoConf.NumMinutos.ToString()
         End If

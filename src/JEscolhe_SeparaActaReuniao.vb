@@ -1,7 +1,7 @@
 Imports Gizmox.WebGUI.Forms
-Imports MilaLia.Core.Shared
+Imports InovarMais.Core.Shared
 Public Class JEscolhe_SeparaActaReuniao
-    Inherits MilaLia.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
 
     Public Event SelecionouOpcoes(folhaSeparada As Boolean, comrodape As Boolean, tipo As DownloadContentType, extensao As String, lDisciplinas As List(Of Integer))

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 Public Class JImpAvals
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     Dim _idTurma As Integer
 
@@ -17,7 +17,7 @@ Public Class JImpAvals
     End Sub
 
     Private Sub OpenFileDialog1_FileOk(sender As Object, e As CancelEventArgs) Handles OpenFileDialog1.FileOk
-        Dim import As New GalmelioServices.ImportacaoAvaliacoes(_idTurma)
+        Dim import As New InovarServices.ImportacaoAvaliacoes(_idTurma)
         Dim registosImportados As Integer = import.Import(Me.OpenFileDialog1.File.FileName)
         ' The window closes before the count is reported, so the message does not depend on this
         ' form.

@@ -10,7 +10,7 @@ Public Class JInsereAusencia
     Private _ValorAusencia As String
     Private _NomeLabel As String
     Private _CampoObrigatorio As Boolean
-    Private _Tag As GalmelioServices.DALDTOs.DTOAlunosSumario
+    Private _Tag As InovarServices.DALDTOs.DTOAlunosSumario
     Private _Fk_Sumario As Integer
     Private _DadoParaCalculoPresenca As String
 
@@ -18,7 +18,7 @@ Public Class JInsereAusencia
 
     Dim dirtyWarning As New WarningOnDirty
 
-    Public Sub PopulateForm(NomeLabelMostraNoErro As String, ValorMostraEmHora As String, HoraObrigatoria As Boolean, tag As GalmelioServices.DALDTOs.DTOAlunosSumario, Fk_Sumario As Integer, duracao As TimeSpan)
+    Public Sub PopulateForm(NomeLabelMostraNoErro As String, ValorMostraEmHora As String, HoraObrigatoria As Boolean, tag As InovarServices.DALDTOs.DTOAlunosSumario, Fk_Sumario As Integer, duracao As TimeSpan)
 
         ' Warnings stay off while the fields are filled, so the prefilled value does not mark the
         ' form as changed.
@@ -85,7 +85,7 @@ Public Class JInsereAusencia
         ' Listeners get the new value before it is saved.
         RaiseEvent NovaHora(_ValorAusencia)
 
-        Dim sumarioService As New GalmelioServices.EducacaoFormacaoAdultos.SumarioService
+        Dim sumarioService As New InovarServices.EducacaoFormacaoAdultos.SumarioService
 
         sumarioService.GuardaAusencia(_Tag.Pk_Ausencia, _Fk_Sumario, _Tag.Fk_aluno, _ValorAusencia)
 

@@ -1,11 +1,11 @@
 Imports Gizmox.WebGUI.Common
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.DALDTOs
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.DALDTOs
 
 Public Class JInserirPercurso
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
     Dim _inicio As Boolean
     Dim Preenche As Boolean
 
@@ -110,7 +110,7 @@ Public Class JInserirPercurso
         cmbLinguaEstrangeira.SelectedValue = Disciplina
         cmbEscola.SelectedValue = fkEscola
 
-        Dim MY_TURMA_FROM_DAL As New GalmelioDal.DALEducacaoFormacaoAdultos.Curso(Pk_Turma)
+        Dim MY_TURMA_FROM_DAL As New InovarDal.DALEducacaoFormacaoAdultos.Curso(Pk_Turma)
 
         ckbAgrupar.Checked = agrupa
         cmbTurma.SelectedValue = idTurmaExp
@@ -142,7 +142,7 @@ Public Class JInserirPercurso
 
 #Region "Preencher Combos"
     Private Sub PreencheTurmas()
-        Dim MyTurmaCollection As TurmaCollection = New GalmelioServices.EducacaoFormacaoAdultos.EFAService().DaTurmasActivas(_Pk_Turma)
+        Dim MyTurmaCollection As TurmaCollection = New InovarServices.EducacaoFormacaoAdultos.EFAService().DaTurmasActivas(_Pk_Turma)
 
         Dim new_dt_turmas As New DataTable
         Dim grid_dv_turmas As DataView
@@ -150,12 +150,12 @@ Public Class JInserirPercurso
         new_dt_turmas.Columns.Add("Value", GetType(String))
         new_dt_turmas.AcceptChanges()
 
-        For Each curso As GalmelioDal.DALEducacaoFormacaoAdultos.Turma In MyTurmaCollection
+        For Each curso As InovarDal.DALEducacaoFormacaoAdultos.Turma In MyTurmaCollection
             new_dt_turmas.Rows.Add(curso.Pk_Turma, curso.Nome)
         Next
 
         ' Turmas are listed sorted by name.
-        grid_dv_turmas = GalmelioServices.GLOBAL_.UtilService.SortDataTable(new_dt_turmas, "Value", True)
+        grid_dv_turmas = InovarServices.GLOBAL_.UtilService.SortDataTable(new_dt_turmas, "Value", True)
         Preenche = False
         cmbTurma.DataSource = grid_dv_turmas
         cmbTurma.DisplayMember = "Value"
@@ -166,13 +166,13 @@ Public Class JInserirPercurso
     'Escola da Agrupadora do IDENT
     Private Sub PreencheComboDeEscolasAgrupamento()
         ' Only active schools are listed.
-        Dim MyEscolasAgrupamentos = (New GalmelioDal.DALIDENT.EscolasAgrupamentoCollection().Where(GalmelioDal.DALIDENT.EscolasAgrupamento.Columns.Activa, True)).Load()
+        Dim MyEscolasAgrupamentos = (New InovarDal.DALIDENT.EscolasAgrupamentoCollection().Where(InovarDal.DALIDENT.EscolasAgrupamento.Columns.Activa, True)).Load()
 
         Dim dt As New DataTable
         dt.Columns.Add("idEscola", GetType(Integer))
         dt.Columns.Add("Escola", GetType(String))
         dt.AcceptChanges()
-        For Each escola As GalmelioDal.DALIDENT.EscolasAgrupamento In MyEscolasAgrupamentos
+        For Each escola As InovarDal.DALIDENT.EscolasAgrupamento In MyEscolasAgrupamentos
             dt.Rows.Add(escola.Pk_EscolaAgrupamento, escola.NomeEscola)
         Next
 
@@ -281,7 +281,7 @@ Public Class JInserirPercurso
         ' optional-modules step. This list must match the one in cmbPercurso_SelectedValueChanged.
         If New List(Of String) From {"PPT - A1", "PPT - A2", "PPT - B1", "PPT - B2", "A1+2 - PFOL", "B1+2 - PFOL", "AFCB"}.Contains(_percurso.Designacao) Then
 
-            Dim new_percurso As New GalmelioServices.EducacaoFormacaoAdultos.CursosService
+            Dim new_percurso As New InovarServices.EducacaoFormacaoAdultos.CursosService
             new_percurso.CriaCursoPPT(_Pk_Turma, _percurso.Pk_Curso, dtStart, dtEnd, txtNomeTurma.Text, _
                                       cmbEscola.SelectedValue, ckbExpMISI.Checked, Agrupa, _
                                       cmbTurma.SelectedValue, ckbFinanciamento.Checked, chkTermo.Checked, ckbConsulta.Checked)
@@ -322,7 +322,7 @@ Public Class JInserirPercurso
 
     Private Sub PreenchePercurso()
 
-        Dim Percursos As List(Of DTOCurso) = (New GalmelioServices.EducacaoFormacaoAdultos.EFAService()).DaCursos
+        Dim Percursos As List(Of DTOCurso) = (New InovarServices.EducacaoFormacaoAdultos.EFAService()).DaCursos
 
         Dim new_dt_percursos As New DataTable
         Dim grid_dv_percursos As DataView
@@ -337,7 +337,7 @@ Public Class JInserirPercurso
             hash.Add(curso.Pk_Curso, curso)
             new_dt_percursos.Rows.Add(curso.Pk_Curso, curso.Designacao)
         Next
-        grid_dv_percursos = GalmelioServices.GLOBAL_.UtilService.SortDataTable(new_dt_percursos, "Value", True)
+        grid_dv_percursos = InovarServices.GLOBAL_.UtilService.SortDataTable(new_dt_percursos, "Value", True)
         ' Preenche stays False while the source is bound, so the SelectedValueChanged handler
         ' ignores the selection changes raised by binding.
         Preenche = False

@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core.Web
+Imports InovarMais.Core.Web
 Public Class JListagemRelatorios
 
 
@@ -8,7 +8,7 @@ Public Class JListagemRelatorios
     ''' </summary>
     Public Sub PopulateForm(lista As List(Of Relatorio))
 
-        Dim btnSrv As New GalmelioServices.EnsinoBasico.BotaoImpressaoService
+        Dim btnSrv As New InovarServices.EnsinoBasico.BotaoImpressaoService
 
         DGListagemRelatorios.Clear()
 

@@ -1,10 +1,10 @@
 Imports Gizmox.WebGUI.Forms
 Imports Gizmox.WebGUI.Common
-Imports GalmelioDal.DALIDENT
+Imports InovarDal.DALIDENT
 
 Public Class JRegistoProfessorNew
-    Inherits GalmelioMais.Core.Web.FormBase
-    Private Service As GalmelioServices.EducacaoFormacaoAdultos.EFAService = New GalmelioServices.EducacaoFormacaoAdultos.EFAService
+    Inherits InovarMais.Core.Web.FormBase
+    Private Service As InovarServices.EducacaoFormacaoAdultos.EFAService = New InovarServices.EducacaoFormacaoAdultos.EFAService
     Private _Pk_Docente As Integer
     Private _Fk_ModuloTurma As Integer
     Private _Fk_Turma As Integer
@@ -13,13 +13,13 @@ Public Class JRegistoProfessorNew
     Private _DataInicio As String
     Private _DataFim As String
     Private _Pk_Modulo As Integer
-    Dim _ListaModulos As List(Of GalmelioServices.DALDTOs.DTOModulos)
+    Dim _ListaModulos As List(Of InovarServices.DALDTOs.DTOModulos)
 
 
     'Para confirmar se o data grid view foi modificado
     Dim dirtyWarning As New WarningOnDirty
 
-    Public Sub PopulateForm(ByVal Fk_Modulo As Integer, ByVal Fk_ModuloTurma As Integer, ByVal Pk_Turma As Integer, ByVal TipoModulo As String, ByVal TipoTurma As String, ByVal DataInicio As String, ByVal DataFim As String, ByVal NomeTurma As String, ByVal Aria As String, ByVal Lista As List(Of GalmelioServices.DALDTOs.DTOModulos))
+    Public Sub PopulateForm(ByVal Fk_Modulo As Integer, ByVal Fk_ModuloTurma As Integer, ByVal Pk_Turma As Integer, ByVal TipoModulo As String, ByVal TipoTurma As String, ByVal DataInicio As String, ByVal DataFim As String, ByVal NomeTurma As String, ByVal Aria As String, ByVal Lista As List(Of InovarServices.DALDTOs.DTOModulos))
         dirtyWarning.SetWarningsToEnableTo(False)
         dirtyWarning.SetOriginalWarningControlTemplate()
 
@@ -43,12 +43,12 @@ Public Class JRegistoProfessorNew
         dirtyWarning.SetWarningsToEnableTo(True)
     End Sub
     Private Sub PreencheDGVComProfModulos(ByVal Fk_ModuloTurma As Integer)
-        Dim ListProfessores As List(Of GalmelioServices.DALDTOs.DTOProfessorModulo) = Service.DaDadosRegistoProfessores(Fk_ModuloTurma, _TipoModulo)
+        Dim ListProfessores As List(Of InovarServices.DALDTOs.DTOProfessorModulo) = Service.DaDadosRegistoProfessores(Fk_ModuloTurma, _TipoModulo)
         If ListProfessores Is Nothing Then Exit Sub
 
         DGRegistoProfessor.Clear()
 
-        For Each Prof As GalmelioServices.DALDTOs.DTOProfessorModulo In ListProfessores
+        For Each Prof As InovarServices.DALDTOs.DTOProfessorModulo In ListProfessores
             Me.DGRegistoProfessor.Rows.Add(Prof.Docente, Prof.Inicio, Prof.Fim, Prof.Activo)
             DGRegistoProfessor.LastRow.Tag = Prof
         Next
@@ -60,13 +60,13 @@ Public Class JRegistoProfessorNew
         dt.Columns.Add("NomeProfessor", GetType(String))
         dt.AcceptChanges()
 
-        Dim ProfCol As GalmelioDal.DALIDENT.ProfessorCollection = GalmelioDal.DALIDENT.DB.Select().From(Professor.Schema).Where(Professor.Columns.Apagado).IsEqualTo(0).ExecuteAsCollection(Of GalmelioDal.DALIDENT.ProfessorCollection)()
+        Dim ProfCol As InovarDal.DALIDENT.ProfessorCollection = InovarDal.DALIDENT.DB.Select().From(Professor.Schema).Where(Professor.Columns.Apagado).IsEqualTo(0).ExecuteAsCollection(Of InovarDal.DALIDENT.ProfessorCollection)()
         For Each prof As Professor In ProfCol
             dt.Rows.Add(prof.Pk_Professor, prof.Nome)
             dt.AcceptChanges()
         Next
 
-        CmbProfessor.DataSource = GalmelioServices.GLOBAL_.UtilService.SortDataTable(dt, "NomeProfessor", True)
+        CmbProfessor.DataSource = InovarServices.GLOBAL_.UtilService.SortDataTable(dt, "NomeProfessor", True)
         CmbProfessor.DisplayMember = "NomeProfessor"
         CmbProfessor.ValueMember = "PK_Professor"
         CmbProfessor.SelectedIndex = -1
@@ -148,7 +148,7 @@ Public Class JRegistoProfessorNew
     Private Sub DGRegistoProfessor_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGRegistoProfessor.CellDoubleClick
         dirtyWarning.SetWarningsToEnableTo(False)
 
-        Dim prof As GalmelioServices.DALDTOs.DTOProfessorModulo = DGRegistoProfessor.CurrentRow.Tag
+        Dim prof As InovarServices.DALDTOs.DTOProfessorModulo = DGRegistoProfessor.CurrentRow.Tag
         _Pk_Docente = prof.Pk_ProfessorModulo
         CmbProfessor.SelectedValue = prof.Fk_Professor
         mskDataFim.Text = prof.Fim
@@ -162,7 +162,7 @@ Public Class JRegistoProfessorNew
 
     Private Sub BtApagar_Click(sender As Object, e As EventArgs) Handles BtApagar.Click
         If DGRegistoProfessor.CurrentRow Is Nothing Then Exit Sub
-        Dim modulo As GalmelioServices.DALDTOs.DTOProfessorModulo = DGRegistoProfessor.CurrentRow.Tag
+        Dim modulo As InovarServices.DALDTOs.DTOProfessorModulo = DGRegistoProfessor.CurrentRow.Tag
         Dim Tipo As String = _TipoModulo
         Service.ApagaProfessorModulo(Tipo, modulo.Pk_ProfessorModulo)
         PreencheDGVComProfModulos(_Fk_ModuloTurma)

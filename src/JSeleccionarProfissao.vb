@@ -1,11 +1,11 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioServices.GLOBAL_
+Imports InovarServices.GLOBAL_
 ''' <summary>
 ''' Pop-up that picks a profession by class, then profession, with example jobs shown for the
 ''' selected profession. The caller reads IDProfissao and FezOK after EscolheuProfissao is raised.
 ''' </summary>
 Public Class JSeleccionarProfissao
-    Inherits GalmelioMais.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     Public Event EscolheuProfissao()
     Public ProfissaoDeQuem As Integer
@@ -53,7 +53,7 @@ Public Class JSeleccionarProfissao
         For Each r In ds.Tables(0).Rows
             temdados = True
             If Prof = "" Then
-                lstClasse.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.ClasseProfissao_Misi.Columns.Pk_ClasseProfissaoMISI), r.Item("Classe_Profissao").ToString))
+                lstClasse.Items.Add(New MeuItemData(r(InovarDal.DALMISI.ClasseProfissao_Misi.Columns.Pk_ClasseProfissaoMISI), r.Item("Classe_Profissao").ToString))
             Else
                 Dim Pref As String = " "
                 ' InStr returns the 1-based match position, so any nonzero value means a
@@ -62,7 +62,7 @@ Public Class JSeleccionarProfissao
                 If InStr(r.Item("Classe_Profissao").ToString, Prof, CompareMethod.Text) Then
                     Pref = "> "
                 End If
-                lstClasse.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.ClasseProfissao_Misi.Columns.Pk_ClasseProfissaoMISI), Pref & r.Item("Classe_Profissao").ToString))
+                lstClasse.Items.Add(New MeuItemData(r(InovarDal.DALMISI.ClasseProfissao_Misi.Columns.Pk_ClasseProfissaoMISI), Pref & r.Item("Classe_Profissao").ToString))
             End If
         Next
         ' Only rows from the query trigger auto-selection. With no rows, the profession and
@@ -93,13 +93,13 @@ Public Class JSeleccionarProfissao
             temdados = True
 
             If Microsoft.VisualBasic.Trim(txtProc.Text) = "" Then
-                lstProfissao.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.Profissao_Misi.Columns.Pk_ProfissaoMISI), r.Item("Profissao").ToString))
+                lstProfissao.Items.Add(New MeuItemData(r(InovarDal.DALMISI.Profissao_Misi.Columns.Pk_ProfissaoMISI), r.Item("Profissao").ToString))
             Else
                 Dim Pref As String = " "
                 If InStr(r.Item("Profissao").ToString, txtProc.Text, CompareMethod.Text) Then
                     Pref = "> "
                 End If
-                lstProfissao.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.Profissao_Misi.Columns.Pk_ProfissaoMISI), Pref & r.Item("Profissao").ToString))
+                lstProfissao.Items.Add(New MeuItemData(r(InovarDal.DALMISI.Profissao_Misi.Columns.Pk_ProfissaoMISI), Pref & r.Item("Profissao").ToString))
             End If
         Next
         If temdados = True Then
@@ -119,13 +119,13 @@ Public Class JSeleccionarProfissao
         For Each r In ds.Tables(0).Rows
 
             If Microsoft.VisualBasic.Trim(txtProc.Text) = "" Then
-                lstExemplos.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.ProfissoesExemplos_Misi.Columns.Pk_ProfissoesExemplosMISI), r.Item("Profissao").ToString))
+                lstExemplos.Items.Add(New MeuItemData(r(InovarDal.DALMISI.ProfissoesExemplos_Misi.Columns.Pk_ProfissoesExemplosMISI), r.Item("Profissao").ToString))
             Else
                 Dim Pref As String = " "
                 If InStr(r.Item("Profissao").ToString, txtProc.Text, CompareMethod.Text) Then
                     Pref = "> "
                 End If
-                lstExemplos.Items.Add(New MeuItemData(r(GalmelioDal.DALMISI.ProfissoesExemplos_Misi.Columns.Pk_ProfissoesExemplosMISI), Pref & r.Item("Profissao").ToString))
+                lstExemplos.Items.Add(New MeuItemData(r(InovarDal.DALMISI.ProfissoesExemplos_Misi.Columns.Pk_ProfissoesExemplosMISI), Pref & r.Item("Profissao").ToString))
             End If
         Next
         Me.Cursor = Cursors.Default

@@ -1,13 +1,13 @@
-Imports GalmelioMais.Core.Web
+Imports InovarMais.Core.Web
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.DALDTOs
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.DALDTOs
 Imports System.Web.UI
-Imports GalmelioMais.Core
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core
+Imports InovarDal.DALEducacaoFormacaoAdultos
 Imports SubSonic
-Imports GalmelioMais.Core.Ext
-Imports GalmelioDal.DALMISI
+Imports InovarMais.Core.Ext
+Imports InovarDal.DALMISI
 
 Public Class J_CorrespondensiaMISI
 
@@ -134,7 +134,7 @@ Public Class J_CorrespondensiaMISI
 
         End If
 
-        Dim registoTurma As New GalmelioDal.DALEducacaoFormacaoAdultos.Turma(_Curso.Pk_Turma)
+        Dim registoTurma As New InovarDal.DALEducacaoFormacaoAdultos.Turma(_Curso.Pk_Turma)
 
         registoTurma.Cod_Misi = CInt(cmbCursosMISI.SelectedValue)
 
@@ -147,7 +147,7 @@ Public Class J_CorrespondensiaMISI
             ' cannot add rows.
             Dim dta = DirectCast(linha.Tag, DTODisciplinasEFA)
 
-            Dim ligacao = GalmelioDal.DALEducacaoFormacaoAdultos.DB.Select().From(LigacaoDisciplinaCodigoMisi.Schema).Where(LigacaoDisciplinaCodigoMisi.Columns.Fk_Turma).IsEqualTo(_Curso.Pk_Turma).And(LigacaoDisciplinaCodigoMisi.Columns.Fk_Disciplina).IsEqualTo(dta.Pk_Disciplina).ExecuteSingle(Of LigacaoDisciplinaCodigoMisi)()
+            Dim ligacao = InovarDal.DALEducacaoFormacaoAdultos.DB.Select().From(LigacaoDisciplinaCodigoMisi.Schema).Where(LigacaoDisciplinaCodigoMisi.Columns.Fk_Turma).IsEqualTo(_Curso.Pk_Turma).And(LigacaoDisciplinaCodigoMisi.Columns.Fk_Disciplina).IsEqualTo(dta.Pk_Disciplina).ExecuteSingle(Of LigacaoDisciplinaCodigoMisi)()
 
             ' Key 0 gives a new record; an existing link for this class and subject is reused
             ' instead, so each pair keeps one link.
@@ -187,7 +187,7 @@ Public Class J_CorrespondensiaMISI
     ''' </summary>
     Private Sub PreencheDisciplinasDoCurso()
 
-        Dim DisciplinasCurso As List(Of GalmelioServices.DALDTOs.DTODisciplinasEFA) = servico.DaDisciplinasPorTurma(_Curso.Pk_Turma, 0)
+        Dim DisciplinasCurso As List(Of InovarServices.DALDTOs.DTODisciplinasEFA) = servico.DaDisciplinasPorTurma(_Curso.Pk_Turma, 0)
 
         Dim table As New System.Data.DataTable
 
@@ -195,9 +195,9 @@ Public Class J_CorrespondensiaMISI
         table.Columns.Add("val", GetType(String))
         table.AcceptChanges()
 
-        Dim LDisciplinasMisi As GalmelioDal.DALMISI.DisciplinasMISICollection = servico.DaListaDisciplinasEFAMisi()
+        Dim LDisciplinasMisi As InovarDal.DALMISI.DisciplinasMISICollection = servico.DaListaDisciplinasEFAMisi()
 
-        For Each Disciplina As GalmelioDal.DALMISI.DisciplinasMISI In LDisciplinasMisi
+        For Each Disciplina As InovarDal.DALMISI.DisciplinasMISI In LDisciplinasMisi
 
             table.Rows.Add(Disciplina.CodDisc, Disciplina.Disciplina)
 

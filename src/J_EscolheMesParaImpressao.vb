@@ -1,4 +1,4 @@
-Imports GalmelioDal
+Imports InovarDal
 
 Public Class J_EscolheMesParaImpressao
 
@@ -66,7 +66,7 @@ Public Class J_EscolheMesParaImpressao
         For mes As Integer=1 To 12
             ' The month number is the value and the name only the display text, so the stored
             ' month runs 1 to 12.
-            dtMesesAno.Rows.Add(mes, New GalmelioServices.GLOBAL_.UtilService().DaNomeMes(mes, False))
+            dtMesesAno.Rows.Add(mes, New InovarServices.GLOBAL_.UtilService().DaNomeMes(mes, False))
         Next
 
         dtMesesAno.AcceptChanges()

@@ -1,7 +1,7 @@
 Imports System.Drawing
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 Imports Gizmox.WebGUI.Forms
 
 Public Class LabelStyler
@@ -17,11 +17,11 @@ Public Class LabelStyler
         End If
     End Sub
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
 
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

@@ -4,7 +4,7 @@ Imports Gizmox.WebGUI.Forms
 
 
 Public Class ListagemActas
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
 
 #Region "Variáveis a usar dentro de toda a classe"
@@ -14,9 +14,9 @@ Public Class ListagemActas
     ''' </summary>
     Public Event ActaSeleccionadaChanged(ByVal pkacta As Integer)
     Event CriarNovaActa()
-    Dim sDocente As New GalmelioServices.EducacaoFormacaoAdultos.DocenteService
-    Dim sActas As New GalmelioServices.EducacaoFormacaoAdultos.ActasService
-    Dim cActa As GalmelioServices.Reuniao.DTO.ReuniaoDirectorTurma
+    Dim sDocente As New InovarServices.EducacaoFormacaoAdultos.DocenteService
+    Dim sActas As New InovarServices.EducacaoFormacaoAdultos.ActasService
+    Dim cActa As InovarServices.Reuniao.DTO.ReuniaoDirectorTurma
     Dim cLinha As Integer
     Dim pkTurma As Integer
 #End Region
@@ -55,7 +55,7 @@ Public Class ListagemActas
         ' With no class set (0 or negative), the grid stays empty.
         If pkTurma > 0 Then
 
-            Dim acta As GalmelioServices.Reuniao.DTO.ReuniaoDirectorTurma
+            Dim acta As InovarServices.Reuniao.DTO.ReuniaoDirectorTurma
 
             For Each acta In sActas.DaListaDataHorasEAnexoActas(pkTurma)
                 Me.DGListagemActas.Rows.Add(acta.Data.To_ddmmyyyy_ZeroPadded, acta.Hora)
@@ -102,7 +102,7 @@ Public Class ListagemActas
 
         Dim row As DataGridViewRow = DGListagemActas.Rows(e.RowIndex)
 
-        cActa = CType(row.Tag, GalmelioServices.Reuniao.DTO.ReuniaoDirectorTurma)
+        cActa = CType(row.Tag, InovarServices.Reuniao.DTO.ReuniaoDirectorTurma)
         ' Kept so DeleteAttachement can refresh this row's tooltips after the confirmation dialog
         ' returns.
         cLinha = e.RowIndex
@@ -143,15 +143,15 @@ Public Class ListagemActas
 
         Dim row As DataGridViewRow = Me.DGListagemActas.CurrentRow
 
-        cActa = CType(row.Tag, GalmelioServices.Reuniao.DTO.ReuniaoDirectorTurma)
+        cActa = CType(row.Tag, InovarServices.Reuniao.DTO.ReuniaoDirectorTurma)
 
         ' Rows that point at the record through Fk_EquipaPedagogicaActas are removed before the
         ' record itself.
-        SubSonic.ActiveRecord(Of GalmelioDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOutrosElementos).Delete(GalmelioDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOutrosElementos.Columns.Fk_EquipaPedagogicaActas, cActa.Pk_EquipaPedagogicaActas)
+        SubSonic.ActiveRecord(Of InovarDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOutrosElementos).Delete(InovarDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOutrosElementos.Columns.Fk_EquipaPedagogicaActas, cActa.Pk_EquipaPedagogicaActas)
 
-        SubSonic.ActiveRecord(Of GalmelioDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOrdemTrabalhos).Delete(GalmelioDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOrdemTrabalhos.Columns.Fk_EquipaPedagogicaActas, cActa.Pk_EquipaPedagogicaActas)
+        SubSonic.ActiveRecord(Of InovarDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOrdemTrabalhos).Delete(InovarDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActasOrdemTrabalhos.Columns.Fk_EquipaPedagogicaActas, cActa.Pk_EquipaPedagogicaActas)
 
-        SubSonic.ActiveRecord(Of GalmelioDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActas).Delete(cActa.Pk_EquipaPedagogicaActas)
+        SubSonic.ActiveRecord(Of InovarDal.DALEducacaoFormacaoAdultos.EquipaPedagogicaActas).Delete(cActa.Pk_EquipaPedagogicaActas)
 
         'apaga a linha da Grid View
         Me.DGListagemActas.Rows.Remove(Me.DGListagemActas.CurrentRow)
@@ -214,7 +214,7 @@ Public Class ListagemActas
         End If
 
         Dim row As DataGridViewRow = DGListagemActas.Rows(e.RowIndex)
-        cActa = CType(row.Tag, GalmelioServices.Reuniao.DTO.ReuniaoDirectorTurma)
+        cActa = CType(row.Tag, InovarServices.Reuniao.DTO.ReuniaoDirectorTurma)
 
         If cActa.NomeFicheiroAnexo = "" Then
             MyMsg.W("Não existe anexo para descarregar.")
@@ -223,7 +223,7 @@ Public Class ListagemActas
 
         ' Sends the bytes held on the row's DTO, which uploads and deletes in this panel update in
         ' place.
-        SendFile(cActa.Anexo, cActa.NomeFicheiroAnexo, GalmelioMais.Core.Shared.DownloadContentType.Plain)
+        SendFile(cActa.Anexo, cActa.NomeFicheiroAnexo, InovarMais.Core.Shared.DownloadContentType.Plain)
     End Sub
 
     Private Sub AskToDeleteAttachement()

@@ -1,14 +1,14 @@
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.EducacaoFormacaoAdultos.EFAService
-Imports GalmelioServices.Mensagens
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioMais.Core.Web
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.EducacaoFormacaoAdultos.EFAService
+Imports InovarServices.Mensagens
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core.Web
 Imports Gizmox.WebGUI.Forms
 Imports Relatorios.EFA
-Imports GalmelioServices.DALDTOs
+Imports InovarServices.DALDTOs
 
 Public Class MenuActas
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     Public Event ActualizaMenuActas()
 
@@ -57,7 +57,7 @@ Public Class MenuActas
         Dim ListaPkTurmas As List(Of Integer)
         Dim eFAService As New EFAService
         ListaPkTurmas = New List(Of Integer)
-        Dim TurmaCollection As New GalmelioDal.DALEducacaoFormacaoAdultos.TurmaCollection
+        Dim TurmaCollection As New InovarDal.DALEducacaoFormacaoAdultos.TurmaCollection
         ListaDTOTurmas = New List(Of DTOTurma)
 
         If UserHelper.TipoUtilizadorProgramaProfessor Then

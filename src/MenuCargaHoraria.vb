@@ -1,7 +1,7 @@
 Imports Gizmox.WebGUI.Common.Interfaces
-Imports GalmelioServices.EducacaoFormacaoAdultos, GalmelioServices.GLOBAL_
+Imports InovarServices.EducacaoFormacaoAdultos, InovarServices.GLOBAL_
 Public Class MenuCargaHoraria
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
 
     Private sDiversos As New DiversosService

@@ -1,5 +1,5 @@
 Public Class MenuContratos
-    Inherits MilaLia.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     Dim _IDMatricula As Integer
 

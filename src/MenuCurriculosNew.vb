@@ -1,17 +1,17 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioMais.Core.Extensions
-Imports GalmelioMais.Core.Extensions.Collections
-Imports GalmelioServices
-Imports GalmelioServices.DALDTOs
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.GLOBAL_
+Imports InovarDal
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core.Extensions
+Imports InovarMais.Core.Extensions.Collections
+Imports InovarServices
+Imports InovarServices.DALDTOs
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.GLOBAL_
 
 Public Class MenuCurriculosNew
-    Inherits GalmelioMais.Core.Web.UserControlBase
-    Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado)
-    Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos)
+    Inherits InovarMais.Core.Web.UserControlBase
+    Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado)
+    Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos)
 
     Private _CurrentRowTurma As DTOTurma
     Private _CurrentRowModulos As DTOModulos
@@ -49,7 +49,7 @@ Public Class MenuCurriculosNew
 
         btnApagarModulo.Visible = False
         btRecuperarModulos.Visible = UserHelper.TipoUtilizadorProgramaAdministrador
-        Button1.Visible = UserHelper.TipoUtilizadorProgramaGalmelio
+        Button1.Visible = UserHelper.TipoUtilizadorProgramaInovar
 
 
         ' Only administrators, EFA coordinators and services staff may change classes, modules or
@@ -79,9 +79,9 @@ Public Class MenuCurriculosNew
         dt.Columns.Add("NomeProfessor", GetType(String))
         dt.AcceptChanges()
 
-        Dim listaPessoas As New GalmelioDal.DALIDENT.ProfessorCollection
+        Dim listaPessoas As New InovarDal.DALIDENT.ProfessorCollection
         listaPessoas = listaPessoas.Load
-        For Each Profs As GalmelioDal.DALIDENT.Professor In listaPessoas
+        For Each Profs As InovarDal.DALIDENT.Professor In listaPessoas
             dt.Rows.Add(Profs.Pk_Professor, Profs.Nome)
             dt.AcceptChanges()
         Next
@@ -232,9 +232,9 @@ Public Class MenuCurriculosNew
 
             ' Only discipline rows carry a DTODisciplinasEFA tag. The Formação Tecnológica rows
             ' have no tag, so they must be caught by the branches above.
-            Dim Disciplina = CType(DGAreasPorCurso.CurrentRow.Tag, GalmelioServices.DALDTOs.DTODisciplinasEFA)
+            Dim Disciplina = CType(DGAreasPorCurso.CurrentRow.Tag, InovarServices.DALDTOs.DTODisciplinasEFA)
             _Pk_Disciplina = Disciplina.Pk_Disciplina
-            btApagaModEscolar.Visible = UserHelper.TipoUtilizadorProgramaGalmelio
+            btApagaModEscolar.Visible = UserHelper.TipoUtilizadorProgramaInovar
             PreencheDGVModulos()
             lblNomeUnidade.Text = "Área: " & Disciplina.Disciplina
             EProfissional = False
@@ -407,14 +407,14 @@ Public Class MenuCurriculosNew
 
 
 
-    Public ReadOnly Property Identity As String Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado).Identity
+    Public ReadOnly Property Identity As String Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado).Identity
         Get
             ' Both handlers report the session id as their identity.
             Return SessionId
         End Get
     End Property
 
-    Public Sub React(message As Msg.ProfessorModuloAlterado) Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado).React
+    Public Sub React(message As Msg.ProfessorModuloAlterado) Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessorModuloAlterado).React
         ' Messages about any other class than the one now loaded are ignored.
         If message.Pk_Turma <> _Pk_Turma Then Exit Sub
 
@@ -465,7 +465,7 @@ Public Class MenuCurriculosNew
 
         ' Galmelio users may delete modules of a class with enrolled students after the password
         ' dialog. Everyone else is stopped by the check below.
-        If UserHelper.TipoUtilizadorProgramaGalmelio Then
+        If UserHelper.TipoUtilizadorProgramaInovar Then
             If AlunosIncritos Then
                 Dim janelapss As New JAskPassword
                 AddHandler janelapss.Runit, AddressOf ApagaModulo
@@ -501,13 +501,13 @@ Public Class MenuCurriculosNew
 
     End Sub
 
-    Private ReadOnly Property Identity1 As String Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos).Identity
+    Private ReadOnly Property Identity1 As String Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos).Identity
         Get
             Return SessionId
         End Get
     End Property
 
-    Public Sub React1(message As Msg.ProfessoresEmTodosOsModulos) Implements GalmelioMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos).React
+    Public Sub React1(message As Msg.ProfessoresEmTodosOsModulos) Implements InovarMais.Core.Bus.IHandle(Of Msg.ProfessoresEmTodosOsModulos).React
         ' Messages about other classes are ignored. For the loaded class, every listed module gets
         ' the same teacher name.
         If message.Pk_Turma <> _Pk_Turma Then Exit Sub
@@ -576,7 +576,7 @@ Public Class MenuCurriculosNew
 
         ' Same rule as for professional modules: only Galmelio users get past enrolled students,
         ' through the password dialog.
-        If UserHelper.TipoUtilizadorProgramaGalmelio Then
+        If UserHelper.TipoUtilizadorProgramaInovar Then
             If AlunosIncritos Then
                 Dim janelapss As New JAskPassword
                 AddHandler janelapss.Runit, AddressOf ApagaModuloEscolar

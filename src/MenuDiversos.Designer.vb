@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MenuDiversos
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -34,7 +34,7 @@ Partial Class MenuDiversos
         Me.MenuDiversosUtilizadores1 = New EducacaoFormacaoAdultos.MenuDiversosUtilizadores()
         Me.tabConfiguracoes = New Gizmox.WebGUI.Forms.TabPage()
         Me.TabDestaques = New Gizmox.WebGUI.Forms.TabPage()
-        Me.MenuDestaques1 = New GalmelioDestaques.MenuDestaques()
+        Me.MenuDestaques1 = New InovarDestaques.MenuDestaques()
         TableLayoutPanel1 = New Gizmox.WebGUI.Forms.TableLayoutPanel()
         TableLayoutPanel2 = New Gizmox.WebGUI.Forms.TableLayoutPanel()
         Panel2 = New Gizmox.WebGUI.Forms.Panel()
@@ -253,6 +253,6 @@ Partial Class MenuDiversos
     Friend WithEvents BarraImpressoes1 As EducacaoFormacaoAdultos.BarraImpressoes
     Friend WithEvents BarraImpressoes2 As EducacaoFormacaoAdultos.BarraImpressoes
     Friend WithEvents TabDestaques As Global.Gizmox.WebGUI.Forms.TabPage
-    Friend WithEvents MenuDestaques1 As GalmelioDestaques.MenuDestaques
+    Friend WithEvents MenuDestaques1 As InovarDestaques.MenuDestaques
 
 End Class

@@ -1,8 +1,8 @@
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.DALDTOs
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.DALDTOs
 
 Public Class MenuDiversosDocentes
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
     Dim dirtyWarning As New WarningOnDirty
 
     Private Preenchido As Boolean

@@ -1,9 +1,9 @@
 Imports System.Web.Security
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.DALPESSOAL
-Imports GalmelioDal.DALGESTREC
+Imports InovarDal.DALPESSOAL
+Imports InovarDal.DALGESTREC
 Imports Galmelio.MOD.Mensagens
-Imports GalmelioMais.Core.Web
+Imports InovarMais.Core.Web
 
 Public Class MenuDiversosUtilizadores
 
@@ -47,13 +47,13 @@ Public Class MenuDiversosUtilizadores
             Try
                 ' As in the sync, the constructor is used as a probe. An exception means that
                 ' database is missing.
-                Dim pessoal As New GalmelioDal.DALGESTREC.Pessoal(1)
+                Dim pessoal As New InovarDal.DALGESTREC.Pessoal(1)
             Catch ex As Exception
                 'não há base de dados gestrec
                 victoria = False
             End Try
             Try
-                Dim pessoal As New GalmelioDal.DALPESSOAL.Pessoal(1)
+                Dim pessoal As New InovarDal.DALPESSOAL.Pessoal(1)
             Catch ex As Exception
                 'não há base de dados inovarpessoal
                 victoriaP = False
@@ -110,10 +110,10 @@ Public Class MenuDiversosUtilizadores
     Private Sub FillListaUsers()
         lUsers.Clear()
         If UserHelper.TipoUtilizadorProgramaAdministrador Then
-            lUsers = GalmelioServices.GalmelioMembership.GetAllUsers()
+            lUsers = InovarServices.InovarMembership.GetAllUsers()
         Else
             ' Non-administrators only ever see their own user.
-            lUsers.Add(GalmelioServices.GalmelioMembership.GetUser(UserHelper.IDUtilizadorPrograma))
+            lUsers.Add(InovarServices.InovarMembership.GetUser(UserHelper.IDUtilizadorPrograma))
         End If
     End Sub
 
@@ -249,7 +249,7 @@ Public Class MenuDiversosUtilizadores
         Me.Cursor = Cursors.WaitCursor
 
         Dim nTotal As Integer = 0
-        Dim gService As New GalmelioServices.GLOBAL_.UtilizadorService
+        Dim gService As New InovarServices.GLOBAL_.UtilizadorService
 
         'primeiro sincronizamos o inovarpessoal se for o caso
         If UserHelper.EscolaTemProgramaGestRec Then
@@ -259,26 +259,26 @@ Public Class MenuDiversosUtilizadores
             Try
                 ' Building this object is only a probe. If it throws, the school has no
                 ' inovarpessoal database, and GestRec is synchronised in its place.
-                Dim p As New GalmelioDal.DALPESSOAL.Pessoal(0)
+                Dim p As New InovarDal.DALPESSOAL.Pessoal(0)
                 quedeu = True
             Catch ex As Exception
                 'se não tem o inovarpessoal.
                 'recupera gestrec antes de tentar com inovarpessoal
                 'sincroniza docentes e utilizadores
-                nTotal = gService.RecuperaActualizaDadosGestRec(UserHelper.IDDaEscola, False, UserHelper.NomeTipoUtilizadorPrograma, GalmelioMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
+                nTotal = gService.RecuperaActualizaDadosGestRec(UserHelper.IDDaEscola, False, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
             End Try
 
             If quedeu = True Then   'se tiver
                 'recupera inovarpessoal
-                nTotal = gService.RecuperaActualizaDadosGalmelioPessoal(UserHelper.IDDaEscola, UserHelper.NomeTipoUtilizadorPrograma, GalmelioMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
+                nTotal = gService.RecuperaActualizaDadosGalmelioPessoal(UserHelper.IDDaEscola, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
             End If
         Else
 
             'sincroniza gestrec se for caso disso
             If UserHelper.EscolaTemProgramaGestRecP Then
-                nTotal = gService.RecuperaActualizaDadosGestRec(UserHelper.IDDaEscola, True, UserHelper.NomeTipoUtilizadorPrograma, GalmelioMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
+                nTotal = gService.RecuperaActualizaDadosGestRec(UserHelper.IDDaEscola, True, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
             Else
-                nTotal = gService.SincronizaProfessoresUtilizadores(UserHelper.IDDaEscola, UserHelper.NomeTipoUtilizadorPrograma, GalmelioMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False)
+                nTotal = gService.SincronizaProfessoresUtilizadores(UserHelper.IDDaEscola, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False)
             End If
 
         End If

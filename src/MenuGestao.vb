@@ -2,7 +2,7 @@
 ''' Single "Filtros" tab; PopulateForm only forwards loading to MenuFiltros1.
 ''' </summary>
 Public Class MenuGestao
-    Inherits MilaLia.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     ''' <summary>
     ''' Carrega dados no ecrã

@@ -1,6 +1,6 @@
 Imports Gizmox.WebGUI.Forms
-Imports MilaLia.Core.Web
-Imports MilaLia.Core.Extensions
+Imports InovarMais.Core.Web
+Imports InovarMais.Core.Extensions
 Imports InovarServices.DALDTOs
 Imports InovarServices.EducacaoFormacaoAdultos
 

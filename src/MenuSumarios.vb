@@ -2,8 +2,8 @@ Imports Gizmox.WebGUI.Forms
 Imports Gizmox.WebGUI.Common
 
 Public Class MenuSumarios
-    Inherits GalmelioMais.Core.Web.UserControlBase
-    Implements GalmelioMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada)
+    Inherits InovarMais.Core.Web.UserControlBase
+    Implements InovarMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada)
 
     Public Sub PopulateForm()
 
@@ -25,19 +25,19 @@ Public Class MenuSumarios
 
     End Sub
 
-    Public ReadOnly Property Identity As String Implements GalmelioMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada).Identity
+    Public ReadOnly Property Identity As String Implements InovarMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada).Identity
         Get
             Return SessionId
         End Get
     End Property
 
-    Public Sub React(message As Msg.TurmaSumariosAlterada) Implements GalmelioMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada).React
+    Public Sub React(message As Msg.TurmaSumariosAlterada) Implements InovarMais.Core.Bus.IHandle(Of EducacaoFormacaoAdultos.Msg.TurmaSumariosAlterada).React
         ' A class key of 0 means no class is selected, so the tabs are left as they are.
         If message.Pk_Turma = 0 Then
             Exit Sub
         End If
 
-        Dim docentesserv As New GalmelioServices.EducacaoFormacaoAdultos.DocenteService
+        Dim docentesserv As New InovarServices.EducacaoFormacaoAdultos.DocenteService
 
         ' Once shown, the roles tab stays visible for later classes until PopulateForm runs again.
         If docentesserv.VerificaSeProfessorEDT(UserHelper.UtilizadorProgramaPKProfessor, message.Pk_Turma) Or UserHelper.TipoUtilizadorProgramaAdministrador Then

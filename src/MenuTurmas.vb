@@ -1,5 +1,5 @@
 Public Class MenuTurmas
-    Inherits GalmelioMais.Core.Web.UserControlBase
+    Inherits InovarMais.Core.Web.UserControlBase
 
     Public Sub PopulateForm()
         ' Only administrators, EFA coordinators and services users keep the teacher workload tab

@@ -1,14 +1,14 @@
 Imports System.ComponentModel
-Imports GalmelioDal.DALMISI
-Imports GalmelioMais.Auxilio
-Imports GalmelioMais.Core.Bus
-Imports GalmelioMais.Core.Styles.SelectedRowStyle
-Imports GalmelioMais.Core.Web
-Imports GalmelioServices
-Imports GalmelioServices.EducacaoFormacaoAdultos
-Imports GalmelioServices.DALDTOs
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioDal.DALIDENT
+Imports InovarDal.DALMISI
+Imports InovarMais.Auxilio
+Imports InovarMais.Core.Bus
+Imports InovarMais.Core.Styles.SelectedRowStyle
+Imports InovarMais.Core.Web
+Imports InovarServices
+Imports InovarServices.EducacaoFormacaoAdultos
+Imports InovarServices.DALDTOs
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarDal.DALIDENT
 
 Public Class MenuTurmasMatriculas
     Inherits UserControlBase

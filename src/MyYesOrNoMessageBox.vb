@@ -4,7 +4,7 @@ Imports Gizmox.WebGUI.Forms
 Imports Gizmox.WebGUI.Common
 
 Public Class MyYesOrNoMessageBox
-    Inherits MilaLia.Core.Web.FormBase
+    Inherits InovarMais.Core.Web.FormBase
 
     Event BotaoNaoClicked()
     Event BotaoSimClicked()

@@ -1,6 +1,6 @@
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 Imports Gizmox.WebGUI.Forms
 
 ''' <summary>
@@ -8,19 +8,19 @@ Imports Gizmox.WebGUI.Forms
 ''' named step changes them.
 ''' </summary>
 Public Class PanelStyler
-    Inherits MilaLia.Core.Web.Style.BaseStyle(Of Panel)
-    Implements MilaLia.Core.Web.Style.IStyle
+    Inherits InovarMais.Core.Web.Style.BaseStyle(Of Panel)
+    Implements InovarMais.Core.Web.Style.IStyle
 
     Protected Overrides Sub ApplyDefaultStyles(ByVal c As Panel)
         '//Não recomendado usar, pois à partir do momento que o Styler acha uma Panel, 
         '//ele aplicará sempre essas definições (não leva em consideração as definições nas colunas acima)
     End Sub
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
 
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

@@ -1,12 +1,12 @@
 Imports System.Drawing
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 Imports Gizmox.WebGUI.Forms
 
 Public Class RadioButtonStyler
-    Inherits MilaLia.Core.Web.Style.BaseStyle(Of Gizmox.WebGUI.Forms.RadioButton)
-    Implements MilaLia.Core.Web.Style.IStyle
+    Inherits InovarMais.Core.Web.Style.BaseStyle(Of Gizmox.WebGUI.Forms.RadioButton)
+    Implements InovarMais.Core.Web.Style.IStyle
 
     ''' <summary>
     ''' Only a blue fore color becomes black. Normal sets blue, so whichever of the two runs last
@@ -21,11 +21,11 @@ Public Class RadioButtonStyler
 
   
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
 
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

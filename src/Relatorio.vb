@@ -1,4 +1,4 @@
-Imports GalmelioMais.Core.Web
+Imports InovarMais.Core.Web
 ''' <summary>
 ''' One row of the report listing. Printer is the button itself, used to print, and FullName is its
 ''' ToString text, used for the certification lookup.

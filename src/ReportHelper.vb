@@ -51,33 +51,33 @@ Public Class ReportHelper
     ''' The DTO object itself is stored in session. Assigning Nothing makes the getter return
     ''' Nothing, the same as if it had never been set.
     ''' </summary>
-    Public Shared Property Reporting_ModuloTurma_Sumario As GalmelioServices.DALDTOs.DTOModulosPorTurma
+    Public Shared Property Reporting_ModuloTurma_Sumario As InovarServices.DALDTOs.DTOModulosPorTurma
 
         Get
             If SessionGet("current_Session_Reporting_ModuloTurma_Sumario") Is Nothing Then
                 Return Nothing
             End If
 
-            Return CType(SessionGet("current_Session_Reporting_ModuloTurma_Sumario"), GalmelioServices.DALDTOs.DTOModulosPorTurma)
+            Return CType(SessionGet("current_Session_Reporting_ModuloTurma_Sumario"), InovarServices.DALDTOs.DTOModulosPorTurma)
 
         End Get
-        Set(value As GalmelioServices.DALDTOs.DTOModulosPorTurma)
+        Set(value As InovarServices.DALDTOs.DTOModulosPorTurma)
             SessionGet("current_Session_Reporting_ModuloTurma_Sumario") = value
 
         End Set
     End Property
 
-    Public Shared Property Reporting_DisciplinaTurma_Sumario As GalmelioServices.DALDTOs.DTODisciplinasEFA
+    Public Shared Property Reporting_DisciplinaTurma_Sumario As InovarServices.DALDTOs.DTODisciplinasEFA
 
         Get
             If SessionGet("current_Session_Reporting_DisciplinaTurma_Sumario") Is Nothing Then
                 Return Nothing
             End If
 
-            Return CType(SessionGet("current_Session_Reporting_DisciplinaTurma_Sumario"), GalmelioServices.DALDTOs.DTODisciplinasEFA)
+            Return CType(SessionGet("current_Session_Reporting_DisciplinaTurma_Sumario"), InovarServices.DALDTOs.DTODisciplinasEFA)
 
         End Get
-        Set(value As GalmelioServices.DALDTOs.DTODisciplinasEFA)
+        Set(value As InovarServices.DALDTOs.DTODisciplinasEFA)
             SessionGet("current_Session_Reporting_DisciplinaTurma_Sumario") = value
 
         End Set

@@ -1,7 +1,7 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
-Imports GalmelioMais.Core.Web
-Imports GalmelioServices.EducacaoFormacaoAdultos
+Imports InovarDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core.Web
+Imports InovarServices.EducacaoFormacaoAdultos
 
 Public Class SeleccaoClausula
   Inherits UserControlBase

@@ -1,12 +1,12 @@
 Imports System.Drawing
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 Imports Gizmox.WebGUI.Forms
 
 Public Class TextBoxStyler
-    Inherits MilaLia.Core.Web.Style.BaseStyle(Of TextBox)
-    Implements MilaLia.Core.Web.Style.IStyle
+    Inherits InovarMais.Core.Web.Style.BaseStyle(Of TextBox)
+    Implements InovarMais.Core.Web.Style.IStyle
 
     ''' <summary>
     ''' This runs for every text box, so the font, border and fore color set on the control are
@@ -24,11 +24,11 @@ Public Class TextBoxStyler
 
     End Sub
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
 
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

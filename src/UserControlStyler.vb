@@ -1,7 +1,7 @@
 Imports System.Drawing
-Imports MilaLia.Core.Web
+Imports InovarMais.Core.Web
 Imports System.Web.UI.HtmlControls
-Imports MilaLia.Core.Web.Style
+Imports InovarMais.Core.Web.Style
 
 ''' <summary>
 ''' Styler for UserControlBase. Default styles are empty, so only the named steps below change
@@ -18,7 +18,7 @@ Public Class UserControlStyler
 
     End Sub
 
-    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.Apply
+    Public Overloads Sub Apply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.Apply
         MyBase.Apply(c)
     End Sub
     ''' <summary>
@@ -27,7 +27,7 @@ Public Class UserControlStyler
     ''' </summary>
     ''' <param name="c"></param>
     ''' <remarks></remarks>
-    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements MilaLia.Core.Web.Style.IStyle.ForceApply
+    Public Overloads Sub ForceApply(ByVal c As Gizmox.WebGUI.Forms.Control) Implements InovarMais.Core.Web.Style.IStyle.ForceApply
         MyBase.ForceApply(c)
     End Sub
 

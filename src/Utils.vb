@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal
-Imports GalmelioMais.Core
-Imports GalmelioMais.Core.Extensions
+Imports InovarDal
+Imports InovarMais.Core
+Imports InovarMais.Core.Extensions
 
 Public Class Utils
 
@@ -35,10 +35,10 @@ Public Class Utils
     ''' </summary>
     ''' <returns></returns>
     Public Function DaVersaoBaseDados(ByVal pkEscola As Integer) As String
-        Dim US = New GalmelioServices.GLOBAL_.UtilService
+        Dim US = New InovarServices.GLOBAL_.UtilService
         ' D_Versao may not exist yet. In that case "0.0" is returned without querying it, which is
         ' distinct from the "0" returned when the school has no rows.
-        If US.GetDataSet(GalmelioDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, "SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE (TABLE_TYPE = 'BASE TABLE') AND (TABLE_NAME = 'D_Versao')").Tables(0).Rows.Count = 0 Then  ' Para permitir actualizar da v3150 para a v49010
+        If US.GetDataSet(InovarDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, "SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE (TABLE_TYPE = 'BASE TABLE') AND (TABLE_NAME = 'D_Versao')").Tables(0).Rows.Count = 0 Then  ' Para permitir actualizar da v3150 para a v49010
             Return "0.0"
         End If
 
@@ -46,7 +46,7 @@ Public Class Utils
         ' Dots are stripped and the result cast to INT so versions sort numerically, e.g. "4.9010"
         ' -> 49010 ranks above "3.150" -> 3150. A NULL Versao counts as 0. GROUP BY removes
         ' duplicate rows of the same version.
-        Dim TDVS = US.GetDataSet(GalmelioDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & pkEscola & " GROUP BY Versao ORDER BY MAX(CAST(REPLACE(CASE WHEN (Versao IS NULL) THEN '0' ELSE Versao END, '.', '') AS INT)) DESC").Tables(0)
+        Dim TDVS = US.GetDataSet(InovarDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Efa, "SELECT Versao FROM D_Versao WHERE FK_Escola = " & pkEscola & " GROUP BY Versao ORDER BY MAX(CAST(REPLACE(CASE WHEN (Versao IS NULL) THEN '0' ELSE Versao END, '.', '') AS INT)) DESC").Tables(0)
 
         If TDVS.Rows.Count = 0 Then
             Return "0"

@@ -1,8 +1,8 @@
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioMais.Core.Web
+Imports InovarMais.Core.Web
 Imports Gizmox.WebGUI.Common
-Imports GalmelioMais.Core
-Imports GalmelioDal.DALEducacaoFormacaoAdultos
+Imports InovarMais.Core
+Imports InovarDal.DALEducacaoFormacaoAdultos
 
 Public Class frmInicial
     Inherits FormBase

@@ -1,5 +1,5 @@
 Imports System.Web.UI
-Imports GalmelioMais.Core.Bus
+Imports InovarMais.Core.Bus
 
 Namespace Recaptcha
 Public Class AspxPage
@@ -10,7 +10,7 @@ Public Class AspxPage
 
     Public Sub New()
 
-        SiteKey = GalmelioMais.Recaptcha.Validation.SimpleValidationManager.C.SiteKey
+        SiteKey = InovarMais.Recaptcha.Validation.SimpleValidationManager.C.SiteKey
 
     End Sub
 
@@ -27,7 +27,7 @@ Public Class AspxPage
         ClientScript.RegisterStartupScript(Me.GetType(), "Load", "RaiseEvents();", True)
 
         ' The token is published together with the session ID and the caller IP.
-        Dim respostaRecaptcha As GalmelioMais.Recaptcha.Validation.RecaptchaResponse = New GalmelioMais.Recaptcha.Validation.RecaptchaResponse(Me.Session.SessionID, codigoResultadoRecaptcha, GalmelioMais.Core.Web.Extensions.UI.General.GetCallerIP(Request))
+        Dim respostaRecaptcha As InovarMais.Recaptcha.Validation.RecaptchaResponse = New InovarMais.Recaptcha.Validation.RecaptchaResponse(Me.Session.SessionID, codigoResultadoRecaptcha, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Request))
         WeakReferenceBus.Instance().Publish(respostaRecaptcha)
 
     End Sub

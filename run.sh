@@ -1,0 +1,48 @@
+#!/usr/bin/env bash
+# ./run.sh       sets up, builds and starts the program (on $DISPLAY, or under Xvfb where there is none)
+# ./run.sh test  sets up, builds and runs the tests under Xvfb
+set -euo pipefail
+cd "$(dirname "$0")"
+top=$(pwd)
+build="$top/.build"
+mkdir -p "$build"
+export MONO_IOMAP=all
+export MONO_EVENTLOG_TYPE="local:$build/eventlog"
+export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
+
+need=()
+command -v mono >/dev/null && [[ -f /usr/lib/mono/4.5/System.Web.dll ]] || need+=(mono-complete)
+command -v xvfb-run >/dev/null || need+=(xvfb xauth)
+command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb-server)
+if ((${#need[@]})); then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
+fi
+
+# MariaDB of its own: data folder and socket under .build, listening on 127.0.0.1 only
+db="$build/mariadb"; sock="$db/mysqld.sock"; port=3306
+start_db() {
+  if [[ ! -d $db/data/mysql ]]; then
+    mkdir -p "$db/data"
+    mysql_install_db --user=root --datadir="$db/data" --auth-root-authentication-method=normal >/dev/null
+  fi
+  mysqld --user=root --datadir="$db/data" --socket="$sock" --port=$port --bind-address=127.0.0.1 \
+    --pid-file="$db/mysqld.pid" --log-error="$db/error.log" --skip-log-bin \
+    --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci --lower-case-table-names=1 2>>"$db/error.log" &
+  for _ in $(seq 60); do mysqladmin --socket="$sock" ping >/dev/null 2>&1 && break; sleep 1; done
+  mysql --socket="$sock" -uroot -e "CREATE USER IF NOT EXISTS 'efa'@'127.0.0.1' IDENTIFIED BY 'efa'; GRANT ALL ON *.* TO 'efa'@'127.0.0.1' WITH GRANT OPTION;"
+}
+stop_db() { [[ -f $db/mysqld.pid ]] && kill "$(cat "$db/mysqld.pid")" 2>/dev/null || true; wait 2>/dev/null || true; }
+trap stop_db EXIT
+mysqladmin --socket="$sock" ping >/dev/null 2>&1 || start_db
+
+dotnet build Inovar.sln -c Debug -nologo -v q
+
+if [[ ${1:-} == test ]]; then
+  runner=$(ls -d ~/.nuget/packages/xunit.runner.console/*/tools/net472 | tail -n 1)
+  cd tests/EducacaoFormacaoAdultos.Tests/bin/Debug/net48
+  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner/xunit.console.exe" EducacaoFormacaoAdultos.Tests.dll -parallel none
+else
+  cd src/bin/Debug/net48
+  if [[ -n ${DISPLAY:-} ]]; then mono EducacaoFormacaoAdultos.exe; else xvfb-run -a -s "-screen 0 1280x1024x24" mono EducacaoFormacaoAdultos.exe; fi
+fi
