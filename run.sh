@@ -21,7 +21,9 @@ fi
 
 # MariaDB of its own: data folder and socket under .build, listening on 127.0.0.1 only
 db="$build/mariadb"; sock="$db/mysqld.sock"; port=3306
+started=0
 start_db() {
+  started=1
   if [[ ! -d $db/data/mysql ]]; then
     mkdir -p "$db/data"
     mysql_install_db --user=root --datadir="$db/data" --auth-root-authentication-method=normal >/dev/null
@@ -32,9 +34,10 @@ start_db() {
   for _ in $(seq 60); do mysqladmin --socket="$sock" ping >/dev/null 2>&1 && break; sleep 1; done
   mysql --socket="$sock" -uroot -e "CREATE USER IF NOT EXISTS 'efa'@'127.0.0.1' IDENTIFIED BY 'efa'; GRANT ALL ON *.* TO 'efa'@'127.0.0.1' WITH GRANT OPTION;"
 }
-stop_db() { [[ -f $db/mysqld.pid ]] && kill "$(cat "$db/mysqld.pid")" 2>/dev/null || true; wait 2>/dev/null || true; }
+stop_db() { ((started)) && [[ -f $db/mysqld.pid ]] && kill "$(cat "$db/mysqld.pid")" 2>/dev/null || true; wait 2>/dev/null || true; }
 trap stop_db EXIT
 mysqladmin --socket="$sock" ping >/dev/null 2>&1 || start_db
+[[ ${1:-} == db ]] && { trap - EXIT; exit 0; }   # ./run.sh db: only start MariaDB and leave it running
 
 dotnet build Inovar.sln -c Debug -nologo -v q
 
