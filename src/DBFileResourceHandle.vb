@@ -25,7 +25,7 @@ Public Class DBFileResourceHandle
     ''' </summary>
     Protected Overrides Function GetConnection() As IDbConnection
         Dim connStr = SubsonicHelper.ConnString.SubsonicProviderHelpers.Ident
-        Return New SqlConnection(connStr)
+        Return New MySqlConnector.MySqlConnection(connStr)
     End Function
 
     ''' <summary>

@@ -14,7 +14,7 @@ Public Class EntradaAluno
 
     End Sub
 
-    Public Overloads ReadOnly Property Identity() As String Implements InovarMais.Core.Bus.IHandle.Identity
+    Public Overloads ReadOnly Property Identity() As String Implements InovarMais.Core.Bus.IHandle(Of Msg.AlunoEscolhido).Identity
         Get
             Return MyBase.SessionId
         End Get

@@ -256,7 +256,7 @@ Public Class MenuAlunosHabilitacoes
 
 #Region " Subscrições de Eventos "
 
-    Public ReadOnly Property Identity() As String Implements IHandle.Identity
+    Public ReadOnly Property Identity() As String Implements IHandle(Of ES.Msg.DataConclusao).Identity
         Get
             Return Me.SessionId
         End Get

@@ -93,7 +93,7 @@ Public Class MenuSumariosCargos
         PreencheSumarios()
     End Sub
 
-    Public ReadOnly Property Identity As String Implements IHandle.Identity
+    Public ReadOnly Property Identity As String Implements IHandle(Of TurmaSumariosAlterada).Identity
         Get
             Return MyBase.SessionId
         End Get

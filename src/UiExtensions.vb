@@ -35,7 +35,7 @@ Public Module UiExtensions
     ''' Builds a one-sheet workbook: a header row of column names, then one row per DataRow. Every
     ''' value goes in as text, and DBNull becomes an empty string.
     ''' </summary>
-    Public Function ExportToNewByteArrayExcel(dt As DataTable) As Byte()
+    <Runtime.CompilerServices.Extension()> Public Function ExportToNewByteArrayExcel(dt As DataTable) As Byte()
         Dim ex As New PretyXLS
         Dim s = ex.CreatSingleShet("Shet1")
         Dim var As New List(Of PretyXLS.Cell)
@@ -243,7 +243,7 @@ Public Module UiExtensions
 
     Const VerticalPaddingAndHeight As Byte = 21
 
-    Public Function SkipCellClick(ByVal dg As DataGridView, ByVal e As DataGridViewCellEventArgs) As Boolean
+    <Runtime.CompilerServices.Extension()> Public Function SkipCellClick(ByVal dg As DataGridView, ByVal e As DataGridViewCellEventArgs) As Boolean
 
         ' A header click has RowIndex -1, which falls outside 0..Count-1, so it is skipped.
         Dim cellOutOfRange = Not (IsBetween(e.RowIndex, 0, dg.Rows.Count - 1))

@@ -54,7 +54,7 @@ Public Class UserNameCache
 
     Private Shared Function GetData(connectionString As String, query As String) As DataTable
         Dim dataset As New DataSet()
-        Dim adapter As New SqlClient.SqlDataAdapter(query, connectionString)
+        Dim adapter As New MySqlConnector.MySqlDataAdapter(query, connectionString)
         adapter.Fill(dataset)
 
         Return dataset.Tables(0)

@@ -1,0 +1,44 @@
+' Stand-in for Gizmox.WebGUI.Forms.DataGridViewRow and DataGridViewRowCollection: native rows the grid creates from its row template
+Imports SWF = System.Windows.Forms
+
+Namespace Gizmox.WebGUI.Forms
+
+    Public Class DataGridViewRow
+        Inherits SWF.DataGridViewRow
+        Implements DataGridViewBand
+
+        Private Property TipoCabecalho As Type Implements DataGridViewBand.DefaultHeaderCellType
+            Get
+                Return DefaultHeaderCellType
+            End Get
+            Set(value As Type)
+                DefaultHeaderCellType = value
+            End Set
+        End Property
+
+        Private Property Etiqueta As Object Implements DataGridViewBand.Tag
+            Get
+                Return Tag
+            End Get
+            Set(value As Object)
+                Tag = value
+            End Set
+        End Property
+    End Class
+
+    ' the native grid's Rows (DataGridView.GrelhaNativa.CreateRowsInstance)
+    Public Class DataGridViewRowCollection
+        Inherits SWF.DataGridViewRowCollection
+
+        Public Sub New(dataGridView As SWF.DataGridView)
+            MyBase.New(dataGridView)
+        End Sub
+
+        Default Public Shadows ReadOnly Property Item(index As Integer) As DataGridViewRow
+            Get
+                Return CType(MyBase.Item(index), DataGridViewRow)
+            End Get
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,92 @@
+' Stand-in for Gizmox.WebGUI.Forms DateTimePicker and MonthCalendar: each hosts its native control
+Imports SWF = System.Windows.Forms
+
+Namespace Gizmox.WebGUI.Forms
+
+    Public Class DateTimePicker
+        Inherits Control
+        Private ReadOnly d As New SWF.DateTimePicker
+        Public Event ValueChanged As EventHandler
+
+        Public Sub New()
+            Hospedar(d)
+            AddHandler d.ValueChanged, Sub(s, e) RaiseEvent ValueChanged(Me, e)
+        End Sub
+
+        ' first weekday of the drop-down calendar; appearance only
+        Public Property CalendarFirstDayOfWeek As Day
+
+        Public Property CustomFormat As String
+            Get
+                Return d.CustomFormat
+            End Get
+            Set(value As String)
+                d.CustomFormat = value
+            End Set
+        End Property
+
+        Public Property Format As DateTimePickerFormat
+            Get
+                Return CType(d.Format, DateTimePickerFormat)
+            End Get
+            Set(value As DateTimePickerFormat)
+                d.Format = CType(value, SWF.DateTimePickerFormat)
+            End Set
+        End Property
+
+        Public Property Value As Date
+            Get
+                Return d.Value
+            End Get
+            Set(value As Date)
+                d.Value = value
+            End Set
+        End Property
+    End Class
+
+    Public Class MonthCalendar
+        Inherits Control
+        Private ReadOnly m As New SWF.MonthCalendar With {.MaxSelectionCount = 1}
+        Public Event DateChanged As EventHandler
+
+        Public Sub New()
+            Hospedar(m)
+            AddHandler m.DateChanged, Sub(s, e) RaiseEvent DateChanged(Me, e)
+        End Sub
+
+        ' the single selected date
+        Public Property Value As Date
+            Get
+                Return m.SelectionStart
+            End Get
+            Set(value As Date)
+                m.SetDate(value)
+            End Set
+        End Property
+
+        Public Property SelectionStart As Date
+            Get
+                Return m.SelectionStart
+            End Get
+            Set(value As Date)
+                m.SelectionStart = value
+            End Set
+        End Property
+
+        Public Property SelectionEnd As Date
+            Get
+                Return m.SelectionEnd
+            End Get
+            Set(value As Date)
+                m.SelectionEnd = value
+            End Set
+        End Property
+
+        Public WriteOnly Property SelectionRange As SelectionRange
+            Set(value As SelectionRange)
+                m.SelectionRange = New SWF.SelectionRange(value.Start, value.End)
+            End Set
+        End Property
+    End Class
+
+End Namespace
