@@ -337,6 +337,7 @@ Partial Public Class DadosEscola
         ' A result of 0 means the DRE has no support team, so the current Fk_Cae is kept.
         If IDCae <> 0 Then
             EscolaDados.Fk_Cae = IDCae
+            cmbEquipaApoioEscolas.SelectedValue = IDCae
         End If
 
         ' Altera tipo de escola conforme a região.
@@ -362,7 +363,7 @@ Partial Public Class DadosEscola
         End Select
     End Sub
 
-    Private Sub mkbDataPortaria_Click_1(sender As Object, e As EventArgs) Handles mkbDataPortaria.Click
+    Private Sub mkbDataPortaria_Click_1(sender As Object, e As EventArgs)
         Dim data = New JInsereData
         data.PopulateForm("Data Portaria", mkbDataPortaria.Text, False)
         AddHandler data.NovaData, AddressOf RefreshDataPortaria
@@ -373,7 +374,7 @@ Partial Public Class DadosEscola
         mkbDataPortaria.Text = data
     End Sub
 
-    Private Sub mkbDataInicioActividade_Click_1(sender As Object, e As EventArgs) Handles mkbDataInicioActividade.Click
+    Private Sub mkbDataInicioActividade_Click_1(sender As Object, e As EventArgs)
         Dim data = New JInsereData
         data.PopulateForm("Início da Actividade", mkbDataInicioActividade.Text, False)
         AddHandler data.NovaData, AddressOf RefreshInicioActividade

@@ -156,7 +156,7 @@ Partial Public Class EFA18
 
             If _tipo = DownloadContentType.Pdf Then
                 Me._pdf = acta.ExportToStream(ExportFormatType.PortableDocFormat).AsByteArray
-            ElseIf _tipo = DownloadContentType.Doc Then
+            ElseIf _tipo = DownloadContentType.ZIP Then
                 Dim x = acta.ExportToStream(ExportFormatType.WordForWindows)
                 ' Word output is sent zipped, with the single stream stored under a ".doc" name.
                 Me._pdf = Zip.CompressStreamsToByteArray({x}.ToList, ".doc")

@@ -156,7 +156,7 @@ Public Class Global_asax
 
     Public Sub Application_PreRequestHandlerExecute(ByVal sender As Object, ByVal e As EventArgs)
         'Creates a valid key to allow the Telerik controls working
-        Request.Current.Application("Telerik.Web.UI.Key") = "<TELERIK_UI_KEY>"
+        System.Web.HttpContext.Current.Application("Telerik.Web.UI.Key") = "<TELERIK_UI_KEY>"
     End Sub
 
     Sub Application_Error(ByVal sender As Object, ByVal e As System.EventArgs)

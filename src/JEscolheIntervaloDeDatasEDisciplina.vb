@@ -60,7 +60,7 @@ Public Class JEscolheIntervaloDeDatasEDisciplina
         If ckbExcel.Checked = True Then
             downloadType = DownloadContentType.Excel
         Else
-            downloadType = DownloadContentType.Document
+            downloadType = DownloadContentType.PDF
         End If
 
         RaiseEvent PassaDatas(dtpInicio.Value, dtpTermo.Value, TextBox1.Text, ComboBox1.SelectedValue, downloadType)

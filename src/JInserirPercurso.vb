@@ -230,8 +230,8 @@ Public Class JInserirPercurso
         If Not IsDate(txtDataInicio.Text) Then Msg &= "Data de inicio inválida." & vbNewLine
         If Not IsDate(txtDataFim.Text) Then Msg &= "Data de fim inválida." & vbNewLine
 
-        Dim dtStart As DateTime = Utils.CDateMinha(txtDataInicio.Text)
-        Dim dtEnd As DateTime = Utils.CDateMinha(txtDataFim.Text)
+        Dim dtStart As DateTime = If(IsDate(txtDataInicio.Text), Utils.CDateMinha(txtDataInicio.Text), DateTime.MinValue)
+        Dim dtEnd As DateTime = If(IsDate(txtDataFim.Text), Utils.CDateMinha(txtDataFim.Text), DateTime.MaxValue)
         If dtStart > dtEnd Then Msg &= "Data de fim anterior à data de início." & vbNewLine
 
         If txtNomeTurma.Text = "" Then Msg &= "Nome da turma inválido." & vbNewLine

@@ -238,7 +238,7 @@ Public Class J_CorrespondensiaMISI
     Private Sub J_CorrespondensiaMISI_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         dirtyWarning.SetWarningControl(btnGuardar)
-        dirtyWarning.SetControlsToHandlerWhenDirty(New Control() {DGDisciplinas})
+        dirtyWarning.SetControlsToHandlerWhenDirty(New Gizmox.WebGUI.Forms.Control() {DGDisciplinas})
 
     End Sub
 End Class

@@ -117,7 +117,7 @@ Public Class MenuAlunos
 
         Me.Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
 
-        Dim regupdate As Integer = ServicoAluno.SincronizaDadosAlunosWinga(UserHelper.IDDaEscola, UserHelper.NomeUtilizador, GetCallerIP(Me))
+        Dim regupdate As Integer = ServicoAluno.SincronizaDadosAlunosWinga(UserHelper.IDDaEscola, UserHelper.NomeUtilizador, General.GetCallerIP(Me))
 
         Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Default
 

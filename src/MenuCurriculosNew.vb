@@ -70,7 +70,7 @@ Public Class MenuCurriculosNew
     End Sub
 
     Private Sub FillRpts()
-        BarraImpressoes1.PopulateForm(New EFA03(), New EFA04(), New EFA05(), New EFA06(), New EFA07())
+        BarraImpressoes1.PopulateForm({New EFA03(), New EFA04(), New EFA05(), New EFA06(), New EFA07()})
     End Sub
 
     Private Sub PreencheComboDTs()

@@ -57,7 +57,7 @@ Public Class MenuDiversos
                 DadosConfiguracoes1.PopulateForm()
             Case 3
                 'Diversos Destaques
-                MenuDestaques1.PopulateForm(2015, "GalmelioEFA", Drawing.Color.FromArgb(4, 119, 146), Drawing.Color.FromArgb(2, 86, 106), estilo, InovarMais.Core.SQL.GetConnectionString(BdItem.GalmelioDest), InovarMais.Core.SQL.GetConnectionString(BdItem.EFA), nomeUtilizador)
+                MenuDestaques1.PopulateForm(2015, "InovarEFA", Drawing.Color.FromArgb(4, 119, 146), Drawing.Color.FromArgb(2, 86, 106), estilo, InovarMais.Core.SQL.GetConnectionString(BdItem.GalmelioDest), InovarMais.Core.SQL.GetConnectionString(BdItem.EFA), nomeUtilizador)
         End Select
 
     End Sub

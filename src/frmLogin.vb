@@ -201,7 +201,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-
+        TryLogin(txtLogin.Text, txtSenha.Text)
     End Sub
 
     Private Sub TryLogin(ByVal user As String, ByVal pass As String)

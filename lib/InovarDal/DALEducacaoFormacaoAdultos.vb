@@ -35,6 +35,12 @@ Namespace InovarDal.DALEducacaoFormacaoAdultos
         Public Property LinguaEstrangeira As String
         Public Property CodigoReferenciaUFCD As Integer
         Public Property Cod_Misi As Integer
+        Public Property Termo As Boolean
+        Public Property Consulta As Boolean
+        Public Property FCT As Boolean
+        Public Property ExportaMisi As Boolean
+        Public Property AgrupamentoTurmas As Boolean
+        Public Property IDTurmaExportar As Integer
     End Class
 
     Public Class TurmaCollection : Inherits ActiveList(Of Turma, TurmaCollection) : End Class
@@ -261,9 +267,11 @@ Namespace InovarDal.DALEducacaoFormacaoAdultos
     Public Class EquipaPedagogicaActas
         Inherits ActiveRecord(Of EquipaPedagogicaActas)
         Public Shared ReadOnly Schema As New TableSchema.Table("EFA", "EquipaPedagogicaActas", "Pk_EquipaPedagogicaActas")
+        Public Sub New() : End Sub
         Public Sub New(keyID As Object)
             MyBase.New(keyID)
         End Sub
+        Public Property Pk_EquipaPedagogicaActas As Integer
         Public Property Fk_Turma As Integer
         Public Property Fk_Sala As Integer
         Public Property Data As Date
@@ -272,15 +280,21 @@ Namespace InovarDal.DALEducacaoFormacaoAdultos
         Public Property Fk_Presidente As Integer
         Public Property Fk_Secretario As Integer
         Public Property Acta As String
+        Public Property ActaBloqueada As Boolean
     End Class
 
     Public Class EquipaPedagogicaActasOrdemTrabalhos
         Inherits ActiveRecord(Of EquipaPedagogicaActasOrdemTrabalhos)
         Public Shared ReadOnly Schema As New TableSchema.Table("EFA", "EquipaPedagogicaActasOrdemTrabalhos", "Pk_EquipaPedagogicaActasOrdemTrabalhos")
         Public Sub New() : End Sub
+        Public Sub New(keyID As Object)
+            MyBase.New(keyID)
+        End Sub
         Public Class Columns
             Public Const Fk_EquipaPedagogicaActas = "Fk_EquipaPedagogicaActas"
         End Class
+        Public Property Pk_EquipaPedagogicaActasOrdemTrabalhos As Integer
+        Public Property Fk_EquipaPedagogicaActas As Integer
         Public Property OrdemTrabalhos As String
     End Class
 
@@ -290,10 +304,17 @@ Namespace InovarDal.DALEducacaoFormacaoAdultos
         Inherits ActiveRecord(Of EquipaPedagogicaActasOutrosElementos)
         Public Shared ReadOnly Schema As New TableSchema.Table("EFA", "EquipaPedagogicaActasOutrosElementos", "Pk_EquipaPedagogicaActasOutrosElementos")
         Public Sub New() : End Sub
+        Public Sub New(keyID As Object)
+            MyBase.New(keyID)
+        End Sub
         Public Class Columns
             Public Const Fk_EquipaPedagogicaActas = "Fk_EquipaPedagogicaActas", Disciplina = "Disciplina",
                 Professor = "Professor"
         End Class
+        Public Property Pk_EquipaPedagogicaActasOutrosElementos As Integer
+        Public Property Fk_EquipaPedagogicaActas As Integer
+        Public Property Disciplina As String
+        Public Property Professor As String
     End Class
 
     Public Class EquipaPedagogicaActasOutrosElementosCollection : Inherits ActiveList(Of EquipaPedagogicaActasOutrosElementos, EquipaPedagogicaActasOutrosElementosCollection) : End Class

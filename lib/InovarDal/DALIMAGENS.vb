@@ -11,6 +11,13 @@ Namespace InovarDal.DALIMAGENS
             MyBase.New(keyID)
         End Sub
         Public Property LogotipoFundoSocialEuropeu As Byte()
+        Public Property LogotipoEscolaNaImpressao As Boolean
+        Public Property LogotipoEscola As Byte()
+        Public Property LogotipoEscolaPosicao As String
+        Public Property LogotipoMinisterioNaImpressao As Boolean
+        Public Property LogotipoME As Byte()
+        Public Property LogotipoMEPosicao As String
+        Public Property LogotipoFundoSocialEuropeuNaImpressao As Boolean
     End Class
 
 End Namespace

@@ -133,7 +133,19 @@ Namespace InovarDal.DALMISI
         Public Class Columns
             Public Const CodigoUFCD = "CodigoUFCD"
         End Class
+        Public Property Pk_CursoUfcd As Integer
         Public Property Ufcd As String
+    End Class
+
+    ' Um curso MISI pelo seu código (CursosMISI).
+    Public Class CursosMISI
+        Inherits ActiveRecord(Of CursosMISI)
+        Public Shared ReadOnly Schema As New TableSchema.Table("MISI", "CursosMISI", "CodigoMISI")
+        Public Sub New(keyID As Object)
+            MyBase.New(keyID)
+        End Sub
+        Public Property CodigoMISI As Integer
+        Public Property Descricao As String
     End Class
 
     Public Class DisciplinasMISI

@@ -29,6 +29,7 @@ Namespace InovarDal.SubSonicHelper.DataBaseName
     Public NotInheritable Class SubsonicProviderHelpers
         Public Shared ReadOnly Property Efa As String = New MySqlConnectionStringBuilder(ConnString.SubsonicProviderHelpers.Efa).Database
         Public Shared ReadOnly Property Ident As String = New MySqlConnectionStringBuilder(ConnString.SubsonicProviderHelpers.Ident).Database
+        Public Shared ReadOnly Property Misi As String = New MySqlConnectionStringBuilder(ConnString.SubsonicProviderHelpers.Misi).Database
     End Class
 
 End Namespace

@@ -38,6 +38,32 @@ Namespace InovarMais.Core
                 cmd.ExecuteNonQuery()
             End Using
         End Sub
+
+        ' Com valores: @p0, @p1, … no SQL.
+        Public Shared Function Q(db As BdItem, sql As String, ParamArray valores As Object()) As DataTable
+            Dim t As New DataTable
+            Using c As New MySqlConnection(GetConnectionString(db)), cmd = Comando(c, sql, valores), a As New MySqlDataAdapter(cmd)
+                a.Fill(t)
+            End Using
+            Return t
+        End Function
+
+        ' Devolve o id da linha inserida.
+        Public Shared Function X(db As BdItem, sql As String, ParamArray valores As Object()) As Long
+            Using c As New MySqlConnection(GetConnectionString(db)), cmd = Comando(c, sql, valores)
+                c.Open()
+                cmd.ExecuteNonQuery()
+                Return cmd.LastInsertedId
+            End Using
+        End Function
+
+        Private Shared Function Comando(c As MySqlConnection, sql As String, valores As Object()) As MySqlCommand
+            Dim cmd As New MySqlCommand(sql, c)
+            For i = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, If(valores(i), DBNull.Value))
+            Next
+            Return cmd
+        End Function
     End Class
 
 End Namespace

@@ -216,7 +216,8 @@ Namespace InovarServices.DALDTOs
     End Class
 
     ' Faltas por aluno: aluno > disciplinas > módulos > faltas (ou aluno > disciplinas > faltas).
-    ' Faltas em horas: as horas em falta não recuperadas sobre a carga, acima de 10% ultrapassa.
+    ' Faltas em horas: as horas em falta não recuperadas sobre a carga; acima de 10% (o limite da
+    ' portaria que a dica da coluna "%" cita) ultrapassa.
     Public Class DTOAlunoInicial
         Public Property Aluno As String
         Public Property Ordem As Integer
@@ -238,11 +239,11 @@ Namespace InovarServices.DALDTOs
         Public Property Modulos As IEnumerable(Of DTOModuloAlunoInicial)
 
         Public Function HorasEmFalta() As Double
-            Return Modulos.SelectMany(Function(m) m.Faltas).Sum(Function(f) f.Horas())
+            Return Math.Round(Modulos.SelectMany(Function(m) m.Faltas).Sum(Function(f) f.Horas()), 2)
         End Function
 
         Public Function HorasRecuperadas() As Double
-            Return Modulos.SelectMany(Function(m) m.Faltas).Where(Function(f) f.Recuperada).Sum(Function(f) f.Horas())
+            Return Math.Round(Modulos.SelectMany(Function(m) m.Faltas).Where(Function(f) f.Recuperada).Sum(Function(f) f.Horas()), 2)
         End Function
     End Class
 
@@ -283,11 +284,11 @@ Namespace InovarServices.DALDTOs
         Public Property Faltas As IEnumerable(Of DTOFaltaAlunoInicial)
 
         Public Function HorasEmFalta() As Double
-            Return Faltas.Sum(Function(f) f.Horas())
+            Return Math.Round(Faltas.Sum(Function(f) f.Horas()), 2)
         End Function
 
         Public Function HorasRecuperadas() As Double
-            Return Faltas.Where(Function(f) f.Recuperada).Sum(Function(f) f.Horas())
+            Return Math.Round(Faltas.Where(Function(f) f.Recuperada).Sum(Function(f) f.Horas()), 2)
         End Function
     End Class
 

@@ -87,6 +87,8 @@ Namespace Gizmox.WebGUI.Common
         ' sets up HttpContext.Current with a session, once for the program (and on each new thread that creates controls)
         Friend Sub Iniciar()
             If mContexto Is Nothing Then
+                Dim cfg = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                Dim sistema = cfg?.GetValue(Nothing)
                 AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
                 AppDomain.CurrentDomain.SetData(".appVPath", "/")
                 Dim c As New System.Web.HttpContext(New Pedido())
@@ -94,8 +96,19 @@ Namespace Gizmox.WebGUI.Common
                 SessionStateUtility.AddHttpSessionStateToContext(c, New HttpSessionStateContainer(id, New SessionStateItemCollection(),
                     New HttpStaticObjectsCollection(), 20, True, HttpCookieMode.UseCookies, SessionStateMode.InProc, False))
                 mContexto = New HostContext(c)
+                ' System.Web has put its own configuration under ConfigurationManager (outside a web server, in a
+                ' test runner's domain, that is machine.config only): the program's settings stay its own .config file's
+                If sistema IsNot Nothing Then cfg.SetValue(Nothing, sistema)
             End If
-            If System.Web.HttpContext.Current Is Nothing Then System.Web.HttpContext.Current = mContexto.HttpContext
+            If System.Web.HttpContext.Current Is Nothing Then
+                System.Web.HttpContext.Current = mContexto.HttpContext
+                ' the requests run in the culture of the configuration's system.web/globalization
+                Dim g = TryCast(ConfigurationManager.GetSection("system.web/globalization"), System.Web.Configuration.GlobalizationSection)
+                If g IsNot Nothing AndAlso g.Culture <> "" Then
+                    Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.GetCultureInfo(g.Culture)
+                    Threading.Thread.CurrentThread.CurrentUICulture = System.Globalization.CultureInfo.GetCultureInfo(g.UICulture)
+                End If
+            End If
         End Sub
 
         Friend ReadOnly Property Contexto As HostContext

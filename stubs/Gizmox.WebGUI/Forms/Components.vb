@@ -40,12 +40,12 @@ Namespace Gizmox.WebGUI.Forms
     Public Class OpenFileDialog
         Public Property Title As String
         Public Property FileName As String
-        Public Property Files As HttpPostedFileHandle()
+        Public ReadOnly Property Files As New List(Of HttpPostedFileHandle)
         Public Event FileOk As CancelEventHandler
 
         Public ReadOnly Property File As HttpPostedFileHandle
             Get
-                Return If(Files Is Nothing OrElse Files.Length = 0, Nothing, Files(0))
+                Return Files.FirstOrDefault()
             End Get
         End Property
 
@@ -54,7 +54,7 @@ Namespace Gizmox.WebGUI.Forms
                 Dim r = d.ShowDialog()
                 If r = SWF.DialogResult.OK Then
                     FileName = d.FileName
-                    Files = {New HttpPostedFileHandle(d.FileName)}
+                    Files.Clear() : Files.Add(New HttpPostedFileHandle(d.FileName))
                     RaiseEvent FileOk(Me, New CancelEventArgs())
                 End If
                 Return r

@@ -170,6 +170,15 @@ Namespace Gizmox.WebGUI.Forms
             Pagina.Controls.Add(Me)
         End Sub
 
+        ' a page always fills its tab; the Dock the designers give it is ignored
+        Public Shadows Property Dock As DockStyle
+            Get
+                Return DockStyle.Fill
+            End Get
+            Set(value As DockStyle)
+            End Set
+        End Property
+
         Public Overrides Property Text As String
             Get
                 Return Pagina.Text
@@ -193,13 +202,26 @@ Namespace Gizmox.WebGUI.Forms
     ' indexes count every page, hidden or not
     Public Class TabControl
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
         Private ReadOnly t As New SWF.TabControl
         Private ReadOnly Paginas As New List(Of TabPage)
         Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
             Hospedar(t)
-            AddHandler t.SelectedIndexChanged, Sub(s, e) RaiseEvent SelectedIndexChanged(Me, e)
+            AddHandler t.SelectedIndexChanged, Sub(s, e) If Not mAbrindo Then RaiseEvent SelectedIndexChanged(Me, e)
+            AddHandler t.HandleCreated, Sub() t.BeginInvoke(New Action(AddressOf AbrirPaginas))
+        End Sub
+
+        ' as in the web framework, the controls of every page load with the tab control (their Load
+        ' handlers run), not when their tab is first shown
+        Private mAbrindo As Boolean
+        Private Sub AbrirPaginas()
+            Dim sel = t.SelectedTab
+            mAbrindo = True
+            For Each p In t.TabPages.Cast(Of SWF.TabPage)().ToList() : t.SelectedTab = p : Next
+            t.SelectedTab = sel
+            mAbrindo = False
         End Sub
 
         Private Class Pages
@@ -238,6 +260,8 @@ Namespace Gizmox.WebGUI.Forms
             Next
             If sel IsNot Nothing AndAlso t.TabPages.Contains(sel) Then t.SelectedTab = sel
             If t.SelectedTab IsNot Nothing Then t.SelectedTab.Visible = True
+            ' hiding the selected page selects another one
+            If sel IsNot Nothing AndAlso t.SelectedTab IsNot Nothing AndAlso t.SelectedTab IsNot sel Then RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
         End Sub
 
         Public Property SelectedIndex As Integer
@@ -257,6 +281,13 @@ Namespace Gizmox.WebGUI.Forms
                 If value IsNot Nothing AndAlso value.Visible Then t.SelectedTab = value.Pagina
             End Set
         End Property
+
+        ' the designers bracket their setup with these
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Property Alignment As TabAlignment
             Get

@@ -234,8 +234,9 @@ Namespace Gizmox.WebGUI.Forms
             Public Sub Clear()
                 c.DataBindings.Clear()
             End Sub
+            ' Mono's binding throws pushing a NULL column into a masked box unless formatting is on
             Public Function Add(propertyName As String, dataSource As Object, dataMember As String) As SWF.Binding
-                Return c.DataBindings.Add(propertyName, dataSource, dataMember)
+                Return c.DataBindings.Add(propertyName, dataSource, dataMember, TypeOf c Is SWF.MaskedTextBox)
             End Function
             Public Function Add(propertyName As String, dataSource As Object, dataMember As String, formattingEnabled As Boolean, updateMode As DataSourceUpdateMode) As SWF.Binding
                 Return c.DataBindings.Add(propertyName, dataSource, dataMember, formattingEnabled, CType(updateMode, SWF.DataSourceUpdateMode))
@@ -262,12 +263,22 @@ Namespace Gizmox.WebGUI.Forms
                 End Get
             End Property
 
+            ' the framework docks children in the order they are added, Windows Forms in the reverse one
+            Private ReadOnly Property PorOrdem As Boolean
+                Get
+                    Return Not (TypeOf Nativa.Owner Is SWF.FlowLayoutPanel OrElse TypeOf Nativa.Owner Is SWF.TableLayoutPanel)
+                End Get
+            End Property
+
             Protected Overridable Function Lista() As List(Of Control)
-                Return Nativa.OfType(Of Control)().ToList()
+                Dim l = Nativa.OfType(Of Control)().ToList()
+                If PorOrdem Then l.Reverse()
+                Return l
             End Function
 
             Public Overridable Sub Add(c As SWF.Control)
                 Nativa.Add(c)
+                If PorOrdem Then Nativa.SetChildIndex(c, 0)
             End Sub
 
             Public Sub Clear()

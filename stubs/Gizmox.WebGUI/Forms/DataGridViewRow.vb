@@ -39,6 +39,12 @@ Namespace Gizmox.WebGUI.Forms
                 Return CType(MyBase.Item(index), DataGridViewRow)
             End Get
         End Property
+
+        ' as in the framework, values beyond the grid's columns are left out (Mono's grid throws)
+        Public Overloads Function Add(ParamArray values As Object()) As Integer
+            Dim n = DataGridView.Columns.Count
+            Return MyBase.Add(If(values IsNot Nothing AndAlso values.Length > n, values.Take(n).ToArray(), values))
+        End Function
     End Class
 
 End Namespace

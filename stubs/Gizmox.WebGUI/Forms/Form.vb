@@ -92,7 +92,7 @@ Namespace Gizmox.WebGUI.Forms
 
         ' disposing a shown form closes its window, whose end disposes the form
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso Janela IsNot Nothing Then
+            If disposing AndAlso Janela IsNot Nothing AndAlso Not Janela.Disposing AndAlso Not Janela.IsDisposed Then
                 Close()
                 Return
             End If

@@ -65,6 +65,7 @@ Namespace Gizmox.WebGUI.Forms
 
     Public Class PictureBox
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
         Private ReadOnly p As New SWF.PictureBox
         Private mImagem As ResourceHandle
 
@@ -90,6 +91,13 @@ Namespace Gizmox.WebGUI.Forms
                 p.SizeMode = CType(value, SWF.PictureBoxSizeMode)
             End Set
         End Property
+
+        ' the designer brackets its settings with these
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
     End Class
 
 End Namespace

@@ -96,7 +96,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return c.SelectedValue
             End Get
             Set(value As Object)
-                c.SelectedValue = value
+                If value Is Nothing Then c.SelectedIndex = -1 Else c.SelectedValue = value
             End Set
         End Property
 
@@ -170,9 +170,16 @@ Namespace Gizmox.WebGUI.Forms
         Inherits ListBox
         Public Event ItemCheck As ItemCheckEventHandler
 
+        Private pendente As SWF.ItemCheckEventArgs
+
+        ' as the web framework does, ItemCheck comes with the tick already counted in CheckedItems
         Public Sub New()
             MyBase.New(New SWF.CheckedListBox With {.CheckOnClick = True})
-            AddHandler Nativo.ItemCheck, Sub(s, e) RaiseEvent ItemCheck(Me, New ItemCheckEventArgs(e))
+            AddHandler Nativo.ItemCheck, Sub(s, e)
+                                             pendente = e
+                                             RaiseEvent ItemCheck(Me, New ItemCheckEventArgs(e))
+                                             pendente = Nothing
+                                         End Sub
         End Sub
 
         Private ReadOnly Property Nativo As SWF.CheckedListBox
@@ -187,11 +194,14 @@ Namespace Gizmox.WebGUI.Forms
             End Get
         End Property
 
-        Public ReadOnly Property CheckedItems As SWF.CheckedListBox.CheckedItemCollection
+        Public ReadOnly Property CheckedItems As List(Of Object)
             Get
-                Return Nativo.CheckedItems
+                Return Enumerable.Range(0, Nativo.Items.Count).Where(Function(i) If(pendente IsNot Nothing AndAlso pendente.Index = i, pendente.NewValue = SWF.CheckState.Checked, Nativo.GetItemChecked(i))).Select(Function(i) Nativo.Items(i)).ToList()
             End Get
         End Property
+
+        ' the native check list selects one item at a time (ticks are not selection)
+        Public Shadows Property SelectionMode As SelectionMode
 
         Public Function GetItemChecked(index As Integer) As Boolean
             Return Nativo.GetItemChecked(index)

@@ -47,11 +47,15 @@ Namespace Gizmox.WebGUI.Forms
     Public Class MonthCalendar
         Inherits Control
         Private ReadOnly m As New SWF.MonthCalendar With {.MaxSelectionCount = 1}
+        Private definindo As Boolean
         Public Event DateChanged As EventHandler
 
+        ' DateChanged is a person's pick, not a date the program sets
         Public Sub New()
             Hospedar(m)
-            AddHandler m.DateChanged, Sub(s, e) RaiseEvent DateChanged(Me, e)
+            AddHandler m.DateChanged, Sub(s, e)
+                                          If Not definindo Then RaiseEvent DateChanged(Me, e)
+                                      End Sub
         End Sub
 
         ' the single selected date
@@ -60,7 +64,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionStart
             End Get
             Set(value As Date)
-                m.SetDate(value)
+                Define(Sub() m.SetDate(value))
             End Set
         End Property
 
@@ -69,7 +73,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionStart
             End Get
             Set(value As Date)
-                m.SelectionStart = value
+                Define(Sub() m.SelectionStart = value)
             End Set
         End Property
 
@@ -78,15 +82,21 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionEnd
             End Get
             Set(value As Date)
-                m.SelectionEnd = value
+                Define(Sub() m.SelectionEnd = value)
             End Set
         End Property
 
         Public WriteOnly Property SelectionRange As SelectionRange
             Set(value As SelectionRange)
-                m.SelectionRange = New SWF.SelectionRange(value.Start, value.End)
+                Define(Sub() m.SelectionRange = New SWF.SelectionRange(value.Start, value.End))
             End Set
         End Property
+
+        Private Sub Define(a As Action)
+            definindo = True
+            a()
+            definindo = False
+        End Sub
     End Class
 
 End Namespace

@@ -13,6 +13,11 @@ Namespace InovarMais.Core.Extensions.Collections
             Return itens.Cast(Of Object)().Select(Function(i) CType(Convert.ChangeType(CallByName(i, propriedade, CallType.Get), GetType(T)), T)).Distinct().ToList()
         End Function
 
+        ' without a type: the distinct integer keys (e.g. "Fk_Modulo")
+        <Extension> Public Function Distinct(itens As IEnumerable, propriedade As String) As IEnumerable(Of Integer)
+            Return Distinct(Of Integer)(itens, propriedade)
+        End Function
+
     End Module
 
 End Namespace
