@@ -105,6 +105,7 @@ Public Class MenuCargaHoraria
                 Linha.Cells(dgtCargaHoraria.Name).Value = carga
             End If
         Next
+        PreencheCargasHorarias() ' reload: a new record's key reaches its row, so a second edit updates it
 
         Me.DGCargas.Update()
     End Sub

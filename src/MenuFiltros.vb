@@ -115,10 +115,10 @@ Public Class MenuFiltros
         Dim entidadesPai As Boolean = EntidadeTemCamposRGPD(TipoEntidadeRGPD.Pai, camposSelecionados)
         Dim entidadesMae As Boolean = EntidadeTemCamposRGPD(TipoEntidadeRGPD.Mae, camposSelecionados)
 
-        Dim entidades As Dictionary(Of TipoEntidadeRGPD, List(Of RGPD_LOG_Entidade)) = RGPD_Helper.GetEntidadesAlunos(alunos, entidadesAluno, entidadesMatricula, entidadesPai, entidadesMae, entidadesEncEdu, True)
+        Dim entidades As Dictionary(Of TipoEntidadeRGPD, List(Of RGPD_LOG_Entidade)) = InovarServices.RGPD_Helper.GetEntidadesAlunos(alunos, entidadesAluno, entidadesMatricula, entidadesPai, entidadesMae, entidadesEncEdu, True)
         Dim lstLog As List(Of RGPD_Log) = BuildLogsByTipoEntidade(entidades, camposSelecionados, ip)
         If lstLog.Any() Then
-            RGPD_Helper.SaveRGPDLogsAsParallel(lstLog)
+            InovarServices.RGPD_Helper.SaveRGPDLogsAsParallel(lstLog)
         End If
 
     End Sub

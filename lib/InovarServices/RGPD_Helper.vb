@@ -17,6 +17,27 @@ Namespace InovarServices
             logs.ForEach(AddressOf SaveRGPDLog)
         End Sub
 
+        Public Shared Sub SaveRGPDLogsAsParallel(logs As List(Of RGPD_Log))
+            Threading.Tasks.Parallel.ForEach(logs, AddressOf SaveRGPDLog)
+        End Sub
+
+        ' Os titulares de cada tipo pedido, um por aluno (ou matrícula) distinto; o encarregado "próprio" é o aluno.
+        Public Shared Function GetEntidadesAlunos(alunos As List(Of IdsAlunoMatricula), aluno As Boolean, matricula As Boolean, pai As Boolean, mae As Boolean, encEdu As Boolean, distintos As Boolean) As Dictionary(Of TipoEntidadeRGPD, List(Of RGPD_LOG_Entidade))
+            Dim r As New Dictionary(Of TipoEntidadeRGPD, List(Of RGPD_LOG_Entidade))
+            Dim lista = If(distintos, alunos.GroupBy(Function(a) a.IdAluno & "|" & a.IdMatricula).Select(Function(g) g.First()).ToList(), alunos)
+            Dim idents = lista.Select(Function(a) a.IdAluno).Distinct().ToDictionary(Function(id) id, Function(id) New IdentAluno(id))
+            Dim porAluno = lista.GroupBy(Function(a) a.IdAluno).Select(Function(g) idents(g.Key)).ToList()
+            If aluno Then r(TipoEntidadeRGPD.Aluno) = porAluno.Select(AddressOf BuildEntidadeFromAluno).ToList()
+            If matricula Then r(TipoEntidadeRGPD.Matricula) = lista.Select(Function(a) GetEntidadeFromAlunoMatricula(a.IdAluno, a.IdMatricula)).ToList()
+            If pai Then r(TipoEntidadeRGPD.Pai) = porAluno.Select(AddressOf BuildEntidadeFromPai).ToList()
+            If mae Then r(TipoEntidadeRGPD.Mae) = porAluno.Select(AddressOf BuildEntidadeFromMae).ToList()
+            If encEdu Then r(TipoEntidadeRGPD.EncEdu) = lista.Where(Function(a) a.EncEduProprio OrElse a.IdEE > 0).Select(Function(a)
+                    If a.EncEduProprio Then Dim i = idents(a.IdAluno) : Return Titular(i.Nome, If(i.NFiscalHasValue, CStr(i.NFiscal), ""), i.OutroDocIdent, a.IdEE, TipoEntidadeRGPD.EncEdu)
+                    Return Titular(New EncarregadoEducacao(a.IdEE).Nome, "", "", a.IdEE, TipoEntidadeRGPD.EncEdu)
+                End Function).ToList()
+            Return r
+        End Function
+
         Public Shared Function BuildLog(ip As String, modulo As String, vista As String, utilizador As RGPD_LOG_Entidade, titulares As List(Of RGPD_LOG_Entidade), detalhes As List(Of String)) As RGPD_Log
             Return New RGPD_Log With {.IP = ip, .Modulo = modulo, .Vista = vista, .Utilizador = utilizador, .Titulares = titulares, .Detalhes = detalhes}
         End Function
