@@ -38,7 +38,6 @@ Partial Class MenuAuxilios
         'DG
         '
         Me.DG.AllowDrag = false
-        Me.DG.AllowUserToAddRows = false
         Me.DG.ColumnHeadersHeightSizeMode = Gizmox.WebGUI.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DG.Columns.AddRange(New Gizmox.WebGUI.Forms.DataGridViewColumn() {Me.dgtData, Me.dgtHora, Me.dgtSumario, Me.dgtProfessor, Me.dgtModulo})
         Me.DG.Dock = Gizmox.WebGUI.Forms.DockStyle.Top

@@ -46,6 +46,7 @@ Public Module Apoio
 
     ' Shows a control in a window, as the main form hosts a section, and lets it load.
     Public Function Mostra(controlo As Gizmox.WebGUI.Forms.Control, Optional largura As Integer = 1200, Optional altura As Integer = 800) As SWF.Form
+        InovarMais.Core.Web.Style.Styler.EnableWith(GetType(ButtonStyler).Assembly) ' as the start does
         Dim janela As New SWF.Form With {.Width = largura, .Height = altura}
         controlo.Dock = Gizmox.WebGUI.Forms.DockStyle.Fill
         janela.Controls.Add(controlo)
