@@ -17,7 +17,7 @@ Public Class JAdiconarDocente
 
         btnSincronizar.Visible = RutilValor
 
-        _Lista = (New InovarServices.GLOBAL_.DiversosService).LoadDocentesParaPesquisa()
+        _Lista = (New InovarServices.EducacaoFormacaoAdultos.DiversosService).LoadDocentesParaPesquisa()
         Me.DGEditarDocente.Clear
 
         Dim NewDoc As InovarServices.DALDTOs.DTODocentes

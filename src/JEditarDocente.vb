@@ -32,7 +32,7 @@ Public Class JEditarDocente
     Private Sub btGuardar_Click(sender As Object, e As EventArgs) Handles btGuardar.Click
 
         'DIVERSOS
-        Dim _Diversos As New InovarServices.GLOBAL_.DiversosService()
+        Dim _Diversos As New InovarServices.EducacaoFormacaoAdultos.DiversosService()
 
 
         ' On a failed check the form stays open and nothing is saved.

@@ -122,7 +122,7 @@ Public Class JRegistoDados
         ' both HideContent calls.
         Oculta = Not UserHelper.TipoUtilizadorProgramaInovar
 
-        logAluno = MembershipRolesProfiles.RGPD.RGPD_Helper.BuildLog_AlunoDadosMatricula(UserHelper.NomeUtilizador, UserHelper.NomeTipoUtilizadorPrograma, _
+        logAluno = RGPD_Helper.BuildLog_AlunoDadosMatricula(UserHelper.NomeUtilizador, UserHelper.NomeTipoUtilizadorPrograma, _
                                                                                        UserHelper.IDUtilizadorPrograma, _
                                                                                        UserHelper.UtilizadorProgramaPKProfessor, _
                                                                                        General.GetCallerIP(Me), _
@@ -134,7 +134,7 @@ Public Class JRegistoDados
         ' The guardian panel is handled only when a guardian record exists, and encEdu is read
         ' only in that case.
         If Fk_EncarregadoEdu <> 0 Then
-            logEncEdu = MembershipRolesProfiles.RGPD.RGPD_Helper.BuildLog_EncEdu(UserHelper.NomeUtilizador, UserHelper.NomeTipoUtilizadorPrograma, _
+            logEncEdu = RGPD_Helper.BuildLog_EncEdu(UserHelper.NomeUtilizador, UserHelper.NomeTipoUtilizadorPrograma, _
                                                                                    UserHelper.IDUtilizadorPrograma, _
                                                                                    UserHelper.UtilizadorProgramaPKProfessor, _
                                                                                    General.GetCallerIP(Me), _

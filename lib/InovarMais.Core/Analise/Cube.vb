@@ -31,7 +31,7 @@ Namespace InovarMais.Core.Analise
 
         ' Com visibilidade, esta decide que colunas saem e a posição só ordena; sem ela, posição 0 omite a coluna.
         Public Property UsaVisibilidadeColunas As Boolean
-        ' Colunas que saem sempre, à frente das outras.
+        ' Colunas que saem sempre.
         Public Property FixedColumns As New List(Of String)
 
         Public Sub LoadData(data As DataTable)
@@ -90,10 +90,8 @@ Namespace InovarMais.Core.Analise
                 End If
             Next
 
-            Dim colunas = FixedColumns.Where(Function(c) _dados.Columns.Contains(c)).ToList()
-            For Each f In porPosicao
-                If If(UsaVisibilidadeColunas, f.Visivel, f.Posicao > 0) AndAlso Not colunas.Contains(f.Coluna) Then colunas.Add(f.Coluna)
-            Next
+            Dim colunas = porPosicao.Where(Function(f) FixedColumns.Contains(f.Coluna) OrElse If(UsaVisibilidadeColunas, f.Visivel, f.Posicao > 0)).Select(Function(f) f.Coluna).ToList()
+            colunas.AddRange(FixedColumns.Where(Function(c) _dados.Columns.Contains(c) AndAlso Not colunas.Contains(c)))
             If Not _filtros.Any() Then colunas = Colunas.ToList()
 
             Dim resultado = _dados.Clone()

@@ -21,12 +21,14 @@ Namespace InovarMais.Core.Web
         Public Sub Run(work As Action, followUp As Action)
             If Not String.IsNullOrEmpty(_aviso) Then ShowMessage(_aviso)
             Dim contexto = If(SynchronizationContext.Current, New SynchronizationContext)
+            Dim pedido = System.Web.HttpContext.Current ' o pedido (e a sessão) do utilizador volta com o follow-up
             Dim tarefa = Task.Run(Sub()
                                       If _cultura IsNot Nothing Then Thread.CurrentThread.CurrentUICulture = _cultura
                                       work()
                                   End Sub)
             Task.WhenAny(tarefa, Task.Delay(_timeOut * 1000)).ContinueWith(
                 Sub(t) contexto.Post(Sub()
+                                         If System.Web.HttpContext.Current Is Nothing Then System.Web.HttpContext.Current = pedido
                                          If t.Result IsNot tarefa Then
                                              ShowMessage("A operação excedeu o tempo limite de " & _timeOut & " segundos.")
                                          ElseIf tarefa.IsFaulted Then

@@ -22,7 +22,7 @@ Namespace InovarServices.GLOBAL_
     End Class
 
     ' A exportação para o SIGE faz-se no Inovar Alunos (J23): o separador de identificação só cria estes serviços.
-    Public Class Sige2Service
+    Partial Public Class Sige2Service
     End Class
 
     Public Class Sige3_36Service

@@ -209,20 +209,10 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Sub New()
             Hospedar(t)
-            AddHandler t.SelectedIndexChanged, Sub(s, e) If Not mAbrindo Then RaiseEvent SelectedIndexChanged(Me, e)
-            AddHandler t.HandleCreated, Sub() t.BeginInvoke(New Action(AddressOf AbrirPaginas))
+            AddHandler t.SelectedIndexChanged, Sub(s, e) If Not mReselecao Then RaiseEvent SelectedIndexChanged(Me, e)
         End Sub
 
-        ' as in the web framework, the controls of every page load with the tab control (their Load
-        ' handlers run), not when their tab is first shown
-        Private mAbrindo As Boolean
-        Private Sub AbrirPaginas()
-            Dim sel = t.SelectedTab
-            mAbrindo = True
-            For Each p In t.TabPages.Cast(Of SWF.TabPage)().ToList() : t.SelectedTab = p : Next
-            t.SelectedTab = sel
-            mAbrindo = False
-        End Sub
+        Private mReselecao As Boolean
 
         Private Class Pages
             Inherits ControlCollection
@@ -260,6 +250,14 @@ Namespace Gizmox.WebGUI.Forms
             Next
             If sel IsNot Nothing AndAlso t.TabPages.Contains(sel) Then t.SelectedTab = sel
             If t.SelectedTab IsNot Nothing Then t.SelectedTab.Visible = True
+            If t.SelectedTab IsNot Nothing AndAlso Not t.SelectedTab.Visible AndAlso t.Created Then
+                ' the native control shows the page that takes a removed selected one's place only when the selection changes
+                Dim i = t.SelectedIndex
+                mReselecao = True
+                t.SelectedIndex = -1
+                t.SelectedIndex = i
+                mReselecao = False
+            End If
             ' hiding the selected page selects another one
             If sel IsNot Nothing AndAlso t.SelectedTab IsNot Nothing AndAlso t.SelectedTab IsNot sel Then RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
         End Sub
