@@ -149,7 +149,7 @@ Public Class ButtonTelerik
             ' other format leaves doc as Nothing and keeps the extension passed in.
             If format = DownloadContentType.PDF Then
                 ' All pages are merged into one PDF, whatever their count.
-                doc = Utils.JuntarVariosPDFsNumSo(Me, pPages)
+                doc = UtilService.JuntarVariosPDFsNumSo(pPages)
                 extension = ".pdf"
             ElseIf format = DownloadContentType.WORD2007 Then
                 ' One Word page is sent as is. Several are zipped with a ".docx" entry each, and

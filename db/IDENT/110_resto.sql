@@ -1,14 +1,3 @@
 -- Docentes (Diversos, ecrã não aberto): o processo, o BI e o telefone de cada professor
 ALTER TABLE Professor ADD COLUMN IF NOT EXISTS NumeroProcesso INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS BI VARCHAR(20) NOT NULL DEFAULT '',
   ADD COLUMN IF NOT EXISTS Telefone VARCHAR(50) NOT NULL DEFAULT '';
--- O encarregado de educação da matrícula (JRegistoDados) e os tipos de parentesco (9 = o próprio aluno)
-ALTER TABLE EncarregadoEducacao ADD COLUMN IF NOT EXISTS Nif VARCHAR(20), ADD COLUMN IF NOT EXISTS Residencia VARCHAR(255),
-  ADD COLUMN IF NOT EXISTS Fk_CodigoPostal INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS Telefone VARCHAR(20), ADD COLUMN IF NOT EXISTS Telemovel VARCHAR(20),
-  ADD COLUMN IF NOT EXISTS Fax VARCHAR(20), ADD COLUMN IF NOT EXISTS Email VARCHAR(100), ADD COLUMN IF NOT EXISTS Fk_Nacionalidade INT NOT NULL DEFAULT 0,
-  ADD COLUMN IF NOT EXISTS Fk_Naturalidade INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS Fk_Distrito INT NOT NULL DEFAULT 0,
-  ADD COLUMN IF NOT EXISTS Fk_Concelho INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS Fk_Freguesia INT NOT NULL DEFAULT 0,
-  ADD COLUMN IF NOT EXISTS Fk_FormacaoAcademica INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS Fk_Profissao INT NOT NULL DEFAULT 0,
-  ADD COLUMN IF NOT EXISTS Fk_SituacaoEmprego INT NOT NULL DEFAULT 0;
-CREATE TABLE IF NOT EXISTS TipoParentesco (ID INT PRIMARY KEY, Descricao VARCHAR(50) NOT NULL);
-INSERT IGNORE INTO TipoParentesco VALUES (1, 'Pai'), (2, 'Mãe'), (3, 'Avô/Avó'), (4, 'Irmão/Irmã'), (5, 'Tio/Tia'), (6, 'Cônjuge'), (7, 'Outro familiar'),
-  (8, 'Outro'), (9, 'O próprio');

@@ -17,8 +17,8 @@ Namespace My
             Contexto()
             Aplicacao.Application_Start(Aplicacao, EventArgs.Empty)
             entrada.ShowDialog()
-            ' Depois da entrada, o ecrã principal (frmInicial, quando compilar); por agora o programa acaba aqui.
-            e.Cancel = True
+            ' Depois da entrada, o ecrã principal; sem sessão o programa acaba.
+            If entrada.Session.IsLoggedOn Then MainForm = New frmInicial Else e.Cancel = True
         End Sub
 
         Private Sub Contexto()

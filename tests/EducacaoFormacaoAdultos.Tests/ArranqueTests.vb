@@ -165,7 +165,9 @@ Public Class ArranqueTests
             Assert.False(UserHelper.TipoUtilizadorProgramaInovar)
             Assert.Equal("admin", HttpContext.Current.Session("MyUserName"))
             Assert.Equal(False, HttpContext.Current.Session("MyUserLoggedOff"))
-            Assert.Equal("admin", FormsAuthentication.Decrypt(HttpContext.Current.Response.Cookies(FormsAuthentication.FormsCookieName).Value).Name)
+            Dim cookies = HttpContext.Current.Response.Cookies ' the session's one response holds the cookies of earlier logons too
+            Dim cookie = Enumerable.Range(0, cookies.Count).Select(Function(i) cookies(i)).Last(Function(c) c.Name = FormsAuthentication.FormsCookieName)
+            Assert.Equal("admin", FormsAuthentication.Decrypt(cookie.Value).Name)
 
             Vars.Variaveis.CarregaVariaveisGlobais()
             Assert.True(UserHelper.TipoUtilizadorProgramaAdministrador)

@@ -118,7 +118,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return If(Inner Is Nothing, MyBase.Text, Inner.Text)
             End Get
             Set(value As String)
-                If Inner Is Nothing Then MyBase.Text = value Else Inner.Text = value
+                If Inner Is Nothing Then MyBase.Text = value Else Inner.Text = If(value, "") ' Mono's masked box throws on Nothing
             End Set
         End Property
 
@@ -263,22 +263,12 @@ Namespace Gizmox.WebGUI.Forms
                 End Get
             End Property
 
-            ' the framework docks children in the order they are added, Windows Forms in the reverse one
-            Private ReadOnly Property PorOrdem As Boolean
-                Get
-                    Return Not (TypeOf Nativa.Owner Is SWF.FlowLayoutPanel OrElse TypeOf Nativa.Owner Is SWF.TableLayoutPanel)
-                End Get
-            End Property
-
             Protected Overridable Function Lista() As List(Of Control)
-                Dim l = Nativa.OfType(Of Control)().ToList()
-                If PorOrdem Then l.Reverse()
-                Return l
+                Return Nativa.OfType(Of Control)().ToList()
             End Function
 
             Public Overridable Sub Add(c As SWF.Control)
                 Nativa.Add(c)
-                If PorOrdem Then Nativa.SetChildIndex(c, 0)
             End Sub
 
             Public Sub Clear()

@@ -24,7 +24,7 @@ Namespace Gizmox.WebGUI.Forms
 
         ' the native window while the form is shown
         Private Janela As SWF.Form
-        Private Fechando As Boolean
+        Private Fechando As Boolean, FechoPendente As Boolean
 
         Public Property FormStyle As FormStyle
         Public Property FormBorderStyle As FormBorderStyle = FormBorderStyle.Sizable
@@ -87,7 +87,23 @@ Namespace Gizmox.WebGUI.Forms
         End Function
 
         Public Sub Close()
-            If Janela IsNot Nothing AndAlso Not Fechando Then Janela.Close()
+            If Janela Is Nothing OrElse Fechando OrElse FechoPendente Then Return
+            ' a window under a modal dialog is disabled and ignores Close (Windows Forms), unlike the framework's: it
+            ' closes once that dialog has ended
+            If Not Janela.Enabled Then
+                FechoPendente = True
+                Dim j = Janela
+                Dim reativada As EventHandler = Nothing
+                reativada = Sub()
+                                If Not j.Enabled Then Return
+                                RemoveHandler j.EnabledChanged, reativada
+                                FechoPendente = False
+                                Close()
+                            End Sub
+                AddHandler j.EnabledChanged, reativada
+                Return
+            End If
+            Janela.Close()
         End Sub
 
         ' disposing a shown form closes its window, whose end disposes the form
