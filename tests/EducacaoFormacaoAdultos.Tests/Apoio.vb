@@ -47,6 +47,9 @@ Public Module Apoio
     ' Shows a control in a window, as the main form hosts a section, and lets it load.
     Public Function Mostra(controlo As Gizmox.WebGUI.Forms.Control, Optional largura As Integer = 1200, Optional altura As Integer = 800) As SWF.Form
         InovarMais.Core.Web.Style.Styler.EnableWith(GetType(ButtonStyler).Assembly) ' as the start does
+        For Each f In SWF.Application.OpenForms.Cast(Of SWF.Form)().ToList() ' windows an earlier test left open (notices)
+            f.Close()
+        Next
         Dim janela As New SWF.Form With {.Width = largura, .Height = altura}
         controlo.Dock = Gizmox.WebGUI.Forms.DockStyle.Fill
         janela.Controls.Add(controlo)

@@ -207,6 +207,12 @@ Namespace Gizmox.WebGUI.Forms
         Private ReadOnly Paginas As New List(Of TabPage)
         Public Event SelectedIndexChanged As EventHandler
 
+        ' the hidden pages are out of the native control: they are disposed with it too
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then Paginas.ForEach(Sub(p) p.Dispose())
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public Sub New()
             Hospedar(t)
             AddHandler t.SelectedIndexChanged, Sub(s, e) If Not mReselecao Then RaiseEvent SelectedIndexChanged(Me, e)
