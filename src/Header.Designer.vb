@@ -45,8 +45,8 @@ Partial Class Header
         '
         'Header
         '
-        Me.Controls.Add(Me.pnlEntrada)
         Me.Controls.Add(Me.BarraMenu2)
+        Me.Controls.Add(Me.pnlEntrada)
         Me.CustomTemplate = "Header"
         Me.Size = New System.Drawing.Size(1000, 135)
         Me.ResumeLayout(False)
