@@ -58,6 +58,12 @@ Public Module Apoio
         Return janela
     End Function
 
+    ' Picks a value in a combo as a person would; when binding the list left it chosen already, the change is still seen.
+    Public Sub Escolhe(combo As Gizmox.WebGUI.Forms.ComboBox, valor As Object)
+        If combo.SelectedValue IsNot Nothing AndAlso CStr(combo.SelectedValue) = CStr(valor) Then combo.SelectedIndex = -1
+        combo.SelectedValue = valor
+    End Sub
+
     ' Finds a named control inside another (Gizmox or native).
     Public Function Acha(Of T As SWF.Control)(dentro As SWF.Control, nome As String) As T
         Return CType(dentro.Controls.Find(nome, True).First(), T)

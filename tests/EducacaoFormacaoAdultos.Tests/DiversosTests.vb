@@ -387,7 +387,7 @@ Public Class DiversosTests
             Dim vistos As List(Of String) = Nothing, mostradas As List(Of String) = Nothing
             Responde(Sub(f)
                          SWF.Application.DoEvents()
-                         Acha(Of ComboBox)(f, "cmbTurma").SelectedValue = turma
+                         Escolhe(Acha(Of ComboBox)(f, "cmbTurma"), turma)
                          SWF.Application.DoEvents()
                          Dim g = Nativa(Acha(Of DataGridView)(f, "DGAlunos"))
                          mostradas = Linhas(Acha(Of DataGridView)(f, "DGAlunos"))
@@ -428,7 +428,7 @@ Public Class DiversosTests
                 Dim mostradas As List(Of String) = Nothing
                 Responde(Sub(f)
                              SWF.Application.DoEvents()
-                             Acha(Of ComboBox)(f, "cmbTurma").SelectedValue = turma
+                             Escolhe(Acha(Of ComboBox)(f, "cmbTurma"), turma)
                              Acha(Of ComboBox)(f, "cmbDisciplina").SelectedValue = disc
                              SWF.Application.DoEvents()
                              mostradas = Linhas(Acha(Of DataGridView)(f, "DG"))

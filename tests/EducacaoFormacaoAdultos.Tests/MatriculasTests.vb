@@ -285,8 +285,8 @@ Public Class MatriculasTests
     ' Avaliação: the class, the area, the unit; 3 h given, 1 h absent.
     Private Function Avaliacao() As DataGridView
         Dim av = Acha(Of MenuTurmasAvaliacao)(Menu, "MenuTurmasAvaliacao1")
-        Acha(Of ComboBox)(av, "cmbTurma").SelectedValue = IdTurma
-        Acha(Of ComboBox)(av, "cmbArea").SelectedValue = IdArea
+        Escolhe(Acha(Of ComboBox)(av, "cmbTurma"), IdTurma)
+        Escolhe(Acha(Of ComboBox)(av, "cmbArea"), IdArea)
         Dim u = Acha(Of DataGridView)(av, "DGListagemAreas_Unidades")
         Clique(u, 0, "MC" & Suf & " - Unidade " & Suf & " (50H)")
         Return Acha(Of DataGridView)(av, "DGHabilitacoesPorTurma")
@@ -338,7 +338,7 @@ Public Class MatriculasTests
             Dim semTurma = Aviso()
             Clica(av, "btImport")
             Assert.Contains("Tem que selecionar a turma para onde pretende importar.", semTurma)
-            Acha(Of ComboBox)(av, "cmbTurma").SelectedValue = IdTurma
+            Escolhe(Acha(Of ComboBox)(av, "cmbTurma"), IdTurma)
             Dim importados As List(Of String) = Nothing
             ' "Iniciar importação": the person's pick in the file dialog, as the dialog reports it (FileOk)
             R(Sub(f)
