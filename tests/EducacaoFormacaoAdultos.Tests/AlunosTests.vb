@@ -55,7 +55,6 @@ Public Class AlunosTests
     ' through all students unless said otherwise.
     Private Function Abre(menu As MenuAlunos, Optional todos As Boolean = True) As SWF.Form
         Dim janela = Mostra(menu)
-        RepoeLigacoes()
         UserHelper.IDDaEscola = 1
         UserHelper.AnoLectivoInteiro = 2024
         UserHelper.TipoUtilizadorProgramaInovar = False
@@ -66,18 +65,6 @@ Public Class AlunosTests
         SWF.Application.DoEvents()
         Return janela
     End Function
-
-    ' The web host stand-in turns ConfigurationManager to the web configuration, which lacks the program's
-    ' connection strings (a mend for the stand-in): they are put back from the tests' settings file.
-    Private Shared Sub RepoeLigacoes()
-        Dim cs = ConfigurationManager.ConnectionStrings
-        If cs("IDENT") IsNot Nothing Then Return
-        GetType(ConfigurationElement).GetField("readOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cs, False)
-        Dim m = ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}, ConfigurationUserLevel.None)
-        For Each c As ConnectionStringSettings In m.ConnectionStrings.ConnectionStrings
-            If cs(c.Name) Is Nothing Then cs.Add(New ConnectionStringSettings(c.Name, c.ConnectionString))
-        Next
-    End Sub
 
     Private Shared Function Aviso() As List(Of String)
         Return Responde(Sub(f) Clica(f, "BtFechar"))

@@ -13,13 +13,7 @@ Public Class FaltasTests
     Private IdTurma As Integer
     Private ReadOnly Aus As New Dictionary(Of String, Integer)
 
-    ' The settings' connection strings registered as the start does (Global.asax): once a control has set up
-    ' the web host, the settings file is no longer read.
     Public Sub New()
-        For Each c In XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile).Descendants("connectionStrings").Elements("add")
-            Dim b As BdItem
-            If [Enum].TryParse(c.@name, True, b) Then InovarMais.Core.SQL.SetConnectionString(b, c.@connectionString)
-        Next
         PreparaBd()
     End Sub
 

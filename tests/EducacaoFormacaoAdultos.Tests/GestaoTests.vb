@@ -31,7 +31,6 @@ Public Class GestaoTests
     ' The section as the main form makes it; waits (at most 60 s) for the background load and its follow-up.
     Private Function Abre(menu As MenuGestao) As SWF.Form
         Dim janela = Mostra(menu)
-        RepoeLigacoes()
         UserHelper.TipoUtilizadorProgramaInovar = False
         UserHelper.NomeUtilizador = "gestao " & Sufixo
         UserHelper.UtilizadorProgramaPKProfessor = 0
@@ -131,18 +130,6 @@ Public Class GestaoTests
             Assert.Equal({"Duarte " & Sufixo, "Carla " & Sufixo, "Bruno " & Sufixo, "Ana " & Sufixo}, linhas)
             Assert.Equal(antes + 1, Logs())
         End Using
-    End Sub
-
-    ' The web host stand-in turns ConfigurationManager to the web configuration, which lacks the program's
-    ' connection strings: they are put back from the tests' settings file (as AlunosTests does).
-    Private Shared Sub RepoeLigacoes()
-        Dim cs = ConfigurationManager.ConnectionStrings
-        If cs("IDENT") IsNot Nothing Then Return
-        GetType(ConfigurationElement).GetField("readOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cs, False)
-        Dim m = ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}, ConfigurationUserLevel.None)
-        For Each c As ConnectionStringSettings In m.ConnectionStrings.ConnectionStrings
-            If cs(c.Name) Is Nothing Then cs.Add(New ConnectionStringSettings(c.Name, c.ConnectionString))
-        Next
     End Sub
 
 End Class

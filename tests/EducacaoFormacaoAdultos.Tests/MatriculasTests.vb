@@ -18,14 +18,6 @@ Public Class MatriculasTests
     Private ReadOnly Menu As New MenuTurmas
     Private ReadOnly Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
-    ' As in CurriculosTests: creating the host's HttpContext must not replace the program's settings.
-    Shared Sub New()
-        Dim f = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim antes = f.GetValue(Nothing)
-        Dim c = New Button().Session
-        f.SetValue(Nothing, antes)
-    End Sub
-
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
         IdProf = Exec(BdItem.Ident, "INSERT INTO Professor (Nome, NumeroContribuinte) VALUES (@p0, '123456789')", "Prof " & Suf)
