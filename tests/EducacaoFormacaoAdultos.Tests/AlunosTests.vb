@@ -13,7 +13,7 @@ Imports SWF = System.Windows.Forms
 Public Class AlunosTests
     Implements IDisposable
 
-    Private ReadOnly Sufixo As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+    Private ReadOnly Sufixo As String = "r" & Guid.NewGuid().ToString("N").Substring(0, 5)
     Private ReadOnly Processo As Integer = 900000 + New Random().Next(99999)
     Private ReadOnly Cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private IdTurma, IdMatricula, IdArea As Integer
