@@ -44,14 +44,14 @@ Public Class FaltasTests
     End Sub
 
     ' The section as the main form makes it, for an administrator, with the test's class picked.
-    Private Function Abre(menu As Control, Optional alfabetica As Boolean = False) As SWF.Form
+    Private Function Abre(menu As Control, Optional alfabetica As Boolean = False, Optional turma As Boolean = True) As SWF.Form
         Insere()
         Dim janela = Mostra(menu)
         UserHelper.TipoUtilizadorProgramaAdministrador = True
         UserHelper.TipoUtilizadorProgramaProfessor = False
         UserHelper.UsaOrdenacaoAlfabetica = alfabetica
         CallByName(menu, "Populate", CallType.Method)
-        Acha(Of ComboBox)(menu, "cmbTurmas").SelectedValue = IdTurma
+        If turma Then Acha(Of ComboBox)(menu, "cmbTurmas").SelectedValue = IdTurma
         SWF.Application.DoEvents()
         Return janela
     End Function
@@ -125,11 +125,15 @@ Public Class FaltasTests
         End Using
     End Sub
 
-    ' Every unjustified absence of the clicked student, recovered ones included, newest first.
+    ' Every unjustified absence of the clicked student, recovered ones included, newest first; nothing while no
+    ' class and so no student is listed.
     <Fact>
     Public Sub J17_TodasAsInjustificadas()
         Dim menu As New MenuInicio
-        Using Abre(menu)
+        Using Abre(menu, turma:=False)
+            Clica(menu, "Button1")
+            Assert.Empty(Linhas(Grelha(menu, "DGFaltas")))
+            Escolhe(Acha(Of ComboBox)(menu, "cmbTurmas"), IdTurma)
             ClicaCelula(Grelha(menu, "DGAluno"), 1, 1)
             Clica(menu, "Button1")
             Assert.Equal({"02-10-2024 14:00|00:30|False|True", "01-10-2024 09:00|03:00|False|False"}, Linhas(Grelha(menu, "DGFaltas")))
