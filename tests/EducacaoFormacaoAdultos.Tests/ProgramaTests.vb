@@ -7,7 +7,8 @@ Imports Xunit
 Imports SWF = System.Windows.Forms
 
 ' The running program as one whole, as ./run.sh starts it: the start, the logon of the seeded admin, the main form
-' opening each section from the menu bar on a class the test inserts, then "Sair".
+' (collapse, each section from the menu bar on a class the test inserts, a print bar's list, a configuration save),
+' then "Sair".
 Public Class ProgramaTests
     Implements IDisposable
 
@@ -90,7 +91,14 @@ Public Class ProgramaTests
             SWF.Application.DoEvents()
             Assert.Equal("Supervisor", UserHelper.TipoTipoUtilizadorPrograma)
 
-            Abre(Of MenuInicio)(janela, "LblInicial", "DGAluno", "Aluno " & Suf, Sub(s) Acha(Of ComboBox)(s, "cmbTurmas").SelectedValue = IdTurma)
+            ' J10: the collapse button hides the header and gives its height to the content; a second click restores it
+            Dim cabecalho = Acha(Of SWF.Control)(janela, "Cabecalho"), conteudo = Acha(Of SWF.Control)(janela, "Conteudo")
+            Clica(janela, "btColapsar")
+            Assert.Equal({False, 9, 528}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
+            Clica(janela, "btColapsar")
+            Assert.Equal({True, 139, 398}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
+
+            Dim faltas = Abre(Of MenuInicio)(janela, "LblInicial", "DGAluno", "Aluno " & Suf, Sub(s) Acha(Of ComboBox)(s, "cmbTurmas").SelectedValue = IdTurma)
             Abre(Of MenuAlunos)(janela, "lblAlunos", "DGHabilitacoesPorAluno", "Unidade " & Suf, Sub(s)
                                                                                                     Dim t = Acha(Of TextBox)(s, "txtProcurar")
                                                                                                     t.Text = CStr(Processo)
@@ -99,7 +107,21 @@ Public Class ProgramaTests
             Abre(Of MenuTurmas)(janela, "lblTurmas", "DGPercursos", "Programa " & Suf)
             ' Sumários: the class picked in the header strip (a hidden one of Cursos/Turmas has the same name)
             Abre(Of MenuSumarios)(janela, "lblSumarios", "DGListaAreas", "UP" & Suf, Sub(s) CType(janela, SWF.Control).Controls.Find("cmbTurma", True).OfType(Of ComboBox).Single(Function(c) c.Visible).SelectedValue = IdTurma)
-            Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
+            Dim actas = Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
+            ' J14: "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
+            ClicaCelula(Acha(Of DataGridView)(actas, "DGListagemActas"), 0, 0)
+            Dim pdf = Path.Combine(If(Global.System.Configuration.ConfigurationManager.AppSettings("PastaDownloads"), Path.Combine(Path.GetTempPath(), "downloads")), "convocatoria.pdf")
+            File.Delete(pdf)
+            Dim relatorios As List(Of String) = Nothing
+            Responde(Sub(f)
+                         Dim g = Acha(Of DataGridView)(f, "DGListagemRelatorios")
+                         relatorios = Linhas(g).Select(Function(l) l.Split("|"c)(0)).ToList()
+                         ClicaCelula(g, 1, 0)
+                         Invoca(CType(g, SWF.Control).Controls(0), "OnCellDoubleClick", New SWF.DataGridViewCellEventArgs(1, 0))
+                     End Sub)
+            Clica(actas, "btListagemReports")
+            Assert.Equal({"EFA17", "EFA18"}, relatorios)
+            Assert.Contains("Programa " & Suf, Text.Encoding.GetEncoding(28591).GetString(File.ReadAllBytes(pdf)))
             Abre(Of MenuGestao)(janela, "lblGestao", "dgvDados", "Programa " & Suf, Sub(s)
                                                                                       Dim info = Acha(Of Label)(s, "lblInfo"), fim = Now.AddSeconds(30)
                                                                                       While Not info.Text.StartsWith("Registos:") AndAlso Now < fim
@@ -107,7 +129,15 @@ Public Class ProgramaTests
                                                                                           Threading.Thread.Sleep(20)
                                                                                       End While
                                                                                   End Sub)
-            Abre(Of MenuDiversos)(janela, "lblDiversos", "DGUtilizadores", "Aa Programa " & Suf, Sub(s) Acha(Of TabControl)(s, "TabDiversos").SelectedIndex = 1)
+            Dim diversos = Abre(Of MenuDiversos)(janela, "lblDiversos", "DGUtilizadores", "Aa Programa " & Suf, Sub(s) Acha(Of TabControl)(s, "TabDiversos").SelectedIndex = 1)
+            ' a section is built once (J9); saving the configuration rebuilds Diversos (FazReset)
+            Clica(janela, "LblInicial")
+            Assert.Same(faltas, Seccao(Of MenuInicio)(janela))
+            Clica(janela, "lblDiversos")
+            Acha(Of TabControl)(diversos, "TabDiversos").SelectedIndex = 2
+            Responde(Sub(f) Clica(f, "BtFechar"))
+            Clica(Acha(Of SWF.Control)(diversos, "DadosConfiguracoes1"), "btGravar")
+            Assert.NotSame(diversos, Seccao(Of MenuDiversos)(janela))
 
             ' Sair: the session signed out and its windows closed
             Console.SetOut(escrito)
