@@ -90,6 +90,8 @@ Public Class ProgramaTests
             janela.Show()
             SWF.Application.DoEvents()
             Assert.Equal("Supervisor", UserHelper.TipoTipoUtilizadorPrograma)
+            ' J8: the session settings are loaded before the header's simple strip shows the school's name
+            Assert.Equal(CStr(Valor(BdItem.Ident, "SELECT NomeEscola FROM Escola WHERE Pk_Escola = 1")), Acha(Of Label)(janela, "lblNomeEscola").Text)
 
             ' J10: the collapse button hides the header and gives its height to the content; a second click restores it
             Dim cabecalho = Acha(Of SWF.Control)(janela, "Cabecalho"), conteudo = Acha(Of SWF.Control)(janela, "Conteudo")

@@ -46,6 +46,20 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
+        ' the framework loads a form before the user controls in it (Windows Forms loads them first, with their handles)
+        Private Carregado As Boolean
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Not Carregado Then OnLoad(EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If Carregado Then Return
+            Carregado = True
+            MyBase.OnLoad(e)
+        End Sub
+
         ' the native window hosting this form (made once)
         Private Function CriarJanela() As SWF.Form
             If Janela IsNot Nothing Then Return Janela
