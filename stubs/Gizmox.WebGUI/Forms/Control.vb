@@ -28,6 +28,12 @@ Namespace Gizmox.WebGUI.Forms
             ChildHost = Me
         End Sub
 
+        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            PerformLayout()
+        End Sub
+
         ' makes c the native control this Gizmox control shows; its events are re-raised on Me
         Protected Sub Hospedar(c As SWF.Control)
             Inner = c
