@@ -28,9 +28,15 @@ Namespace Gizmox.WebGUI.Forms
             ChildHost = Me
         End Sub
 
-        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown
+        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown;
+        ' as on the web page, a control placed (not docked) is drawn over the controls added before it (not in a flow or table)
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
+            If Not TypeOf ChildHost Is SWF.Panel Then
+                For Each c In ChildHost.Controls.Cast(Of SWF.Control)().Where(Function(x) x.Dock = SWF.DockStyle.None).ToList()
+                    c.BringToFront()
+                Next
+            End If
             PerformLayout()
         End Sub
 
