@@ -64,6 +64,11 @@ Public Module Apoio
         combo.SelectedValue = valor
     End Sub
 
+    ' The path of a file the host's download wrote (the folder of the setting PastaDownloads, default <temp>/downloads).
+    Public Function Download(nome As String) As String
+        Return IO.Path.Combine(If(Global.System.Configuration.ConfigurationManager.AppSettings("PastaDownloads"), IO.Path.Combine(IO.Path.GetTempPath(), "downloads")), nome)
+    End Function
+
     ' Finds a named control inside another (Gizmox or native).
     Public Function Acha(Of T As SWF.Control)(dentro As SWF.Control, nome As String) As T
         Return CType(dentro.Controls.Find(nome, True).First(), T)

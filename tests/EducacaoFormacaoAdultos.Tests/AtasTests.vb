@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.IO
 Imports System.Text
 Imports Gizmox.WebGUI.Forms
@@ -87,10 +86,6 @@ Public Class AtasTests
         Dim g = Conv(Of DataGridView)("DGOrdemTrabalhos")
         g.Rows(g.Rows.Count - 1).Cells(0).Value = texto
     End Sub
-
-    Private Function Download(nome As String) As String
-        Return Path.Combine(If(ConfigurationManager.AppSettings("PastaDownloads"), Path.Combine(Path.GetTempPath(), "downloads")), nome)
-    End Function
 
     ' Clicks a report button of the print bar; returns the downloaded file's text (Latin-1), deleted first.
     Private Function Imprime(botao As String, ficheiro As String, Optional dialogo As Action(Of SWF.Form) = Nothing) As String

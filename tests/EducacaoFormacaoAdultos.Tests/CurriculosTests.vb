@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.IO
 Imports System.Text
 Imports Gizmox.WebGUI.Forms
@@ -513,10 +512,6 @@ Public Class CurriculosTests
         Exec(BdItem.Efa, "INSERT INTO Sumario (Fk_Modulo, TipoModulo, Data, HoraInicio, HoraFim, Fk_Turma, Fk_Disciplina, Fk_Professor) VALUES (@p0, 'Profissional', '2025-03-04', '14:00', '16:00', @p1, -1, @p2)", IdUfcdTurma, IdTurma, IdProf)
         Exec(BdItem.Efa, "INSERT INTO SumarioCargo (Fk_Professor, Fk_Turma, Data, HoraInicio, HoraFim, Sumario) VALUES (@p0, @p1, '2025-03-05', '10:00', '11:00', 'Reunião')", IdProf, IdTurma)
     End Sub
-
-    Private Function Download(nome As String) As String
-        Return Path.Combine(If(ConfigurationManager.AppSettings("PastaDownloads"), Path.Combine(Path.GetTempPath(), "downloads")), nome)
-    End Function
 
     ' Clicks the report button with its dialog answered; returns the downloaded document's text.
     Private Function Imprime(botao As String, ficheiro As String, dialogo As Action(Of SWF.Form)) As String

@@ -379,7 +379,7 @@ Public Class DiversosTests
             Dim id = Exec(BdItem.Ident, "INSERT INTO IdentAluno (Nome, NumeroProcesso, Nascimento) VALUES (@p0, @p1, @p2)", p(0) & " JPM " & Sufixo, p(1), p(2))
             Exec(BdItem.Efa, "INSERT INTO Matricula (Fk_Aluno, Fk_Turma, Data) VALUES (@p0, @p1, CURDATE())", id, turma)
         Next
-        Dim ficheiro = IO.Path.Combine(If(Global.System.Configuration.ConfigurationManager.AppSettings("PastaDownloads"), IO.Path.Combine(IO.Path.GetTempPath(), "downloads")), "ALUNOS.TXT")
+        Dim ficheiro = Download("ALUNOS.TXT")
         IO.File.Delete(ficheiro)
         Dim menu As New MenuDiversos
         Using Abre(menu)

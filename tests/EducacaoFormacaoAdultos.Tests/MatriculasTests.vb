@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.IO
 Imports System.Text
 Imports Gizmox.WebGUI.Forms
@@ -369,10 +368,6 @@ Public Class MatriculasTests
             Assert.Equal(35.5, CDbl(Valor(BdItem.Efa, "SELECT CargaHoraria FROM CargaHorariaProfessor WHERE Fk_Professor = @p0", IdProf)))
         End Using
     End Sub
-
-    Private Function Download(nome As String) As String
-        Return Path.Combine(If(ConfigurationManager.AppSettings("PastaDownloads"), Path.Combine(Path.GetTempPath(), "downloads")), nome)
-    End Function
 
     ' Clicks the button of the report control of that type, with its dialog answered; returns the document's text.
     Private Function Imprime(tipo As Type, ficheiro As String, dialogo As Action(Of SWF.Form)) As String

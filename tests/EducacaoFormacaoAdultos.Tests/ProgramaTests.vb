@@ -112,7 +112,7 @@ Public Class ProgramaTests
             Dim actas = Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
             ' J14: "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
             ClicaCelula(Acha(Of DataGridView)(actas, "DGListagemActas"), 0, 0)
-            Dim pdf = Path.Combine(If(Global.System.Configuration.ConfigurationManager.AppSettings("PastaDownloads"), Path.Combine(Path.GetTempPath(), "downloads")), "convocatoria.pdf")
+            Dim pdf = Download("convocatoria.pdf")
             File.Delete(pdf)
             Dim relatorios As List(Of String) = Nothing
             Responde(Sub(f)

@@ -1,5 +1,4 @@
 ' Stand-in for Gizmox.WebGUI.Forms.Authentication.LogonForm
-Imports SWF = System.Windows.Forms
 
 Namespace Gizmox.WebGUI.Forms.Authentication
 
