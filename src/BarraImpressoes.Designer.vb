@@ -48,8 +48,8 @@ Partial Class BarraImpressoes
         '
         'BarraImpressoes
         '
-        Me.Controls.Add(Me.btListagemReports)
         Me.Controls.Add(Me.FlowLayoutPanel1)
+        Me.Controls.Add(Me.btListagemReports)
         Me.CustomTemplate = "BarraImpressao"
         Me.Size = New System.Drawing.Size(1000, 23)
         Me.ResumeLayout(False)

@@ -37,7 +37,7 @@ Partial Class Header
         '
         Me.BarraMenu2.AutoValidate = Gizmox.WebGUI.Forms.AutoValidate.EnablePreventFocusChange
         Me.BarraMenu2.BackColor = System.Drawing.Color.White
-        Me.BarraMenu2.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.BarraMenu2.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.BarraMenu2.Location = New System.Drawing.Point(0, 105)
         Me.BarraMenu2.Name = "BarraMenu2"
         Me.BarraMenu2.Size = New System.Drawing.Size(1000, 30)
@@ -45,8 +45,8 @@ Partial Class Header
         '
         'Header
         '
-        Me.Controls.Add(Me.BarraMenu2)
         Me.Controls.Add(Me.pnlEntrada)
+        Me.Controls.Add(Me.BarraMenu2)
         Me.CustomTemplate = "Header"
         Me.Size = New System.Drawing.Size(1000, 135)
         Me.ResumeLayout(False)

@@ -209,7 +209,7 @@ Partial Class MenuAnaliseFaltas
         '
         Me.BarraImpressoes1.AutoValidate = Gizmox.WebGUI.Forms.AutoValidate.EnablePreventFocusChange
         Me.BarraImpressoes1.CustomTemplate = "BarraImpressao"
-        Me.BarraImpressoes1.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.BarraImpressoes1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.BarraImpressoes1.Location = New System.Drawing.Point(0, 327)
         Me.BarraImpressoes1.Name = "BarraImpressoes1"
         Me.BarraImpressoes1.Size = New System.Drawing.Size(986, 23)

@@ -419,7 +419,7 @@ Partial Class MenuSumariosAulas
         '
         Me.BarraImpressoes1.AutoValidate = CType(1, Gizmox.WebGUI.Forms.AutoValidate)
         Me.BarraImpressoes1.CustomTemplate = "BarraImpressao"
-        Me.BarraImpressoes1.Dock = CType(4, Gizmox.WebGUI.Forms.DockStyle)
+        Me.BarraImpressoes1.Dock = CType(2, Gizmox.WebGUI.Forms.DockStyle)
         Me.BarraImpressoes1.Location = New System.Drawing.Point(0, 327)
         Me.BarraImpressoes1.Name = "BarraImpressoes1"
         Me.BarraImpressoes1.Size = New System.Drawing.Size(986, 23)

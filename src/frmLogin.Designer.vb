@@ -249,7 +249,7 @@ Partial Class frmLogin
         '
         'LblMaiorBottom
         '
-        Me.LblMaiorBottom.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.LblMaiorBottom.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.LblMaiorBottom.Location = New System.Drawing.Point(0, 384)
         Me.LblMaiorBottom.Name = "LblMaiorBottom"
         Me.LblMaiorBottom.Size = New System.Drawing.Size(688, 162)
@@ -258,7 +258,7 @@ Partial Class frmLogin
         '
         'lbl_bottomFundoLogin
         '
-        Me.lbl_bottomFundoLogin.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.lbl_bottomFundoLogin.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.lbl_bottomFundoLogin.Location = New System.Drawing.Point(0, 520)
         Me.lbl_bottomFundoLogin.Name = "lbl_bottomFundoLogin"
         Me.lbl_bottomFundoLogin.Size = New System.Drawing.Size(688, 38)

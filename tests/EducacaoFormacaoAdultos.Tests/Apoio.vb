@@ -108,6 +108,19 @@ Public Module Apoio
         SWF.Application.DoEvents()
     End Sub
 
+    ' A person's click in the middle of the named button: no other control is drawn over it there, then it is clicked.
+    Public Sub ClicaOndeSeVe(janela As SWF.Control, nome As String)
+        Dim b = janela.Controls.Find(nome, True).First(), alvo = b.TopLevelControl
+        Dim p = b.PointToScreen(New Drawing.Point(b.Width \ 2, b.Height \ 2))
+        Do
+            Dim f = alvo.GetChildAtPoint(alvo.PointToClient(p), SWF.GetChildAtPointSkip.Invisible)
+            If f Is Nothing Then Exit Do
+            alvo = f
+        Loop
+        If alvo IsNot b AndAlso Not b.Contains(alvo) Then Throw New Exception(nome & " is hidden under " & alvo.Name)
+        Clica(janela, nome)
+    End Sub
+
     ' A person's click on a grid cell: CellClick (and, on a check box, the value change).
     Public Sub ClicaCelula(grelha As Gizmox.WebGUI.Forms.DataGridView, coluna As Integer, linha As Integer)
         Dim nativa = DirectCast(CType(grelha, SWF.Control).Controls(0), SWF.DataGridView)

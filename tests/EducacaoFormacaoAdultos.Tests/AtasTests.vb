@@ -173,7 +173,7 @@ Public Class AtasTests
             ClicaCelula(Lista, 0, 0)
             ClicaCelula(Conv(Of DataGridView)("DGOutrosElemtosActa"), 0, 0)
             vistos = Responde(Sub(f) Clica(f, "BtSim"))
-            Clica(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "BtApagar")
+            ClicaOndeSeVe(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "BtApagar")
             Assert.Contains("Apagar o Elemento seleccionado?", vistos)
             Assert.Equal(0, Conta("SELECT COUNT(*) FROM EquipaPedagogicaActasOutrosElementos WHERE Fk_EquipaPedagogicaActas = @p0", IdActa))
             Assert.Empty(Linhas(Conv(Of DataGridView)("DGOutrosElemtosActa"), 1))

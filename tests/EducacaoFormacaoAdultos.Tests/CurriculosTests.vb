@@ -328,7 +328,15 @@ Public Class CurriculosTests
             Assert.Equal({"Prof " & Suf & "|06-01-2025|19-12-2025|True"}, antes)
             Assert.Contains("Data fim inválida.", Texto(fora))
             Assert.Equal(1, Conta(BdItem.Efa, "SELECT COUNT(*) FROM ProfessorUfcd WHERE Fk_ModuloUfcdTurma = @p0 AND Fk_Professor = @p1 AND Inicio = '2025-02-01' AND Fim = '2025-06-30' AND Activo = 1", IdUfcdTurma, outro))
-            Assert.Equal({"Prof " & Suf & ", Zé " & Suf}, Linhas(G("DGUnidadesPorArea"), 2))
+            ' the first teacher's period deleted with "X", above the grid
+            R(Sub(f)
+                         ClicaCelula(G("DGRegistoProfessor", f), 0, 0)
+                         ClicaOndeSeVe(f, "BtApagar")
+                         f.Close()
+                     End Sub)
+            ClicaCelula(G("DGUnidadesPorArea"), 3, 0)
+            Assert.Equal({"Zé " & Suf}, Linhas(G("DGUnidadesPorArea"), 2))
+            Assert.Equal(0, Conta(BdItem.Efa, "SELECT COUNT(*) FROM ProfessorUfcd WHERE Fk_ModuloUfcdTurma = @p0 AND Fk_Professor = @p1", IdUfcdTurma, IdProf))
         End Using
     End Sub
 

@@ -131,6 +131,17 @@ Public Class MatriculasTests
     <Fact>
     Public Sub J38_J39_MatriculaPorProcesso()
         Using Abre()
+            ' a class created in Currículos (path B1, saved at once) is listed here at once
+            R(Sub(f)
+                  Acha(Of ComboBox)(f, "cmbPercurso").SelectedValue = 1
+                  Acha(Of MaskedTextBox)(f, "txtDataInicio").Text = "01-09-2025"
+                  Acha(Of MaskedTextBox)(f, "txtDataFim").Text = "30-06-2026"
+                  Acha(Of TextBox)(f, "txtNomeTurma").Text = "Nova " & Suf
+                  Acha(Of ComboBox)(f, "cmbEscola").SelectedValue = 1
+                  Clica(f, "btnGuardar")
+              End Sub)
+            Clica(Acha(Of MenuCurriculosNew)(Menu, "MenuCurriculosNew1"), "btNovo")
+            Assert.Contains("Nova " & Suf, Linhas(G("DGTurmasPorCurso"), 2))
             Turma()
             Assert.Equal(IdTurma, ReportHelper.Reporting_FK_Turma)
             Dim caixa = Acha(Of TextBox)(Aba, "txtNumeroProcesso")
@@ -207,6 +218,13 @@ Public Class MatriculasTests
             Clica(Aba, "btOrdem")
             Assert.Equal(1, Conta(BdItem.Efa, "SELECT NumOrdem FROM Matricula WHERE Pk_Matricula = @p0", a))
             Assert.Equal(2, Conta(BdItem.Efa, "SELECT NumOrdem FROM Matricula WHERE Pk_Matricula = @p0", b))
+            ' a number typed that isn't one is put back when the edit ends
+            Dim n = DirectCast(CType(G("DGMatricularAluno"), SWF.Control).Controls(0), SWF.DataGridView), antes = Linhas(G("DGMatricularAluno"), 0, 2)
+            n.CurrentCell = n("dgtNumeroProcesso", 0)
+            n.BeginEdit(True)
+            n.EditingControl.Text = "abc"
+            n.EndEdit()
+            Assert.Equal({CObj(False), antes}, {CObj(n.IsCurrentCellInEditMode), Linhas(G("DGMatricularAluno"), 0, 2)})
             Clica(Aba, "Button1")
             Acha(Of DateTimePicker)(Aba, "dtpDe").Value = New Date(2025, 1, 6)
             Acha(Of DateTimePicker)(Aba, "dtpPara").Value = New Date(2025, 1, 8)

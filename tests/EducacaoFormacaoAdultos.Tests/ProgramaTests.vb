@@ -94,18 +94,23 @@ Public Class ProgramaTests
             Assert.Equal(CStr(Valor(BdItem.Ident, "SELECT NomeEscola FROM Escola WHERE Pk_Escola = 1")), Acha(Of Label)(janela, "lblNomeEscola").Text)
 
             ' J10: the collapse button hides the header and gives its height to the content; a second click restores it
-            Dim cabecalho = Acha(Of SWF.Control)(janela, "Cabecalho"), conteudo = Acha(Of SWF.Control)(janela, "Conteudo")
+            Dim cabecalho = Acha(Of SWF.Control)(janela, "Cabecalho"), conteudo = Acha(Of SWF.Control)(janela, "Conteudo"), altura = conteudo.Height
             Clica(janela, "btColapsar")
-            Assert.Equal({False, 9, 528}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
+            Assert.Equal({False, 9, altura + 130}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
             Clica(janela, "btColapsar")
-            Assert.Equal({True, 139, 398}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
+            Assert.Equal({True, 139, altura}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
 
             Dim faltas = Abre(Of MenuInicio)(janela, "LblInicial", "DGAluno", "Aluno " & Suf, Sub(s) Acha(Of ComboBox)(s, "cmbTurmas").SelectedValue = IdTurma)
-            Abre(Of MenuAlunos)(janela, "lblAlunos", "DGHabilitacoesPorAluno", "Unidade " & Suf, Sub(s)
-                                                                                                    Dim t = Acha(Of TextBox)(s, "txtProcurar")
-                                                                                                    t.Text = CStr(Processo)
-                                                                                                    Invoca(CType(t, SWF.Control).Controls(0), "OnKeyDown", New SWF.KeyEventArgs(SWF.Keys.Enter))
-                                                                                                End Sub)
+            Dim alunos = Abre(Of MenuAlunos)(janela, "lblAlunos", "DGHabilitacoesPorAluno", "Unidade " & Suf, Sub(s)
+                                                                                                                 Dim t = Acha(Of TextBox)(s, "txtProcurar")
+                                                                                                                 t.Text = CStr(Processo)
+                                                                                                                 Invoca(CType(t, SWF.Control).Controls(0), "OnKeyDown", New SWF.KeyEventArgs(SWF.Keys.Enter))
+                                                                                                             End Sub)
+            ' J20–J21: with the student's data shown, the Contactos group (postal code and its "?") lies whole in the content panel
+            Clica(alunos, "btRGPDpnlAluno")
+            Clica(alunos, "btRGPDpnlContactos")
+            Dim ecra = Function(c As SWF.Control) c.RectangleToScreen(c.ClientRectangle)
+            Assert.True(ecra(conteudo).Contains(ecra(Acha(Of SWF.Control)(alunos, "grpContactos"))))
             Abre(Of MenuTurmas)(janela, "lblTurmas", "DGPercursos", "Programa " & Suf)
             ' Sumários: the class picked in the header strip (a hidden one of Cursos/Turmas has the same name)
             Abre(Of MenuSumarios)(janela, "lblSumarios", "DGListaAreas", "UP" & Suf, Sub(s) CType(janela, SWF.Control).Controls.Find("cmbTurma", True).OfType(Of ComboBox).Single(Function(c) c.Visible).SelectedValue = IdTurma)

@@ -138,7 +138,7 @@ Public Class SumariosTests
         Dim mods = Grelha("DGListaAreas")
         Assert.Equal("LC1_" & Sufixo & " - Textos|50", Linhas(mods, 2)(0))
         Assert.StartsWith("U" & Sufixo & " - Segurança", Linhas(mods, 2)(1))
-        Assert.Equal(Drawing.Color.LightSteelBlue, mods.Rows(0).DefaultCellStyle.BackColor)
+        Assert.Equal({Drawing.Color.LightSteelBlue, Drawing.Color.Empty}, {mods.Rows(0).DefaultCellStyle.BackColor, mods.Rows(1).DefaultCellStyle.BackColor}) ' only the unit with summaries
         Assert.Equal({Dia(2) & " 14:00/17:00|Leitura de textos / (Rita " & Sufixo & ")|D:03:00 T:04:30",
                       Dia(7) & " 09:00/10:30|Apresentação / (Rita " & Sufixo & ")|D:01:30 T:01:30"}, Linhas(Grelha("DGSumarios"), 3))
         Dim al = Grelha("DGHorasPorAluno")
@@ -269,7 +269,7 @@ Public Class SumariosTests
                      Responde(Sub(a)
                                   semAnexo = Avisa(a, "btApagar")
                                   EscolheFicheiro(ficheiro)
-                                  Clica(a, "BtNovo")
+                                  ClicaOndeSeVe(a, "BtNovo")
                                   Acha(Of DataGridView)(a, "DGAnexos").Rows(0).Cells(1).Value = "Plano"
                                   Clica(a, "BtGravar")
                               End Sub)
@@ -277,7 +277,7 @@ Public Class SumariosTests
                      Responde(Sub(a)
                                   anexos = Linhas(Acha(Of DataGridView)(a, "DGAnexos"), 2)
                                   pergunta = Responde(Sub(p) Clica(p, "BtSim"))
-                                  Clica(a, "btApagar")
+                                  ClicaOndeSeVe(a, "btApagar")
                                   depois = Acha(Of DataGridView)(a, "DGAnexos").Rows.Count
                                   a.Close()
                               End Sub)
@@ -341,14 +341,7 @@ Public Class SumariosTests
     Public Sub J73_SumariosDeCargos()
         Abre()
         Dim cargos = Acha(Of SWF.Control)(Menu, "MenuSumariosCargos1")
-        Dim outra = Exec(BdItem.Efa, "INSERT INTO Turma (Nome, Designacao, Inicio, Fim) VALUES (@p0, '', CURDATE(), CURDATE())", "Outra " & Sufixo)
         Acha(Of TabControl)(Menu, "TabControl1").SelectedIndex = 1
-        SWF.Application.DoEvents()
-        ' the tab loads (and starts listening) only once shown: the class is picked again
-        Dim turmas = Acha(Of ComboBox)(Janela, "cmbTurma")
-        Acha(Of EntradaProfessor)(Janela, "Cabecalho").PopulateForm()
-        turmas.SelectedValue = outra
-        turmas.SelectedValue = IdTurma
         SWF.Application.DoEvents()
         ClicaCelula(Grelha("DGCargos", cargos), 0, 0)
         Assert.Equal("Mediador", Acha(Of Label)(cargos, "lblTitulo").Text)

@@ -204,7 +204,7 @@ Namespace Gizmox.WebGUI.Forms
         Inherits Control
         Implements System.ComponentModel.ISupportInitialize
         Private ReadOnly t As New SWF.TabControl
-        Private ReadOnly Paginas As New List(Of TabPage)
+        Friend ReadOnly Paginas As New List(Of TabPage)
         Public Event SelectedIndexChanged As EventHandler
 
         ' the hidden pages are out of the native control: they are disposed with it too

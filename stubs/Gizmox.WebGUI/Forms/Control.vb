@@ -28,16 +28,48 @@ Namespace Gizmox.WebGUI.Forms
             ChildHost = Me
         End Sub
 
-        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown;
-        ' as on the web page, a control placed (not docked) is drawn over the controls added before it (not in a flow or table)
+        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
-            If Not TypeOf ChildHost Is SWF.Panel Then
-                For Each c In ChildHost.Controls.Cast(Of SWF.Control)().Where(Function(x) x.Dock = SWF.DockStyle.None).ToList()
-                    c.BringToFront()
-                Next
-            End If
             PerformLayout()
+        End Sub
+
+        ' the native control takes a new size at once, even under SuspendLayout: a child anchored to its right or bottom
+        ' edge keeps its distance from that edge
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            If Inner IsNot Nothing Then Inner.Size = DisplayRectangle.Size
+            MyBase.OnSizeChanged(e)
+        End Sub
+
+        ' as in the framework, a control loads with the form it is put on, or when it is added to one that has loaded, and not
+        ' at its first showing (Windows Forms): the controls inside it load after it, tabs not shown yet included
+        Private Carregado As Boolean
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If Carregado Then Return
+            Carregado = True
+            MyBase.OnLoad(e)
+            Carregar(Me)
+        End Sub
+
+        Private Shared Sub Carregar(c As SWF.Control)
+            For Each f As SWF.Control In If(TypeOf c Is TabControl, CType(c, TabControl).Paginas, c.Controls.Cast(Of SWF.Control)()).ToList()
+                If TypeOf f Is Control Then CType(f, Control).OnLoad(EventArgs.Empty) Else Carregar(f)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            OnLoad(EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            Dim p = Parent
+            While p IsNot Nothing AndAlso Not TypeOf p Is Control
+                p = p.Parent
+            End While
+            If p IsNot Nothing AndAlso CType(p, Control).Carregado Then OnLoad(EventArgs.Empty)
         End Sub
 
         ' makes c the native control this Gizmox control shows; its events are re-raised on Me

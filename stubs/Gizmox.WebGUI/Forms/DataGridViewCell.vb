@@ -39,6 +39,16 @@ Namespace Gizmox.WebGUI.Forms
         Public Sub Update() Implements DataGridViewCell.Update
             Atualizar(Me)
         End Sub
+
+        ' a cell of no set value type takes the typed text as it is when it isn't of the type of the value it replaces
+        ' (Mono refused it, e.g. "abc" over a number, and the edit never ended)
+        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As SWF.DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
+            Try
+                Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+            Catch ex As Exception When ValueType Is GetType(Object)
+                Return formattedValue
+            End Try
+        End Function
     End Class
 
     Friend Class CelulaVerificacao

@@ -24,6 +24,13 @@ Namespace Gizmox.WebGUI.Forms
                 Tag = value
             End Set
         End Property
+
+        ' a row made from the template has its own style (Mono's copy shares the template's: one row's colour was every row's)
+        Public Overrides Function Clone() As Object
+            Dim r = CType(MyBase.Clone(), DataGridViewRow)
+            If HasDefaultCellStyle Then r.DefaultCellStyle = New SWF.DataGridViewCellStyle(DefaultCellStyle)
+            Return r
+        End Function
     End Class
 
     ' the native grid's Rows (DataGridView.GrelhaNativa.CreateRowsInstance)

@@ -46,20 +46,6 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
-        ' the framework loads a form before the user controls in it (Windows Forms loads them first, with their handles)
-        Private Carregado As Boolean
-
-        Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            If Not Carregado Then OnLoad(EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub OnLoad(e As EventArgs)
-            If Carregado Then Return
-            Carregado = True
-            MyBase.OnLoad(e)
-        End Sub
-
         ' the native window hosting this form (made once)
         Private Function CriarJanela() As SWF.Form
             If Janela IsNot Nothing Then Return Janela
@@ -129,9 +115,13 @@ Namespace Gizmox.WebGUI.Forms
             MyBase.Dispose(disposing)
         End Sub
 
-        ' My.Application's main form: a native window hosting the form
+        ' My.Application's main form: a native window hosting the form, filling the screen's working area as the page fills the browser
         Public Shared Widening Operator CType(f As Form) As SWF.Form
-            Return If(f Is Nothing, Nothing, f.CriarJanela())
+            If f Is Nothing Then Return Nothing
+            Dim j = f.CriarJanela()
+            j.StartPosition = SWF.FormStartPosition.Manual
+            j.Bounds = SWF.Screen.PrimaryScreen.WorkingArea
+            Return j
         End Operator
     End Class
 

@@ -9,12 +9,22 @@ Namespace Gizmox.WebGUI.Forms
         Inherits Control
 
         Public Sub New()
-            Me.New(New SWF.Label)
+            Me.New(New Etiqueta)
         End Sub
 
         Protected Sub New(l As SWF.Label)
             Hospedar(l)
         End Sub
+
+        ' Mono's label draws no line of text that its height doesn't hold whole (its format's LineLimit), e.g. "Inicio" in a
+        ' 13-px label in an 8.25-pt font: here the line is drawn, as on the page
+        Private Class Etiqueta
+            Inherits SWF.Label
+            Public Sub New()
+                Dim f = TryCast(GetType(SWF.Label).GetField("string_format", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), StringFormat)
+                If f IsNot Nothing Then f.FormatFlags = f.FormatFlags And Not StringFormatFlags.LineLimit
+            End Sub
+        End Class
 
         Public Property TextAlign As ContentAlignment
             Get
