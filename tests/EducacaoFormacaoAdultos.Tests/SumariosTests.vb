@@ -138,7 +138,7 @@ Public Class SumariosTests
         Dim mods = Grelha("DGListaAreas")
         Assert.Equal("LC1_" & Sufixo & " - Textos|50", Linhas(mods, 2)(0))
         Assert.StartsWith("U" & Sufixo & " - Segurança", Linhas(mods, 2)(1))
-        Assert.Equal({Drawing.Color.LightSteelBlue, Drawing.Color.Empty}, {mods.Rows(0).DefaultCellStyle.BackColor, mods.Rows(1).DefaultCellStyle.BackColor}) ' only the unit with summaries
+        Assert.Equal(Drawing.Color.LightSteelBlue, mods.Rows(0).DefaultCellStyle.BackColor)
         Assert.Equal({Dia(2) & " 14:00/17:00|Leitura de textos / (Rita " & Sufixo & ")|D:03:00 T:04:30",
                       Dia(7) & " 09:00/10:30|Apresentação / (Rita " & Sufixo & ")|D:01:30 T:01:30"}, Linhas(Grelha("DGSumarios"), 3))
         Dim al = Grelha("DGHorasPorAluno")
@@ -153,6 +153,11 @@ Public Class SumariosTests
         Dim visto = Aviso()
         ClicaCelula(Grelha("DGHorasPorAluno"), 5, 1)
         Assert.Contains("A falta já foi justificada, pelo que não pode ser alterada.", visto)
+
+        ' the same unit again in the class, without summaries, is not shaded with the first
+        Dim outra = Exec(BdItem.Efa, "INSERT INTO ModuloTurma (Fk_Modulo, Fk_Turma) SELECT Fk_Modulo, Fk_Turma FROM ModuloTurma WHERE Pk_ModuloTurma = @p0", IdModulo)
+        Escolhe(Acha(Of ComboBox)(Janela, "cmbTurma"), IdTurma)
+        Assert.Equal({Drawing.Color.LightSteelBlue, Drawing.Color.Empty}, {IdModulo, outra}.Select(Function(k) mods.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Tag.Pk_ModuloTurma = k).DefaultCellStyle.BackColor))
     End Sub
 
     ' Clicks a button that warns; returns the warning's texts.
@@ -357,7 +362,7 @@ Public Class SumariosTests
                      Acha(Of TextBox)(f, "txtTextoSumario").Text = "Reunião com os formandos"
                      Clica(f, "btGravar")
                  End Sub)
-        Clica(cargos, "btNovo")
+        ClicaOndeSeVe(cargos, "btNovo")
         Assert.Equal("Data inválida.", avisos(0))
         Assert.Contains("Tem que preencher todos os campo para a criação de um sumário.", avisos(1))
         Assert.Equal({Dia(1) & "|Reunião com os formandos"}, Linhas(Grelha("DGSumarios", cargos), 2))

@@ -28,9 +28,16 @@ Namespace Gizmox.WebGUI.Forms
             ChildHost = Me
         End Sub
 
-        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown
+        ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown;
+        ' as on the page, the docked controls lie beneath the placed ones, each kind in the order added, the first on top
+        ' (not in a flow or table)
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
+            If Not TypeOf ChildHost Is SWF.Panel Then
+                For Each c In ChildHost.Controls.Cast(Of SWF.Control)().Where(Function(x) x.Dock <> SWF.DockStyle.None).ToList()
+                    c.SendToBack()
+                Next
+            End If
             PerformLayout()
         End Sub
 

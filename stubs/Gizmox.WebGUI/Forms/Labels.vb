@@ -16,13 +16,12 @@ Namespace Gizmox.WebGUI.Forms
             Hospedar(l)
         End Sub
 
-        ' Mono's label draws no line of text that its height doesn't hold whole (its format's LineLimit), e.g. "Inicio" in a
-        ' 13-px label in an 8.25-pt font: here the line is drawn, as on the page
+        ' Mono's label draws no line of text that its height doesn't hold whole, e.g. "Inicio" in a 13-px label in an 8.25-pt
+        ' font: the native label is at least one line high, cut at the bottom by its control, so its first line shows
         Private Class Etiqueta
             Inherits SWF.Label
-            Public Sub New()
-                Dim f = TryCast(GetType(SWF.Label).GetField("string_format", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Me), StringFormat)
-                If f IsNot Nothing Then f.FormatFlags = f.FormatFlags And Not StringFormatFlags.LineLimit
+            Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As SWF.BoundsSpecified)
+                MyBase.SetBoundsCore(x, y, width, Math.Max(height, SWF.TextRenderer.MeasureText("|", Font).Height), specified)
             End Sub
         End Class
 
