@@ -30,11 +30,12 @@ Namespace Gizmox.WebGUI.Forms
 
         ' a size the designer set under SuspendLayout, then ResumeLayout(False), is laid out when the control is first shown;
         ' as on the page, the docked controls lie beneath the placed ones, each kind in the order added, the first on top
-        ' (not in a flow or table)
+        ' (not in a flow or table); an empty panel of its parent's colour, a see-through layer there, lies beneath too
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             If Not TypeOf ChildHost Is SWF.Panel Then
-                For Each c In ChildHost.Controls.Cast(Of SWF.Control)().Where(Function(x) x.Dock <> SWF.DockStyle.None).ToList()
+                For Each c In ChildHost.Controls.Cast(Of SWF.Control)().Where(Function(x) x.Dock <> SWF.DockStyle.None OrElse
+                        (TypeOf x Is Panel AndAlso x.Controls.Count = 0 AndAlso x.BackgroundImage Is Nothing AndAlso x.BackColor = ChildHost.BackColor)).ToList()
                     c.SendToBack()
                 Next
             End If
