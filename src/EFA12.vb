@@ -108,7 +108,7 @@ Implements IAmReportButton.NomeReduzidoRelatorio
             rpt.SetFormula("CargoDireccao", UserHelper.EscolaTipoOrgaoGestao)
 
             rpt.SetFormula("Estrangeiro", ALU.Id_Nacionalidade <> 620)
-            Dim nacionalidade As New InovarDal.DALMISI.Nacionalidade_Misi(ALU.Id_Naturalidade)
+            Dim nacionalidade As New InovarDal.DALMISI.Nacionalidade_Misi(ALU.Id_NaturalidadePais)
             rpt.SetFormula("Naturalidade", nacionalidade.Nacionalidade)
 
 

@@ -388,6 +388,7 @@ Public Class MatriculasTests
     Public Sub J53_J59_RelatoriosDasMatriculas()
         Dim mat = Matricula()
         Exec(BdItem.Efa, "INSERT INTO ContratosEFA (Fk_Matricula, Clausula, Titulo, Descricao) VALUES (@p0, '1.ª', @p1, 'D')", mat, "Objeto " & Suf)
+        Exec(BdItem.Ident, "UPDATE IdentAluno SET Id_NaturalidadePais = 76 WHERE Pk_IdentAluno = @p0", IdAluno) ' born in Brazil
         Using Abre()
             ReportHelper.Reporting_FK_Turma = 0
             Dim semTurma = Aviso()
@@ -401,7 +402,9 @@ Public Class MatriculasTests
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA09), "EFA09.pdf", Nothing))
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA10), "EFA010.pdf", Sub(f) Clica(f, "btnGuardar")))
             Assert.Contains("Objeto " & Suf, Imprime(GetType(EFA11), "EFA011.pdf", Nothing))
-            Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA12), "anulacaomatricula.pdf", Nothing))
+            Dim anulacao = Imprime(GetType(EFA12), "anulacaomatricula.pdf", Nothing)
+            Assert.Contains("Aluno " & Suf, anulacao)
+            Assert.Contains("Brasileira", anulacao)
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA14), "cartao_estudante.pdf", Nothing))
         End Using
     End Sub
