@@ -140,7 +140,7 @@ Public Class JCriarEditarUtilizador
     End Sub
 
     Private Sub RefreshRoles()
-        Dim strUser As String = Utilizador.UserName
+        Dim strUser As String = Membership.GetUser(Utilizador.ProviderUserKey).UserName
         Dim strRole As String
         ' Every listed role is written back, so an unchecked role is removed even if the user
         ' never had it.

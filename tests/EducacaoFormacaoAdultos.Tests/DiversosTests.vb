@@ -236,11 +236,12 @@ Public Class DiversosTests
             Dim linha = Linhas(Grelha(menu)).FindIndex(Function(x) x.StartsWith(id & "|Quitéria " & Sufixo & "|COORDENADOR EFA|"))
             Assert.True(linha >= 0)
 
-            ' double-click: a new password
+            ' double-click: a new login, password and role in one save
             Dim nome As String = Nothing
+            login = "mudado" & Sufixo
             Responde(Sub(f)
                          nome = Acha(Of TextBox)(f, "txtNomeUtilizador").Text
-                         Preenche(f, Nothing, login, "xyz789", "xyz789")
+                         Preenche(f, Nothing, login, "xyz789", "xyz789", "CONSULTA")
                          Clica(f, "btGravar")
                      End Sub)
             Invoca(CType(Grelha(menu), SWF.Control).Controls(0), "OnCellDoubleClick", New SWF.DataGridViewCellEventArgs(1, linha))
@@ -249,6 +250,7 @@ Public Class DiversosTests
         End Using
         Assert.True(Membership.ValidateUser(login, "xyz789"))
         Assert.False(Membership.ValidateUser(login, "abc123"))
+        Assert.Equal({"CONSULTA", "COORDENADOR EFA"}, Roles.GetRolesForUser(login))
 
         ' signs in on the logon form
         Responde(Sub(j) Clica(j, "BtFechar"))
