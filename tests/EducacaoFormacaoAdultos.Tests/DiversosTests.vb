@@ -297,8 +297,12 @@ Public Class DiversosTests
 
     <Fact>
     Public Sub J90_SincronizaProfessoresComUtilizadores()
-        Dim prof = CInt(Exec(BdItem.Ident, "INSERT INTO Professor (Nome, NomeReduzido) VALUES (@p0, @p1)", "Teodoro Mendes " & Sufixo, "Teodoro"))
+        Dim nif = New Random().Next(100000000, 999999998)
+        Dim prof = CInt(Exec(BdItem.Ident, "INSERT INTO Professor (Nome, NomeReduzido, NumeroContribuinte) VALUES (@p0, @p1, @p2)", "Teodoro Mendes " & Sufixo, "Teodoro", nif))
+        ' GestRec (private) in use: its staff renames that teacher and brings one who is not a teacher yet
+        Exec(BdItem.Sys, "INSERT INTO GestRec.Pessoal (Nome, NumeroContribuinte, Docente) VALUES (@p0, @p1, 1), (@p2, @p3, 1)", "Teodoro Mendes Silva " & Sufixo, nif, "Ulisses Costa " & Sufixo, nif + 1)
         Dim menu As New MenuDiversos
+        UserHelper.EscolaTemProgramaGestRec = False : UserHelper.EscolaTemProgramaGestRecP = True
         Using Abre(menu)
             Separador(menu, 1)
             Assert.True(Acha(Of Panel)(menu, "PAAdmin").Visible)
@@ -308,14 +312,17 @@ Public Class DiversosTests
                                         Clica(f, "BtSim")
                                     End Sub)
             Clica(menu, "lblSincronizar")
-            Assert.Contains(pergunta, Function(t) t.StartsWith("Sincronizar Docentes/Utilizadores?"))
-            Assert.Contains(fim, Function(t) t = "Foi alterado 1 registo com sucesso." OrElse t.StartsWith("Foram alterados "))
+            UserHelper.EscolaTemProgramaGestRecP = False
+            Assert.Contains(pergunta, Function(t) t.StartsWith("Sincronizar Pessoal/Docentes/Utilizadores?"))
+            Assert.Contains(fim, Function(t) t.StartsWith("Foram alterados "))
         End Using
         Dim user = CInt(Valor(BdItem.Ident, "SELECT Fk_Utilizador FROM LigacaoUtilizadorProfessor WHERE Fk_Professor = @p0", prof))
         Dim login = CStr(Valor(BdItem.Utilizadores, "SELECT Login FROM Utilizadores WHERE Id = @p0", user))
         Assert.StartsWith("teodoro.", login)
         Assert.Equal({"PESSOAL DOCENTE"}, Roles.GetRolesForUser(login))
-        Assert.Equal("Teodoro Mendes " & Sufixo, UserNameCache.GetUserFullName(user))
+        Assert.Equal("Teodoro Mendes Silva " & Sufixo, UserNameCache.GetUserFullName(user))
+        Dim novo = Valor(BdItem.Ident, "SELECT Fk_Utilizador FROM LigacaoUtilizadorProfessor JOIN Professor ON Pk_Professor = Fk_Professor WHERE NumeroContribuinte = @p0", nif + 1)
+        Assert.Equal("Ulisses Costa " & Sufixo, UserNameCache.GetUserFullName(CInt(novo)))
     End Sub
 
     Private Shared Function Nativa(g As DataGridView) As SWF.DataGridView

@@ -22,14 +22,32 @@ Namespace InovarServices.GLOBAL_
             Return n
         End Function
 
-        ' O pessoal fica nos programas de pessoal (GestRec, InovarPessoal), que são outros subsistemas; daqui
-        ' sincronizam-se os seus docentes, que estão nos professores, com os utilizadores.
+        ' O pessoal vem primeiro da base de dados do programa de pessoal (GestRec, InovarPessoal), depois
+        ' sincronizam-se os professores com os utilizadores. Devolve quantos registos mudaram.
         Public Function RecuperaActualizaDadosGestRec(idEscola As Integer, temGestRecP As Boolean, nomeTipoUtilizador As String, ip As String, x As Boolean, y As Boolean) As Integer
-            Return SincronizaProfessoresUtilizadores(idEscola, nomeTipoUtilizador, ip, x)
+            Return RecuperaPessoal("GestRec") + SincronizaProfessoresUtilizadores(idEscola, nomeTipoUtilizador, ip, x)
         End Function
 
         Public Function RecuperaActualizaDadosGalmelioPessoal(idEscola As Integer, nomeTipoUtilizador As String, ip As String, x As Boolean, y As Boolean) As Integer
-            Return SincronizaProfessoresUtilizadores(idEscola, nomeTipoUtilizador, ip, x)
+            Return RecuperaPessoal("Pessoal") + SincronizaProfessoresUtilizadores(idEscola, nomeTipoUtilizador, ip, x)
+        End Function
+
+        ' Cada docente do pessoal (tabela Pessoal do fornecedor dado) que ainda não é professor (IDENT, pelo número de
+        ' contribuinte; sem ele não se reconhece) passa a sê-lo; os professores que já o são ficam com o nome do pessoal.
+        Private Shared Function RecuperaPessoal(fornecedor As String) As Integer
+            Dim n = 0
+            For Each r As DataRow In New SubSonic.Query("Pessoal", fornecedor).WHERE("Docente", True).ExecuteDataSet().Tables(0).Rows
+                If CStr(r("NumeroContribuinte")) = "" Then Continue For
+                Dim nomes = SQL.Q(BdItem.Ident, "SELECT Nome FROM Professor WHERE NumeroContribuinte = @p0", r("NumeroContribuinte")).Rows.Cast(Of DataRow).Select(Function(p) p("Nome")).ToList()
+                If nomes.Count = 0 Then
+                    SQL.X(BdItem.Ident, "INSERT INTO Professor (Nome, NumeroContribuinte) VALUES (@p0, @p1)", r("Nome"), r("NumeroContribuinte"))
+                    n += 1
+                ElseIf nomes.Any(Function(nome) Not r("Nome").Equals(nome)) Then
+                    SQL.X(BdItem.Ident, "UPDATE Professor SET Nome = @p0 WHERE NumeroContribuinte = @p1", r("Nome"), r("NumeroContribuinte"))
+                    n += 1
+                End If
+            Next
+            Return n
         End Function
 
         ' "Maria da Silva Santos" dá "maria.santos"
