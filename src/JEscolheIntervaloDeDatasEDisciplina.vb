@@ -56,7 +56,7 @@ Public Class JEscolheIntervaloDeDatasEDisciplina
         Me.Dispose()
 
         Dim downloadType As DownloadContentType
-        ' Excel unchecked means a document download.
+        ' Excel unchecked means a PDF download.
         If ckbExcel.Checked = True Then
             downloadType = DownloadContentType.Excel
         Else

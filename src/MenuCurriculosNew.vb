@@ -463,7 +463,7 @@ Public Class MenuCurriculosNew
         If DGAreasPorCurso.CurrentRow Is Nothing Then Exit Sub
         Dim AlunosIncritos As Boolean = Service.VerificaAlunosIncritos(_Pk_Turma)
 
-        ' Galmelio users may delete modules of a class with enrolled students after the password
+        ' Inovar users may delete modules of a class with enrolled students after the password
         ' dialog. Everyone else is stopped by the check below.
         If UserHelper.TipoUtilizadorProgramaInovar Then
             If AlunosIncritos Then
@@ -574,7 +574,7 @@ Public Class MenuCurriculosNew
         If DGAreasPorCurso.CurrentRow Is Nothing Then Exit Sub
         Dim AlunosIncritos As Boolean = Service.VerificaAlunosIncritos(_Pk_Turma)
 
-        ' Same rule as for professional modules: only Galmelio users get past enrolled students,
+        ' Same rule as for professional modules: only Inovar users get past enrolled students,
         ' through the password dialog.
         If UserHelper.TipoUtilizadorProgramaInovar Then
             If AlunosIncritos Then

@@ -18,7 +18,7 @@ Public Class frmLogin
 
     Private Sub frmLogin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' The form offers no submit button. Users are sent to the student application instead.
+        ' The OK button stays hidden: Enter in the password box signs in through it.
         cmdOK.Visible = False
 
         PersonalizaLogin()
