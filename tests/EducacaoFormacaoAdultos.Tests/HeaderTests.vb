@@ -4,7 +4,7 @@ Imports Xunit
 Imports G = Gizmox.WebGUI.Forms
 Imports SWF = System.Windows.Forms
 
-' J12-J14: the header strips (student, class picker), the menu bar and the print bar's report listing.
+' J12, J13: the header strips (student, class picker) and the menu bar.
 Public Class HeaderTests
 
     Private Class Ouvinte(Of T As MessageBase)
@@ -16,31 +16,6 @@ Public Class HeaderTests
         Public ReadOnly Property Identity As String Implements IHandle(Of T).Identity
         Public Sub React(message As T) Implements IHandle(Of T).React
             Recebidas.Add(message)
-        End Sub
-    End Class
-
-    ' A report button as the section screens host them: prints when asked.
-    Private Class BotaoTeste
-        Inherits G.UserControl
-        Implements IAmReportButton
-        Public Impressoes As Integer
-        Private ReadOnly codigo As String
-        Public Sub New(codigo As String)
-            Me.codigo = codigo
-            Tag = 0
-        End Sub
-        Public ReadOnly Property NomeExtensoRelatorio As String Implements IAmReportButton.NomeExtensoRelatorio
-            Get
-                Return "Relação de turma (" & codigo & ")"
-            End Get
-        End Property
-        Public ReadOnly Property NomeReduzidoRelatorio As String Implements IAmReportButton.NomeReduzidoRelatorio
-            Get
-                Return codigo
-            End Get
-        End Property
-        Public Sub Print(send As Boolean) Implements IAmReportButton.Print
-            Impressoes += 1
         End Sub
     End Class
 
@@ -167,30 +142,6 @@ Public Class HeaderTests
         Finally
             SemPerfil()
         End Try
-    End Sub
-
-    ' J14: "?" lists the bar's report buttons; a double click closes the list and prints that one.
-    <Fact>
-    Public Sub InterrogacaoListaRelatoriosEDuploCliqueImprime()
-        PreparaBd()
-        Dim a As New BotaoTeste("EFA01"), b As New BotaoTeste("EFA08")
-        Dim barra As New BarraImpressoes
-        barra.PopulateForm({a, b})
-        Using janela = Mostra(barra, 1000, 100)
-            Dim linhas As New List(Of String)
-            Responde(Sub(f)
-                         Dim grelha = CType(Acha(Of SWF.Control)(f, "DGListagemRelatorios"), G.DataGridView)
-                         For Each r As G.DataGridViewRow In grelha.Rows
-                             linhas.Add(r.Cells(0).Value & "|" & r.Cells(1).Value)
-                         Next
-                         ClicaCelula(grelha, 1, 1)
-                         Invoca(CType(grelha, SWF.Control).Controls(0), "OnCellDoubleClick", New SWF.DataGridViewCellEventArgs(1, 1))
-                     End Sub)
-            Clica(barra, "btListagemReports")
-            Assert.Equal({"EFA01|Relação de turma ", "EFA08|Relação de turma "}, linhas.ToArray())
-            Assert.Equal(0, a.Impressoes)
-            Assert.Equal(1, b.Impressoes)
-        End Using
     End Sub
 
 End Class

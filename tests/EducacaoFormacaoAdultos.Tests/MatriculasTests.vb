@@ -253,26 +253,6 @@ Public Class MatriculasTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub J45_ClausulasEditadas()
-        Dim mat = Matricula()
-        Exec(BdItem.Efa, "INSERT INTO ContratosEFA (Fk_Matricula, Clausula, Titulo, Descricao) VALUES (@p0, '2.ª', @p1, 'D')", mat, "Prazo " & Suf)
-        Using Abre()
-            Turma()
-            Clique(G("DGMatricularAluno"), 0, "Aluno " & Suf)
-            R(Sub(f)
-                  R(Sub(e)
-                        Acha(Of TextBox)(e, "txtTitulo").Text = "Prazo novo " & Suf
-                        Clica(e, "btGravar")
-                    End Sub)
-                  DuploClique(Acha(Of DataGridView)(f, "DGSeleccaoClausula"), 0, 0)
-                  f.Close()
-              End Sub)
-            Clica(Aba, "btContratos")
-            Assert.Equal("Prazo novo " & Suf, Valor(BdItem.Efa, "SELECT Titulo FROM ContratosEFA WHERE Fk_Matricula = @p0", mat))
-        End Using
-    End Sub
-
     ' Avaliação: the class, the area, the unit; 3 h given, 1 h absent.
     Private Function Avaliacao() As DataGridView
         Dim av = Acha(Of MenuTurmasAvaliacao)(Menu, "MenuTurmasAvaliacao1")

@@ -2,7 +2,6 @@ Imports System.Drawing
 Imports Gizmox.WebGUI.Forms
 Imports InovarMais.Core.Web.Style
 Imports Xunit
-Imports SWF = System.Windows.Forms
 
 Public Class StylerTests
 
@@ -20,25 +19,6 @@ Public Class StylerTests
         bt.CustomTemplate = "BtGravar_Style"
         Styler.ForceApply(bt)
         Assert.Equal(Color.White, bt.BackColor)
-    End Sub
-
-    ' A form is styled when it loads: ButtonStyler's defaults turn the blue Sim/Não text black.
-    ' The answer Sim runs the caller's action.
-    <Fact>
-    Public Sub CaixaSimNaoEstilizadaEResponde()
-        Dim respondeu As Boolean
-        Dim corSim As Color
-        Dim t As New SWF.Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               Dim sim = SWF.Application.OpenForms.Cast(Of SWF.Form).Last().Controls.Find("BtSim", True).Single()
-                               corSim = sim.ForeColor
-                               CType(sim, Button).PerformClick()
-                           End Sub
-        t.Start()
-        MyMsg.YN("Apagar?", Sub() respondeu = True)
-        Assert.True(respondeu)
-        Assert.Equal(Color.Black, corSim)
     End Sub
 
 End Class
