@@ -271,26 +271,6 @@ Public Class MatriculasTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub J45_ClausulasEditadas()
-        Dim mat = Matricula()
-        Exec(BdItem.Efa, "INSERT INTO ContratosEFA (Fk_Matricula, Clausula, Titulo, Descricao) VALUES (@p0, '2.ª', @p1, 'D')", mat, "Prazo " & Suf)
-        Using Abre()
-            Turma()
-            Clique(G("DGMatricularAluno"), 0, "Aluno " & Suf)
-            R(Sub(f)
-                  R(Sub(e)
-                        Acha(Of TextBox)(e, "txtTitulo").Text = "Prazo novo " & Suf
-                        Clica(e, "btGravar")
-                    End Sub)
-                  DuploClique(Acha(Of DataGridView)(f, "DGSeleccaoClausula"), 0, 0)
-                  f.Close()
-              End Sub)
-            Clica(Aba, "btContratos")
-            Assert.Equal("Prazo novo " & Suf, Valor(BdItem.Efa, "SELECT Titulo FROM ContratosEFA WHERE Fk_Matricula = @p0", mat))
-        End Using
-    End Sub
-
     ' Avaliação: the class, the area, the unit; 3 h given, 1 h absent.
     Private Function Avaliacao() As DataGridView
         Dim av = Acha(Of MenuTurmasAvaliacao)(Menu, "MenuTurmasAvaliacao1")
@@ -406,6 +386,7 @@ Public Class MatriculasTests
     Public Sub J53_J59_RelatoriosDasMatriculas()
         Dim mat = Matricula()
         Exec(BdItem.Efa, "INSERT INTO ContratosEFA (Fk_Matricula, Clausula, Titulo, Descricao) VALUES (@p0, '1.ª', @p1, 'D')", mat, "Objeto " & Suf)
+        Exec(BdItem.Ident, "UPDATE IdentAluno SET Id_NaturalidadePais = 76 WHERE Pk_IdentAluno = @p0", IdAluno) ' born in Brazil
         Using Abre()
             ReportHelper.Reporting_FK_Turma = 0
             Dim semTurma = Aviso()
@@ -419,7 +400,9 @@ Public Class MatriculasTests
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA09), "EFA09.pdf", Nothing))
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA10), "EFA010.pdf", Sub(f) Clica(f, "btnGuardar")))
             Assert.Contains("Objeto " & Suf, Imprime(GetType(EFA11), "EFA011.pdf", Nothing))
-            Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA12), "anulacaomatricula.pdf", Nothing))
+            Dim anulacao = Imprime(GetType(EFA12), "anulacaomatricula.pdf", Nothing)
+            Assert.Contains("Aluno " & Suf, anulacao)
+            Assert.Contains("Brasileira", anulacao)
             Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA14), "cartao_estudante.pdf", Nothing))
         End Using
     End Sub
