@@ -157,7 +157,7 @@ Public Class SumariosTests
         ' the same unit again in the class, without summaries, is not shaded with the first
         Dim outra = Exec(BdItem.Efa, "INSERT INTO ModuloTurma (Fk_Modulo, Fk_Turma) SELECT Fk_Modulo, Fk_Turma FROM ModuloTurma WHERE Pk_ModuloTurma = @p0", IdModulo)
         Escolhe(Acha(Of ComboBox)(Janela, "cmbTurma"), IdTurma)
-        Assert.Equal({Drawing.Color.LightSteelBlue, Drawing.Color.Empty}, {IdModulo, outra}.Select(Function(k) mods.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Tag.Pk_ModuloTurma = k).DefaultCellStyle.BackColor))
+        Assert.Equal({Drawing.Color.LightSteelBlue, Drawing.Color.Empty}, {IdModulo, outra}.Select(Function(k) mods.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Tag.Pk_ModuloTurma = k AndAlso r.Tag.Tipo = "Escolar").DefaultCellStyle.BackColor))
     End Sub
 
     ' Clicks a button that warns; returns the warning's texts.
