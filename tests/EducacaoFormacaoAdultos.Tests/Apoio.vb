@@ -110,7 +110,7 @@ Public Module Apoio
 
     ' A person's click in the middle of the named button: no other control is drawn over it there, then it is clicked.
     Public Sub ClicaOndeSeVe(janela As SWF.Control, nome As String)
-        Dim b = janela.Controls.Find(nome, True).First(), alvo = b.TopLevelControl
+        Dim b = Acha(Of SWF.Control)(janela, nome), alvo = b.TopLevelControl
         Dim p = b.PointToScreen(New Drawing.Point(b.Width \ 2, b.Height \ 2))
         Do
             Dim f = alvo.GetChildAtPoint(alvo.PointToClient(p), SWF.GetChildAtPointSkip.Invisible)
