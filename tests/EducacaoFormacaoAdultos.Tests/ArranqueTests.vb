@@ -204,6 +204,7 @@ Public Class ArranqueTests
             Assert.Equal("Docente", UserHelper.TipoTipoUtilizadorPrograma)
         Finally
             f.Session.IsLoggedOn = False
+            UserHelper.TipoUtilizadorProgramaProfessor = False
             janela.Close()
             Exec(BdItem.Ident, "DELETE FROM LigacaoUtilizadorProfessor WHERE Fk_Utilizador = @p0", id)
             Exec(BdItem.Ident, "DELETE FROM Professor WHERE Pk_Professor = @p0", prof)
