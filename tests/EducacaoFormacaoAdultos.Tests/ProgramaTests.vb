@@ -113,7 +113,7 @@ Public Class ProgramaTests
             Assert.True(ecra(conteudo).Contains(ecra(Acha(Of SWF.Control)(alunos, "grpContactos"))))
             Abre(Of MenuTurmas)(janela, "lblTurmas", "DGPercursos", "Programa " & Suf)
             ' Sumários: the class picked in the header strip (a hidden one of Cursos/Turmas has the same name)
-            Abre(Of MenuSumarios)(janela, "lblSumarios", "DGListaAreas", "UP" & Suf, Sub(s) CType(janela, SWF.Control).Controls.Find("cmbTurma", True).OfType(Of ComboBox).Single(Function(c) c.Visible).SelectedValue = IdTurma)
+            Abre(Of MenuSumarios)(janela, "lblSumarios", "DGListaAreas", "UP" & Suf, Sub(s) CType(CType(janela, SWF.Control).Controls.Find("cmbTurma", True).Single(Function(c) c.Visible), ComboBox).SelectedValue = IdTurma)
             Dim actas = Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
             ' J14: "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
             ClicaCelula(Acha(Of DataGridView)(actas, "DGListagemActas"), 0, 0)

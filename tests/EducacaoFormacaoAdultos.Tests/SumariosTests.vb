@@ -370,7 +370,7 @@ Public Class SumariosTests
 
         ClicaCelula(Grelha("DGSumarios", cargos), 0, 0)
         Dim pergunta = Responde(Sub(f) Clica(f, "BtSim"))
-        Clica(cargos, "btApagar")
+        ClicaOndeSeVe(cargos, "btApagar")
         Assert.Contains("Deseja apagar este sumário?", pergunta)
         Assert.Equal(0, Grelha("DGSumarios", cargos).Rows.Count)
     End Sub

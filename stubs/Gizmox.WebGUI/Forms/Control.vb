@@ -80,6 +80,23 @@ Namespace Gizmox.WebGUI.Forms
             If p IsNot Nothing AndAlso CType(p, Control).Carregado Then OnLoad(EventArgs.Empty)
         End Sub
 
+        ' Visible is the control's own setting, as in the framework, and not Windows Forms' (False while a parent is hidden)
+        Private mVisivel As Boolean = True
+
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            mVisivel = value
+            MyBase.SetVisibleCore(value)
+        End Sub
+
+        Public Shadows Property Visible As Boolean
+            Get
+                Return mVisivel
+            End Get
+            Set(value As Boolean)
+                MyBase.Visible = value
+            End Set
+        End Property
+
         ' makes c the native control this Gizmox control shows; its events are re-raised on Me
         Protected Sub Hospedar(c As SWF.Control)
             Inner = c
