@@ -1,4 +1,6 @@
 ' Stand-in for Gizmox.WebGUI.Forms DateTimePicker and MonthCalendar: each hosts its native control
+Imports System.Drawing
+Imports System.Reflection
 Imports SWF = System.Windows.Forms
 
 Namespace Gizmox.WebGUI.Forms
@@ -10,6 +12,7 @@ Namespace Gizmox.WebGUI.Forms
 
         Public Sub New()
             Hospedar(d)
+            MonthCalendar.MostrarDias(CType(GetType(SWF.DateTimePicker).GetField("month_calendar", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), SWF.MonthCalendar))
             AddHandler d.ValueChanged, Sub(s, e) RaiseEvent ValueChanged(Me, e)
         End Sub
 
@@ -53,9 +56,18 @@ Namespace Gizmox.WebGUI.Forms
         ' DateChanged is a person's pick, not a date the program sets
         Public Sub New()
             Hospedar(m)
+            MostrarDias(m)
+            AddHandler m.SizeChanged, Sub(s, e) Size = m.Size
             AddHandler m.DateChanged, Sub(s, e)
                                           If Not definindo Then RaiseEvent DateChanged(Me, e)
                                       End Sub
+        End Sub
+
+        ' as in Windows Forms, the calendar is the size its font gives a month (Mono's native one keeps it), not the
+        ' designer's: at 8.25 a week is wider than INSERIR DATA's 157 px, which hid its last day
+        Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As SWF.BoundsSpecified)
+            If m IsNot Nothing Then width = m.Width : height = m.Height
+            MyBase.SetBoundsCore(x, y, width, height, specified)
         End Sub
 
         ' the single selected date
@@ -91,6 +103,14 @@ Namespace Gizmox.WebGUI.Forms
                 Define(Sub() m.SelectionRange = New SWF.SelectionRange(value.Start, value.End))
             End Set
         End Property
+
+        ' Mono lays the days in cells one font height high and draws only whole lines there, so a font whose line is taller
+        ' than its height (Tahoma or DejaVu Sans at 8.25) showed no weekdays or days: a day may reach past its cell, and a
+        ' weekday's name wider than its cell ("segunda") breaks, its first line showing ("seg")
+        Friend Shared Sub MostrarDias(c As SWF.MonthCalendar)
+            Dim f = CType(GetType(SWF.MonthCalendar).GetField("centered_format", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c), StringFormat)
+            f.FormatFlags = f.FormatFlags And Not (StringFormatFlags.LineLimit Or StringFormatFlags.NoWrap)
+        End Sub
 
         Private Sub Define(a As Action)
             definindo = True
