@@ -115,6 +115,8 @@ Public Class ProgramaTests
             ' Sumários: the class picked in the header strip (a hidden one of Cursos/Turmas has the same name)
             Abre(Of MenuSumarios)(janela, "lblSumarios", "DGListaAreas", "UP" & Suf, Sub(s) CType(CType(janela, SWF.Control).Controls.Find("cmbTurma", True).Single(Function(c) c.Visible), ComboBox).SelectedValue = IdTurma)
             Dim actas = Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
+            ' the print bar fills its 25-px table row, as designed (no margin unless one is set)
+            Assert.Equal(25, Acha(Of SWF.Control)(actas, "BarraImpressoes1").Height)
             ' J14: "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
             ClicaCelula(Acha(Of DataGridView)(actas, "DGListagemActas"), 0, 0)
             Dim pdf = Download("convocatoria.pdf")

@@ -224,6 +224,13 @@ Namespace Gizmox.WebGUI.Forms
             End Set
         End Property
 
+        ' no margin unless the designer sets one (Windows Forms: 3 px a side, which a table or flow leaves around its children)
+        Protected Overrides ReadOnly Property DefaultMargin As SWF.Padding
+            Get
+                Return SWF.Padding.Empty
+            End Get
+        End Property
+
         Public Shadows Property Margin As Padding
             Get
                 Return MyBase.Margin
