@@ -15,12 +15,18 @@ need=()
 command -v mono >/dev/null && [[ -f /usr/lib/mono/4.5/System.Web.dll ]] || need+=(mono-complete)
 command -v xvfb-run >/dev/null || need+=(xvfb xauth)
 command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb-server)
+[[ -f /usr/share/wine/fonts/tahoma.ttf ]] || need+=(fonts-wine)
+[[ -d /usr/share/fonts/truetype/liberation ]] || need+=(fonts-liberation)
 # ./run.sh web: Mono's ASP.NET through Debian's FastCGI server behind lighttpd (Debian's xsp4 4.2 no longer starts on Mono 6.8)
 [[ ${1:-} == web ]] && { command -v fastcgi-mono-server4 >/dev/null || need+=(mono-fastcgi-server4); command -v lighttpd >/dev/null || need+=(lighttpd); }
 if ((${#need[@]})); then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
 fi
+
+# The designers' font, Tahoma: Wine's, in a folder fontconfig reads only when told (Arial is Liberation Sans)
+export FONTCONFIG_FILE="$build/fonts.conf"
+echo '<fontconfig><include>/etc/fonts/fonts.conf</include><dir>/usr/share/wine/fonts</dir></fontconfig>' > "$FONTCONFIG_FILE"
 
 # MariaDB of its own: data folder and socket under .build, listening on 127.0.0.1 only
 db="$build/mariadb"; sock="$db/mysqld.sock"; port=3306
