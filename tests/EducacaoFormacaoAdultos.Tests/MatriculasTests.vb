@@ -81,6 +81,17 @@ Public Class MatriculasTests
         SWF.Application.DoEvents()
     End Sub
 
+    ' A person's click on INSERIR DATA's calendar, at its first point in the area (and, for a day, on the date) asked for.
+    Private Sub ClicaCalendario(f As SWF.Form, area As SWF.MonthCalendar.HitArea, Optional dia As Date = Nothing)
+        Dim c = DirectCast(Acha(Of SWF.Control)(f, "MonthCalendar1").Controls(0), SWF.MonthCalendar)
+        Dim p = (From x In Enumerable.Range(0, c.Width) From y In Enumerable.Range(0, c.Height) Let h = c.HitTest(x, y)
+                 Where h.HitArea = area AndAlso (area <> SWF.MonthCalendar.HitArea.Date OrElse h.Time = dia) Select New Drawing.Point(x, y)).First()
+        Dim e As New SWF.MouseEventArgs(SWF.MouseButtons.Left, 1, p.X, p.Y, 0)
+        Invoca(c, "OnMouseDown", e)
+        Invoca(c, "OnMouseUp", e)
+        SWF.Application.DoEvents()
+    End Sub
+
     Private Sub Enter(caixa As TextBox)
         Invoca(CType(caixa, SWF.Control).Controls(0), "OnKeyDown", New SWF.KeyEventArgs(SWF.Keys.Enter))
         SWF.Application.DoEvents()
@@ -178,14 +189,18 @@ Public Class MatriculasTests
               End Sub)
             DuploClique(g, 3, i)
             Assert.Equal(New Date(2025, 2, 10), CDate(Valor(BdItem.Efa, "SELECT Data FROM Matricula WHERE Pk_Matricula = @p0", mat)))
+            ' the calendar opens on today: its arrow shows the next month, the dialog staying open, and a day picks that day
+            Dim dia = Today.AddDays(1 - Today.Day).AddMonths(1).AddDays(13), aberta = True
             i = Clique(g, 0, "Aluno " & Suf)
             R(Sub(f)
-                  Acha(Of MaskedTextBox)(f, "txtData").Text = "30-11-2025"
-                  Clica(f, "cmdOK")
+                  ClicaCalendario(f, SWF.MonthCalendar.HitArea.NextMonthButton)
+                  aberta = Not f.IsDisposed
+                  ClicaCalendario(f, SWF.MonthCalendar.HitArea.Date, dia)
               End Sub)
             DuploClique(g, 6, i)
-            Assert.Equal(New Date(2025, 11, 30), CDate(Valor(BdItem.Efa, "SELECT DataFinalizacaoDeCurso FROM Matricula WHERE Pk_Matricula = @p0", mat)))
-            Assert.Contains("Aluno " & Suf & "|10-02-2025|30-11-2025", Linhas(g, 0, 3, 6))
+            Assert.True(aberta)
+            Assert.Equal(dia, CDate(Valor(BdItem.Efa, "SELECT DataFinalizacaoDeCurso FROM Matricula WHERE Pk_Matricula = @p0", mat)))
+            Assert.Contains("Aluno " & Suf & "|10-02-2025|" & dia.ToString("dd-MM-yyyy"), Linhas(g, 0, 3, 6))
             ' situation: 2 needs a date
             i = Clique(g, 0, "Aluno " & Suf)
             Dim semData As List(Of String) = Nothing

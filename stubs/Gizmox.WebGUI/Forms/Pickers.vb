@@ -50,17 +50,15 @@ Namespace Gizmox.WebGUI.Forms
     Public Class MonthCalendar
         Inherits Control
         Private ReadOnly m As New SWF.MonthCalendar With {.MaxSelectionCount = 1}
-        Private definindo As Boolean
         Public Event DateChanged As EventHandler
 
-        ' DateChanged is a person's pick, not a date the program sets
+        ' DateChanged is a person's pick of a day (Mono's DateSelected), not a date the program sets nor the month's
+        ' arrows, which Mono reports as a DateChanged
         Public Sub New()
             Hospedar(m)
             MostrarDias(m)
             AddHandler m.SizeChanged, Sub(s, e) Size = m.Size
-            AddHandler m.DateChanged, Sub(s, e)
-                                          If Not definindo Then RaiseEvent DateChanged(Me, e)
-                                      End Sub
+            AddHandler m.DateSelected, Sub(s, e) RaiseEvent DateChanged(Me, e)
         End Sub
 
         ' as in Windows Forms, the calendar is the size its font gives a month (Mono's native one keeps it), not the
@@ -76,7 +74,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionStart
             End Get
             Set(value As Date)
-                Define(Sub() m.SetDate(value))
+                m.SetDate(value)
             End Set
         End Property
 
@@ -85,7 +83,7 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionStart
             End Get
             Set(value As Date)
-                Define(Sub() m.SelectionStart = value)
+                m.SelectionStart = value
             End Set
         End Property
 
@@ -94,13 +92,13 @@ Namespace Gizmox.WebGUI.Forms
                 Return m.SelectionEnd
             End Get
             Set(value As Date)
-                Define(Sub() m.SelectionEnd = value)
+                m.SelectionEnd = value
             End Set
         End Property
 
         Public WriteOnly Property SelectionRange As SelectionRange
             Set(value As SelectionRange)
-                Define(Sub() m.SelectionRange = New SWF.SelectionRange(value.Start, value.End))
+                m.SelectionRange = New SWF.SelectionRange(value.Start, value.End)
             End Set
         End Property
 
@@ -110,12 +108,6 @@ Namespace Gizmox.WebGUI.Forms
         Friend Shared Sub MostrarDias(c As SWF.MonthCalendar)
             Dim f = CType(GetType(SWF.MonthCalendar).GetField("centered_format", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(c), StringFormat)
             f.FormatFlags = f.FormatFlags And Not (StringFormatFlags.LineLimit Or StringFormatFlags.NoWrap)
-        End Sub
-
-        Private Sub Define(a As Action)
-            definindo = True
-            a()
-            definindo = False
         End Sub
     End Class
 
