@@ -24,9 +24,11 @@ if ((${#need[@]})); then
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
 fi
 
-# The designers' font, Tahoma: Wine's, in a folder fontconfig reads only when told (Arial is Liberation Sans)
+# The designers' font, Tahoma: Wine's, in a folder fontconfig reads only when told (Arial is Liberation Sans); a control
+# with no font of its own takes Mono's "Microsoft Sans Serif", Liberation Sans here (Arial's widths), not the wider DejaVu Sans
 export FONTCONFIG_FILE="$build/fonts.conf"
-echo '<fontconfig><include>/etc/fonts/fonts.conf</include><dir>/usr/share/wine/fonts</dir></fontconfig>' > "$FONTCONFIG_FILE"
+echo '<fontconfig><include>/etc/fonts/fonts.conf</include><dir>/usr/share/wine/fonts</dir>' \
+  '<alias><family>Microsoft Sans Serif</family><prefer><family>Liberation Sans</family></prefer></alias></fontconfig>' > "$FONTCONFIG_FILE"
 
 # MariaDB of its own: data folder and socket under .build, listening on 127.0.0.1 only
 db="$build/mariadb"; sock="$db/mysqld.sock"; port=3306
