@@ -20,8 +20,13 @@ Public Class ASilenceSyncTask
     End Sub
 
     Private Sub RunLongTask(ByVal taskParams As TaskArgs)
-        result = taskParams.LongRunnigTask.Invoke(taskParams.Params)
-        taskFinished = True
+        Try
+            result = taskParams.LongRunnigTask.Invoke(taskParams.Params)
+        Catch ex As Exception
+            result = Nothing
+        Finally
+            taskFinished = True
+        End Try
     End Sub
 
     Public Sub Run(ByVal longRunningTask As FunctNoParams, ByVal followUpAction As Action(Of Object))
@@ -38,8 +43,13 @@ Public Class ASilenceSyncTask
     End Sub
 
     Private Sub RunLongTaskWithouParams(ByVal longTask As FunctNoParams)
-        result = longTask.Invoke()
-        taskFinished = True
+        Try
+            result = longTask.Invoke()
+        Catch ex As Exception
+            result = Nothing
+        Finally
+            taskFinished = True
+        End Try
     End Sub
 
     Private Sub RunAfter(ByVal sender As Object, ByVal e As EventArgs)
