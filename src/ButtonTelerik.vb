@@ -295,9 +295,10 @@ Public Class ButtonTelerik_v2
 
         ' Content is used once. A second Publish without AddContent reports that there are no
         ' records.
+        Dim doc As Byte() = pContent
         pContent = Nothing
 
-        Return pContent
+        Return doc
     End Function
 
     Public Sub HideWarningMessage()
