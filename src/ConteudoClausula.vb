@@ -30,6 +30,7 @@ Public Class ConteudoClausula
         PopulateLabels()
 
         txtDescricaoClausula.Text = DescricaoClausula
+        BtGravar.Enabled = False
         ' Only users who are neither administrator nor EFA coordinator lose the save button and
         ' get read-only text.
         If Not UserHelper.TipoUtilizadorProgramaAdministrador And Not UserHelper.TipoUtilizadorProgramaCoordenadorEFA Then
