@@ -40,7 +40,7 @@ Public Class DBFileResourceHandle
 
     Protected Overrides ReadOnly Property UseAuthentication() As Boolean
         Get
-            Return False
+            Return True
         End Get
     End Property
 
