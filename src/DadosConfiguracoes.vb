@@ -15,6 +15,7 @@ Public Class DadosConfiguracoes
     ''' This matches the close-callback signature, so it can be passed to MyMsg.W.
     ''' </summary>
     Private Sub PopulateForm(sender As Object, e As FormClosedEventArgs)
+        Preenchido = False
         PopulateForm()
     End Sub
 
