@@ -56,16 +56,12 @@ Public Class EB068
                 stream.Read(img, 0, bytesData)
                 stream.Close()
                 stream.Dispose()
-                ' A failed write is caught and ignored, and the PDF has already been sent by then.
-                Try
-                    ' FileMode.Create overwrites any existing file at this path.
-                    Using FS As New FileStream(mypath, FileMode.Create, FileAccess.ReadWrite)
-                        FS.Write(img, 0, img.Length)
-                        FS.Flush()
-                    End Using
-                Catch ex As Exception
-
-                End Try
+                ' A failed write is passed on to the caller, and the PDF has already been sent by then.
+                ' FileMode.Create overwrites any existing file at this path.
+                Using FS As New FileStream(mypath, FileMode.Create, FileAccess.ReadWrite)
+                    FS.Write(img, 0, img.Length)
+                    FS.Flush()
+                End Using
             End Using
 
         End Using
