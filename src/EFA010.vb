@@ -213,6 +213,7 @@ Public Class EFA010
         ' Always exported as PDF under the fixed name "EFA010". _pdf is Nothing when Publish stops
         ' on warnings.
         _pdf = PublishWithFileName(c2, _send, DownloadContentType.PDF, ".pdf", "EFA010")
+        _send = True
     End Sub
 
     ''' <summary>
@@ -300,6 +301,7 @@ Public Class EFA010
         ' Fixed file name "EFA010b" keeps the funded certificate distinguishable from the standard
         ' one.
         _pdf = PublishWithFileName(c2, _send, DownloadContentType.PDF, ".pdf", "EFA010b")
+        _send = True
     End Sub
 
 End Class
