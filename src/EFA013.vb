@@ -128,7 +128,7 @@ Public Class EFA013
             .ListaDados = lstDados,
             .Local = escola.LocalidadeImpressao,
             .Morada = "",
-            .Naturalidade = New DALMISI.Nacionalidade_Misi(aluno.Id_Naturalidade).Nacionalidade,
+            .Naturalidade = New DALMISI.Nacionalidade_Misi(aluno.Id_NaturalidadePais).Nacionalidade,
             .NomeAluno = aluno.Nome,
             .NomeEE = pai,
             .NomeMod = "SEC008",
