@@ -33,7 +33,7 @@ Partial Class EFA13
         Me.btEFA12.Name = "btEFA12"
         Me.btEFA12.Size = New System.Drawing.Size(40, 25)
         Me.btEFA12.TabIndex = 0
-        Me.btEFA12.Text = "EFA12"
+        Me.btEFA12.Text = "EFA13"
         Me.ToolTip1.SetToolTip(Me.btEFA12, "Requerimento de anulação de matricula por disciplina")
         '
         'EFA13
