@@ -37,6 +37,7 @@ Partial Public Class EFA17
     Public Sub Print(send As Boolean) Implements IAmReportButton.Print
         _send = send
         Print()
+        _send = True
     End Sub
 
     Private Sub Print()
@@ -72,7 +73,7 @@ Partial Public Class EFA17
                 R109.DataDefinition.FormulaFields("DataReuniao").Text = "'" & oEPA.Data.To_ddmmyyyy_ZeroPadded & "'"
                 R109.DataDefinition.FormulaFields("HorasReuniao").Text = "'" & oEPA.Hora & "'"
                 R109.DataDefinition.FormulaFields("Sala").Text = saltitos.ToCrystal
-                R109.DataDefinition.FormulaFields("Turma").Text = "'" & oT.Nome & "'"
+                R109.DataDefinition.FormulaFields("Turma").Text = oT.Nome.ToCrystal
                 ' Subreport 0 lists the agenda from the table built by ImprimeMapa109.
                 R109.Subreports(0).Database.Tables(0).SetDataSource(dt)
                 R109.DataDefinition.FormulaFields("Freguesia").Text = UserHelper.EscolaMoradaEscola.ToCrystal
@@ -85,7 +86,16 @@ Partial Public Class EFA17
                 R109.Subreports(2).DataDefinition.FormulaFields("TelEscola").Text = UserHelper.EscolaTelefoneEscola.ToCrystal
                 R109.Subreports(2).DataDefinition.FormulaFields("FaxEscola").Text = UserHelper.EscolaFaxEscola.ToCrystal
                 R109.Subreports(2).DataDefinition.FormulaFields("EmailEscola").Text = UserHelper.EscolaEmailEscola.ToCrystal
-                SendFile(R109, "convocatoria.pdf", DownloadContentType.PDF)
+                If _send Then
+                    SendFile(R109, "convocatoria.pdf", DownloadContentType.PDF)
+                Else
+                    Using st = R109.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
+                        Using ms As New IO.MemoryStream()
+                            st.CopyTo(ms)
+                            _pdf = ms.ToArray()
+                        End Using
+                    End Using
+                End If
             End Using
         End Using
     End Sub
