@@ -162,7 +162,9 @@ Partial Public Class EFA18
                 Me._pdf = Zip.CompressStreamsToByteArray({x}.ToList, ".doc")
             End If
 
-            SendFile(_pdf, NomeReduzidoRelatorio & _extensao, Me._tipo)
+            If Me._send Then
+                SendFile(_pdf, NomeReduzidoRelatorio & _extensao, Me._tipo)
+            End If
 
         End Using
 
@@ -233,6 +235,6 @@ Partial Public Class EFA18
 #End Region
 
     Private Sub btEFA01_Click(sender As Object, e As EventArgs) Handles btEFA01.Click
-        Print()
+        Print(True)
     End Sub
 End Class
