@@ -55,11 +55,13 @@ Public Class EFA19
 #Region "Methods"
     Private Sub Print()
         'Chama a form que vai buscar a data
-        Dim form As New JEscolheData()
-        ' The report is built only when the dialog raises PassaDatas with a date. Closing it
-        ' without a date produces nothing.
-        AddHandler form.PassaDatas, AddressOf Print
-        form.ShowDialog()
+        Using form As New JEscolheData()
+            ' The report is built only when the dialog raises PassaDatas with a date. Closing it
+            ' without a date produces nothing.
+            AddHandler form.PassaDatas, AddressOf Print
+            form.ShowDialog()
+            RemoveHandler form.PassaDatas, AddressOf Print
+        End Using
     End Sub
 
     Private Sub Print(data As Date)
@@ -122,6 +124,7 @@ Public Class EFA19
             Where(DAL.DALEducacaoFormacaoAdultos.Sumario.Columns.Fk_Modulo).IsEqualTo(idModulo).And(DAL.DALEducacaoFormacaoAdultos.Sumario.Columns.TipoModulo).IsEqualTo("Escolar").ExecuteAsCollection(Of DAL.DALEducacaoFormacaoAdultos.SumarioCollection)()
 
         Dim listSumarios = (From s In pListaSumarios Select s.Pk_Sumario).Distinct().ToList()
+        listSumarios.Add(-1)
         ' Absences marked Recuperada = 1 are excluded, so recovered absences never reduce attended
         ' hours.
         Dim pListaAusencias = DAL.DALEducacaoFormacaoAdultos.DB.Select().From(DAL.DALEducacaoFormacaoAdultos.Ausencia.Schema). _
@@ -257,6 +260,7 @@ Public Class EFA19
             Where(DAL.DALEducacaoFormacaoAdultos.Sumario.Columns.Fk_Modulo).IsEqualTo(idModulo).And(DAL.DALEducacaoFormacaoAdultos.Sumario.Columns.TipoModulo).IsEqualTo("Profissional").ExecuteAsCollection(Of DAL.DALEducacaoFormacaoAdultos.SumarioCollection)()
 
         Dim listSumarios = (From s In pListaSumarios Select s.Pk_Sumario).Distinct().ToList()
+        listSumarios.Add(-1)
         Dim pListaAusencias = DAL.DALEducacaoFormacaoAdultos.DB.Select().From(DAL.DALEducacaoFormacaoAdultos.Ausencia.Schema). _
             Where(DAL.DALEducacaoFormacaoAdultos.Ausencia.Columns.Fk_Sumario).In(listSumarios).And(DAL.DALEducacaoFormacaoAdultos.Ausencia.Columns.Recuperada).IsNotEqualTo(1).ExecuteAsCollection(Of DAL.DALEducacaoFormacaoAdultos.AusenciaCollection).GetList()
 
