@@ -11,7 +11,7 @@ Friend Class EmbededResourceLoader
             If resourceStream Is Nothing Then
                 Return ""
             Else
-                Using reader = New StreamReader(resourceStream, Encoding.UTF7)
+                Using reader = New StreamReader(resourceStream, Encoding.UTF8)
                     Return reader.ReadToEnd
                 End Using
             End If

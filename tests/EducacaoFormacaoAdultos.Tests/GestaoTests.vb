@@ -80,6 +80,7 @@ Public Class GestaoTests
             Dim dados = DirectCast(Acha(Of DataGridView)(menu, "dgvDados").DataSource, DataTable)
             ' Personal data hidden at start (and not logged), the ids never shown.
             Assert.True(dados.Columns.Contains("Turma"))
+            Assert.True(dados.Columns.Contains("Início Turma"))
             Assert.False(dados.Columns.Contains("Nome"))
             Assert.False(dados.Columns.Contains("IdAluno"))
             Assert.Equal(False, Linha(Acha(Of DataGridView)(menu, "dgvFiltros"), "Email").Cells(0).Value)
