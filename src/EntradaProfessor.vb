@@ -136,11 +136,13 @@ Public Class EntradaProfessor
 
 
     ''' <summary>
-    ''' When the student has no stored photo, the current background image is kept.
+    ''' When the student has no stored photo, the default user image is shown.
     ''' </summary>
     Private Sub FillFoto(pkAluno As Integer)
         If (sAluno.VerificaAlunoTemFoto(pkAluno)) Then
             Me.picboxFotografia.BackgroundImage = New DBFileResourceHandle(pkAluno)
+        Else
+            Me.picboxFotografia.BackgroundImage = MyResources.GetImage(MyResourcesImages.LogoUser)
         End If
         Me.picboxFotografia.Update()
     End Sub
