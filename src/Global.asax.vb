@@ -56,6 +56,7 @@ Public Class Global_asax
         Dim anonimizador As New AnonimizadorBDs(bds)
         Dim result = anonimizador.Run(False)
         Dim erro = anonimizador.Erro
+        If result = False Then GravaMostraErrosNaActualizacao(erro)
     End Sub
 
     Private Sub SetConnectionString()
@@ -135,8 +136,8 @@ Public Class Global_asax
 
     Public Sub Application_Start(ByVal sender As Object, ByVal e As EventArgs)
         Styler.EnableWith(Assembly.GetExecutingAssembly())
-        SendAppStartInfo()
         VerificaActualizacao()
+        SendAppStartInfo()
         Dim anonymous = ConfigurationManager.AppSettings("runAnonymized")
         If Not String.IsNullOrWhiteSpace(anonymous) Then
             If {"true", "1"}.Contains(anonymous.ToLower) Then
@@ -192,14 +193,14 @@ Public Class Global_asax
             sb = sb.AppendLine(info.StackTrace)
 
             If innerException.Data IsNot Nothing Then
-                For i As Integer = 0 To innerException.Data.Count - 1
-                    info.Data = info.Data & innerException.Data.Keys(i).ToString() & ": " & innerException.Data.Values(i).ToString() & Environment.NewLine
+                For Each entry As System.Collections.DictionaryEntry In innerException.Data
+                    info.Data = info.Data & entry.Key.ToString() & ": " & entry.Value.ToString() & Environment.NewLine
                 Next
                 sb = sb.Append("Data: " & Environment.NewLine & info.Data)
             End If
 
             info.Source = innerException.Source
-            info.Target = innerException.TargetSite.DeclaringType.FullName & " / " & innerException.TargetSite.MetadataToken.ToString
+            info.Target = If(innerException.TargetSite IsNot Nothing, innerException.TargetSite.DeclaringType.FullName & " / " & innerException.TargetSite.MetadataToken.ToString, String.Empty)
 
             sb = sb.AppendLine("Source: " & innerException.Source)
             sb = sb.AppendLine("Target: " & info.Target)
@@ -208,9 +209,13 @@ Public Class Global_asax
         End While
 
         'escreve no event log
-        Dim elog As New EventLog()
-        elog.Source = lastException.Source
-        elog.WriteEntry(sb.ToString(), EventLogEntryType.Error)
+        Try
+            Dim elog As New EventLog()
+            elog.Source = lastException.Source
+            elog.WriteEntry(sb.ToString(), EventLogEntryType.Error)
+        Catch ex As Exception
+            ' sem acesso ao event log; o erro continua a ser enviado abaixo
+        End Try
 
         keen.Send(AppItem.Ed_Adultos, SQL.GetConnectionString(BdItem.Efa), infos)
     End Sub
