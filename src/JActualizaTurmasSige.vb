@@ -53,11 +53,11 @@ Public Class JActualizaTurmasSige
 
         DGEscolas.Clear()
 
-        ' When the school has no stored abbreviation, the box keeps whatever text it already had.
+        ' When the school has no stored abbreviation, the box is cleared.
         Dim dic As Dictionary(Of Integer, String) = _ServicoLog.DaListaAbreviaturasEscolaSIGE(UserHelper.IDDaEscola, _
                                                                                               UserHelper.AnoLectivoInteiro)
 
-        If dic.ContainsKey(IDEscolaAgrupamento) Then txtAbreviatura.Text = dic(IDEscolaAgrupamento)
+        If dic.ContainsKey(IDEscolaAgrupamento) Then txtAbreviatura.Text = dic(IDEscolaAgrupamento) Else txtAbreviatura.Text = ""
 
         ' Each row's Tag keeps its Turma for ActualizaDados; column 0 is the shown name and column
         ' 1 the tick box.
