@@ -210,6 +210,7 @@ Partial Class JAdiconarDocente
         Me.dgtPk_Formacao.Name = "dgtPk_Formacao"
         Me.dgtPk_Formacao.ReadOnly = True
         Me.dgtPk_Formacao.Resizable = Gizmox.WebGUI.Forms.DataGridViewTriState.[True]
+        Me.dgtPk_Formacao.Visible = False
         '
         'lblProcura
         '
