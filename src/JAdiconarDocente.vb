@@ -53,12 +53,14 @@ Public Class JAdiconarDocente
             If drItem.Cells(2).Value Then
                 Doc = drItem.Tag
                 ' Stops at the first ticked teacher whose process number already exists; teachers
-                ' ticked before it in the loop are already saved, and the window stays open.
+                ' ticked before it in the loop are already saved and unticked, and the window stays
+                ' open.
                 If SR.VerificaDocenteJaExistente(Doc.Processo) Then
                     MyMsg.W("Alguns dos Docentes que pretendeu adicionar, já existem no programa.")
                     Exit Sub
                 Else
                     SR.GuardaDocente(0, Doc.Pk_Docente, Doc.Processo)
+                    drItem.Cells(2).Value = False
                 End If
             End If
         Next
@@ -70,16 +72,16 @@ Public Class JAdiconarDocente
 
     Private Sub txtPesquisa_EnterKeyDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPesquisa.EnterKeyDown
 
-        ' Only exactly empty text exits; spaces trim to "", go to name search, and every name
-        ' contains "".
-        If txtPesquisa.Text = "" Then
+        ' Empty or blank text exits, since every name contains "".
+        If Trim(txtPesquisa.Text) = "" Then
             Exit Sub
         End If
 
         Dim Pesquisa As String = Trim(txtPesquisa.Text)
+        Dim NumeroPesquisa As Integer
 
-        If IsNumeric(Pesquisa) Then
-            PesquisaPorNumeroProcesso(CInt(Pesquisa))
+        If Integer.TryParse(Pesquisa, NumeroPesquisa) Then
+            PesquisaPorNumeroProcesso(NumeroPesquisa)
         Else
             PesquisaPorNome(Pesquisa)
         End If
