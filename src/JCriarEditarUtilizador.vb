@@ -192,8 +192,8 @@ Public Class JCriarEditarUtilizador
     Private Function ValidaUtilizador() As String
         Dim user As MembershipUser
         user = InovarMembership.GetUser(Trim(txtLogin.Text))
-        ' An existing login is reported as taken unless it belongs to the signed-in program user.
-        If user IsNot Nothing AndAlso CInt(user.ProviderUserKey) <> UserHelper.IDUtilizadorPrograma Then
+        ' An existing login is reported as taken unless it belongs to the user being edited.
+        If user IsNot Nothing AndAlso (Utilizador Is Nothing OrElse CInt(user.ProviderUserKey) <> CInt(Utilizador.ProviderUserKey)) Then
             'Mostra mensagem de erro, e não valida
             Return "Login já em uso." & vbCrLf
         End If

@@ -274,7 +274,7 @@ Public Class DiversosTests
             Dim vistos As New List(Of List(Of String))
             Responde(Sub(f)
                          For Each c In {({"", "abc123", "abc123"}), ({"ou" & Sufixo, "abc123", "abc124"}), ({"ou" & Sufixo, "", ""}),
-                                        ({existente, "abc123", "abc123"}), ({"ou" & Sufixo, "abc", "abc"})}
+                                        ({existente, "abc123", "abc123"}), ({"admin", "abc123", "abc123"}), ({"ou" & Sufixo, "abc", "abc"})}
                              Preenche(f, "Outro", c(0), c(1), c(2))
                              vistos.Add(GravaComAviso(f))
                          Next
@@ -289,8 +289,9 @@ Public Class DiversosTests
             Assert.Contains("As passwords não podem ser diferentes." & vbCrLf, vistos(1))
             Assert.Contains("A password não pode ser vazia.", vistos(2))
             Assert.Contains("Login já em uso." & vbCrLf, vistos(3))
-            Assert.Contains(vistos(4), Function(t) t.Contains("A password tem de ter pelo menos 6 caracteres."))
-            Assert.Equal({"True", "False"}, vistos(5))
+            Assert.Contains("Login já em uso." & vbCrLf, vistos(4)) ' also the signed-in user's own login
+            Assert.Contains(vistos(5), Function(t) t.Contains("A password tem de ter pelo menos 6 caracteres."))
+            Assert.Equal({"True", "False"}, vistos(6))
         End Using
         Assert.Null(Valor(BdItem.Utilizadores, "SELECT Id FROM Utilizadores WHERE Login = @p0", "ou" & Sufixo))
     End Sub
