@@ -12,10 +12,10 @@ Public Class JEditarDocente
         dirtyWarning.SetOriginalWarningControlTemplate()
         lblNome.Text = Nome
         txtNomeReduzido.Text = NomeReduzido
-        ' NIF and BI arrive as Integer, so leading zeros are lost: 012345678 shows as 12345678,
-        ' which has 8 characters and fails the 9-character check on save.
-        txtNIF.Text = NIF
-        txtBI.Text = BI
+        ' NIF and BI arrive as Integer, so they are padded with leading zeros to the 9 and 8
+        ' characters checked on save: 12345678 shows as 012345678.
+        txtNIF.Text = NIF.ToString("D9")
+        txtBI.Text = BI.ToString("D8")
         txtEmail.Text = Email
         txtTelefone.Text = Telefone
         _Pk_Docente = Pk_Docente
