@@ -12,10 +12,10 @@ Public Class JEscolheData
     Public Event PassaDatas(data As Date)
 
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
+        RaiseEvent PassaDatas(cmbdatas.SelectedValue)
+
         Me.Close()
         Me.Dispose()
-
-        RaiseEvent PassaDatas(cmbdatas.SelectedValue)
 
     End Sub
   
