@@ -69,8 +69,15 @@ Public Class JInsereAusencia
 
         'validações
         Dim validacao = Split(txtHora.Text, ":")
-        Dim validarMinutos = validacao(1)
-        If CInt(validarMinutos) > 60 Then
+        Dim validarHoras As Integer
+        Dim validarMinutos As Integer
+        If validacao.Length <> 2 OrElse
+            Not Integer.TryParse(validacao(0), Globalization.NumberStyles.None, Globalization.CultureInfo.InvariantCulture, validarHoras) OrElse
+            Not Integer.TryParse(validacao(1), Globalization.NumberStyles.None, Globalization.CultureInfo.InvariantCulture, validarMinutos) Then
+            MyMsg.W("Introduza uma hora de ausencia válida.")
+            Exit Sub
+        End If
+        If validarMinutos > 59 Then
             MyMsg.W("Introduziu uma quantidade de minutos superior a 60.")
             Exit Sub
         End If

@@ -317,7 +317,9 @@ Public Class SumariosTests
         Responde(Sub(f)
                      Dim caixa = Acha(Of MaskedTextBox)(f, "txtHora")
                      prevista = caixa.Text
-                     caixa.Text = "00:75"
+                     caixa.Text = ""
+                     avisos.Add(Avisa(f, "btGravar"))
+                     caixa.Text = "00:60"
                      avisos.Add(Avisa(f, "btGravar"))
                      caixa.Text = "03:30"
                      avisos.Add(Avisa(f, "btGravar"))
@@ -326,8 +328,9 @@ Public Class SumariosTests
                  End Sub)
         DuploClique(Grelha("DGHorasPorAluno"), 1, 0)
         Assert.Equal("01:00", prevista)
-        Assert.Equal("Introduziu uma quantidade de minutos superior a 60.", avisos(0))
-        Assert.Equal("Horas de ausencia invalidas. A hora de ausencia que introduziu é maior que a duração da aula.", avisos(1))
+        Assert.Equal("Introduza uma hora de ausencia válida.", avisos(0))
+        Assert.Equal("Introduziu uma quantidade de minutos superior a 60.", avisos(1))
+        Assert.Equal("Horas de ausencia invalidas. A hora de ausencia que introduziu é maior que a duração da aula.", avisos(2))
         Assert.Equal("1|Ana " & Sufixo & "|01:30|01:30", Linhas(Grelha("DGHorasPorAluno"), 4)(0))
         Assert.Equal("01:30", Ausencia("Ana", "Leitura de textos"))
         ' a justified absence: the click and the double click both warn
