@@ -39,32 +39,36 @@ Public Class JInsereData
                 Dim Mes As Integer
                 Dim Ano As Integer
 
-                If _ValorData.Contains("-") Then
-                    Dia = Trim(Split(_ValorData, "-")(0))
-                    Mes = Trim(Split(_ValorData, "-")(1))
-                    Ano = Trim(Split(_ValorData, "-")(2))
+                Try
+                    If _ValorData.Contains("-") Then
+                        Dia = Trim(Split(_ValorData, "-")(0))
+                        Mes = Trim(Split(_ValorData, "-")(1))
+                        Ano = Trim(Split(_ValorData, "-")(2))
 
-                    ' An out-of-range day or month falls back to today's, so "40-15-2020" becomes
-                    ' today's day and month in 2020.
-                    If Dia > 31 Then Dia = Now.Day
-                    If Mes > 12 Then Mes = Now.Month
+                        ' An out-of-range day or month falls back to today's, so "40-15-2020" becomes
+                        ' today's day and month in 2020.
+                        If Dia > 31 Then Dia = Now.Day
+                        If Mes > 12 Then Mes = Now.Month
 
-                    Dim NovaData = New DateTime(Ano, Mes, Dia)
+                        Dim NovaData = New DateTime(Ano, Mes, Dia)
 
-                    MonthCalendar1.Value = NovaData.Date
+                        MonthCalendar1.Value = NovaData.Date
 
-                Else
-                    Dia = Trim(Split(_ValorData, "/")(0))
-                    Mes = Trim(Split(_ValorData, "/")(1))
-                    Ano = Trim(Split(_ValorData, "/")(2))
+                    Else
+                        Dia = Trim(Split(_ValorData, "/")(0))
+                        Mes = Trim(Split(_ValorData, "/")(1))
+                        Ano = Trim(Split(_ValorData, "/")(2))
 
-                    If Dia > 31 Then Dia = Now.Day
-                    If Mes > 12 Then Mes = Now.Month
+                        If Dia > 31 Then Dia = Now.Day
+                        If Mes > 12 Then Mes = Now.Month
 
-                    Dim NovaData = New DateTime(Ano, Mes, Dia)
+                        Dim NovaData = New DateTime(Ano, Mes, Dia)
 
-                    MonthCalendar1.Value = NovaData.Date
-                End If
+                        MonthCalendar1.Value = NovaData.Date
+                    End If
+                Catch
+                    MonthCalendar1.Value = Now.Date
+                End Try
             End Try
         End If
 
