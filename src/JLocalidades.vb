@@ -71,7 +71,7 @@ Public Class JLocalidades
 
         ' Handlers run before Close and Dispose, so they can still read ValorCP3, ValorCP4 and
         ' ValorLocalidade.
-        RaiseEvent EscolheuCodigoPostal(CInt(DGCTT.CurrentRow.Cells(Me.dgtID.Index).Value), CInt(Me.ValorCP4), Me.ValorCP3, Me.ValorLocalidade)
+        RaiseEvent EscolheuCodigoPostal(CInt(DGCTT.CurrentRow.Cells(Me.dgtID.Index).Value), If(Trim(Me.ValorCP4) = "", 0, CInt(Me.ValorCP4)), Me.ValorCP3, Me.ValorLocalidade)
 
         Me.Close()
         Me.Dispose()
