@@ -75,7 +75,18 @@ Public Class JRecuperaModulos
 
     Private Sub txtCodigoReferencial_EnterKeyDown(ByVal objSender As Object, ByVal objArgs As Gizmox.WebGUI.Forms.KeyEventArgs) Handles txtCodigoReferencial.EnterKeyDown
 
+        If Not IsNumeric(txtCodigoReferencial.Text) Then
+            MyMsg.W("O código referêncial tem que ser um valor numérico")
+            Exit Sub
+        End If
+
         CheckCurso()
+
+    End Sub
+
+    Private Sub txtCodigoReferencial_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoReferencial.TextChanged
+
+        idNivel = 0
 
     End Sub
 
@@ -87,7 +98,7 @@ Public Class JRecuperaModulos
         lista = sRec.PesquisaCodigoUFCD(CInt(Trim(txtCodigoReferencial.Text)))
 
 
-        If lista.Count = 0 OrElse lista Is Nothing Then
+        If lista Is Nothing OrElse lista.Count = 0 Then
             MyMsg.W("Não existe este código de curso.")
 
 
