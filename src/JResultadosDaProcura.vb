@@ -24,8 +24,9 @@ Public Class JResultadosDaProcura
 
         'Pesquisa por número
         If PesquisarNumero = False And Len(TextoProcura) < 3 Then
-            ' This only warns; the search still runs with the short text.
+            ' This warns and stops; the search does not run with the short text.
             MyMsg.W("Atenção!" & vbCrLf + "O critério de pesquisa tem poucos caracteres (minímo de três caracteres).")
+            Exit Sub
         End If
         Dim tblAlunos = ServicoAluno.DaListaAlunosProcuraDataTable(UserHelper.IDDaEscola, TodosOsAlunos, PesquisarNumero, TextoProcura, UserHelper.AnoLectivoInteiro)
         ' This is set before the early exits, so the caller can read 0 or 1 even when no grid is

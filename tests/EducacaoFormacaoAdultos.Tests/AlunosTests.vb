@@ -137,9 +137,9 @@ Public Class AlunosTests
         End Using
     End Sub
 
-    ' A name shorter than three letters warns, then still searches.
+    ' A name shorter than three letters warns and is not searched (none found).
     <Fact>
-    Public Sub J18_NomeCurtoAvisaEProcura()
+    Public Sub J18_NomeCurtoAvisaENaoProcura()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Dim depois As List(Of String) = Nothing
