@@ -95,7 +95,7 @@ Partial Class JResultadosDaProcuraCurriculosNew
         Me.DGResultadosPesquisa.RowsDefaultCellStyle = DataGridViewCellStyle6
         Me.DGResultadosPesquisa.RowTemplate.DefaultCellStyle.FormatProvider = New System.Globalization.CultureInfo("pt-PT")
         Me.DGResultadosPesquisa.ScrollBars = Gizmox.WebGUI.Forms.ScrollBars.Vertical
-        Me.DGResultadosPesquisa.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullColumnSelect
+        Me.DGResultadosPesquisa.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGResultadosPesquisa.Size = New System.Drawing.Size(548, 220)
         Me.DGResultadosPesquisa.TabIndex = 3
         Me.DGResultadosPesquisa.UseInternalPaging = False
