@@ -22,11 +22,13 @@ Public Class JResultadosDaProcuraCurriculosNew
                 _Nivel = "3 4 5"
 
             ' Courses without a level list return here, leaving the grid unfilled and
-            ' _NaoTemCursos unset.
+            ' _NaoTemCursos set.
             Case 8, 10, 12, 13, 15 'vidros/tpad/EFA DUAL/CETA3
+                _NaoTemCursos = True
                 Exit Sub
 
             Case Else
+                _NaoTemCursos = True
                 Exit Sub
 
         End Select
