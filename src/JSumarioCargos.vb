@@ -76,7 +76,7 @@ Public Class JSumarioCargos : Inherits InovarMais.Core.Web.FormBase
         End If
 
         sumario.Sumario = txtTextoSumario.Text
-        If (Not UserHelper.TipoUtilizadorProgramaAdministrador) Or (Not UserHelper.TipoUtilizadorProgramaCoordenadorEFA) Then
+        If (Not UserHelper.TipoUtilizadorProgramaAdministrador) AndAlso (Not UserHelper.TipoUtilizadorProgramaCoordenadorEFA) Then
             sumario.Fk_Professor = UserHelper.UtilizadorProgramaPKProfessor
 
         End If
