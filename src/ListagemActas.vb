@@ -51,6 +51,7 @@ Public Class ListagemActas
     Private Sub FillDGListagemActas(ByVal sendevent As Boolean)
 
         Me.DGListagemActas.Clear()
+        cActa = Nothing
 
         ' With no class set (0 or negative), the grid stays empty.
         If pkTurma > 0 Then
@@ -158,6 +159,7 @@ Public Class ListagemActas
         Me.DGListagemActas.Update()
 
         BtApagar.Enabled = False
+        cActa = Nothing
 
         ' Tells the host that no record is selected any more.
         RaiseEvent ActaSeleccionadaChanged(0)
@@ -229,6 +231,8 @@ Public Class ListagemActas
     Private Sub AskToDeleteAttachement()
 
         ' Works on cActa, the record of the last cell click.
+        If cActa Is Nothing Then Exit Sub
+
         If cActa.NomeFicheiroAnexo = "" Then
             MyMsg.W("A convocatória selecionada não tem anexo para eliminar.")
             Exit Sub
