@@ -39,14 +39,17 @@ Public Class MenuAlunosHabilitacoes
         ' loaded.
         _Pk_Aluno = Pk_Aluno
 
-        If Pk_Aluno = 0 Then Exit Sub
-
         mskDataConclusaoCurso.Text = ""
         cmbAreas.DataSource = Nothing
         DGHabilitacoesPorAluno.Clear()
         DGTotalHorasCertificadas.Clear()
         btApagaData.Enabled = False
         btGuardar.Enabled = False
+
+        If Pk_Aluno = 0 Then
+            dirtyWarnig.SetWarningsToEnableTo(True)
+            Exit Sub
+        End If
 
         PreenchePercursos()
         cmbCurriculoSelectedValueChanged()
@@ -85,21 +88,22 @@ Public Class MenuAlunosHabilitacoes
     End Sub
     Private Sub cmbCurriculoSelectedValueChanged()
 
-        btApagaData.Enabled = True
-        btGuardar.Enabled = True
         _listaTurmaDoAlunos = sEFA.DaTurmasDoFormando(_Pk_Aluno)
         _turma = _listaTurmaDoAlunos.Find(Function(x) x.Pk_Turma = CInt(cmbCurriculo.SelectedValue))
         If _turma Is Nothing Then
             Exit Sub
         End If
-        ' 1900-01-01 means no completion date is stored, so the field is left as it is.
-        If _turma.DataFinalizacaoDeCurso <> New DateTime(1900, 1, 1) Then mskDataConclusaoCurso.Text = _turma.DataFinalizacaoDeCurso.To_ddmmyyyy_ZeroPadded
+        btApagaData.Enabled = True
+        btGuardar.Enabled = True
+        ' 1900-01-01 means no completion date is stored, so the field is cleared.
+        If _turma.DataFinalizacaoDeCurso <> New DateTime(1900, 1, 1) Then mskDataConclusaoCurso.Text = _turma.DataFinalizacaoDeCurso.To_ddmmyyyy_ZeroPadded Else mskDataConclusaoCurso.Text = ""
 
         ' This must run before PreencheDGHorasCertificacao, because that method adds zero-hour
         ' rows from the _listaDisciplinas filled here.
         PreencheComboAreas(_turma.Pk_Turma, _turma.Niveis, If(_turma.CodigoReferenciaUFCD = 0, False, True))
         DGHabilitacoesPorAluno.Clear()
         PreencheDGHorasCertificacao(_Pk_Aluno, _turma)
+        cmbAreasSelectedValueChanged()
     End Sub
 
     Private Sub PreencheComboAreas(ByVal Pk_Turma As Integer, ByVal Niveis As String, ByVal EProfissional As Boolean)
@@ -153,9 +157,8 @@ Public Class MenuAlunosHabilitacoes
         ' PreencheComboAreas, whose modules come from the professional evaluation load.
         If idDisciplina = 3000 Then
             Dim listaHabilitacoesProfissional As List(Of DTOHablitacoes) = Service.CarregaAvaliacaoAlunoProfissionalEFA(_Pk_Aluno, idturma)
-            ' An empty result returns before the grid is cleared. A course change clears the grid
-            ' beforehand.
-            If listaHabilitacoesProfissional.Count = 0 Then Exit Sub
+            ' An empty result clears the grid and returns.
+            If listaHabilitacoesProfissional.Count = 0 Then DGHabilitacoesPorAluno.Clear() : Exit Sub
 
             DGHabilitacoesPorAluno.Clear()
             For Each line As DTOHablitacoes In listaHabilitacoesProfissional
@@ -168,7 +171,7 @@ Public Class MenuAlunosHabilitacoes
             DGHabilitacoesPorAluno.Sort(dgtArea_Unidade, System.ComponentModel.ListSortDirection.Ascending)
         Else
             Dim listaHabilitacoes As List(Of DTOHablitacoes) = Service.CarregaAvaliacaoAlunoEFA(_Pk_Aluno, idDisciplina, idturma)
-            If listaHabilitacoes.Count = 0 Then Exit Sub
+            If listaHabilitacoes.Count = 0 Then DGHabilitacoesPorAluno.Clear() : Exit Sub
 
             DGHabilitacoesPorAluno.Clear()
             For Each line As DTOHablitacoes In listaHabilitacoes
@@ -215,7 +218,7 @@ Public Class MenuAlunosHabilitacoes
             End If
             DGTotalHorasCertificadas.Rows.Add(dto.Disciplina, 0)
         Next
-        If Not listadeAreasComTotalHoras.Contains(3000) Then
+        If turma.CodigoReferenciaUFCD <> 0 AndAlso Not listadeAreasComTotalHoras.Contains(3000) Then
             DGTotalHorasCertificadas.Rows.Add("Formação Tecnológica", 0)
         End If
 

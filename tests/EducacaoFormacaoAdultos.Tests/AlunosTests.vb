@@ -297,11 +297,12 @@ Public Class AlunosTests
     ' "G" stores the completion date (a bad one is refused), the tab reloads with it; "X" asks and clears it.
     <Fact>
     Public Sub J25_DataDeConclusaoGuardadaEApagada()
-        InsereAlunoComTurma()
+        Dim aluno = InsereAlunoComTurma()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Enter(Acha(Of TextBox)(menu, "txtProcurar"), CStr(Processo))
             Dim data = Acha(Of SWF.Control)(menu, "mskDataConclusaoCurso")
+            Dim semData = data.Text
             data.Text = "31-02-2025"
             Dim msg = Aviso()
             Clica(menu, "btGuardar")
@@ -312,6 +313,15 @@ Public Class AlunosTests
             Assert.Contains("Data guardada com sucesso!", msg)
             Assert.Equal(New Date(2025, 6, 30), Valor(BdItem.Efa, "SELECT DataFinalizacaoDeCurso FROM Matricula WHERE Pk_Matricula = @p0", IdMatricula))
             Assert.Equal("30-06-2025", data.Text)
+            ' another course of the student, with no completion date, shows none
+            Dim outra = Exec(BdItem.Efa, "INSERT INTO Turma (Nome, Inicio, Fim) VALUES (@p0, '2025-09-15', '2026-07-31')", "Outra " & Sufixo)
+            Exec(BdItem.Efa, "INSERT INTO Matricula (Fk_Aluno, Fk_Turma, Data) VALUES (@p0, @p1, '2025-09-15')", aluno, outra)
+            Enter(Acha(Of TextBox)(menu, "txtProcurar"), CStr(Processo))
+            Dim cursos = Acha(Of ComboBox)(menu, "cmbCurriculo")
+            cursos.SelectedValue = IdTurma
+            cursos.SelectedValue = outra
+            Assert.Equal(semData, data.Text)
+            cursos.SelectedValue = IdTurma
 
             Dim pergunta = Responde(Sub(f) Clica(f, "BtSim"))
             Clica(menu, "btApagaData")
