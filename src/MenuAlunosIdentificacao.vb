@@ -431,11 +431,18 @@ Public Class MenuAlunosIdentificacao
         If IsDate(msktxtValidade.Text) Then
             AlunoIdent.ValidadeDocIdent = CDateMinha(msktxtValidade.Text)
         End If
-        ' Only type 1 converts the number with CInt, which throws if the text is not numeric.
+        ' Only type 1 converts the number to an integer, and the save stops with a message if the
+        ' text is not a whole number.
         ' Types 2 and 3 copy the text, and any other type keeps it only in OutroDocIdent.
         Select Case AlunoIdent.Id_TipoDocIdent
             Case 1
-                AlunoIdent.Bi = CInt(AlunoIdent.OutroDocIdent)
+                Dim biNum As Integer
+                If Not Integer.TryParse(AlunoIdent.OutroDocIdent, biNum) Then
+                    MyMsg.W("O número de identificação deve ser numérico.")
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
+                AlunoIdent.Bi = biNum
             Case 2
                 AlunoIdent.Cedula = AlunoIdent.OutroDocIdent
             Case 3
@@ -493,6 +500,7 @@ Public Class MenuAlunosIdentificacao
 
         If alunoRes Is Nothing Then
             MyMsg.W("Ocorreu um erro ao tentar criar a identificação.")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -542,7 +550,7 @@ Public Class MenuAlunosIdentificacao
     Private Sub msktxtDataEmissaoBI_Click(sender As Object, e As EventArgs) Handles msktxtValidade.Click
         Dim frm As New JInsereData
 
-        frm.PopulateForm("Data de Nascimento", msktxtValidade.Text, False)
+        frm.PopulateForm("Data de Validade", msktxtValidade.Text, False)
         AddHandler frm.NovaData, AddressOf RefreshDataDeEmissaoBI
         frm.ShowDialog()
     End Sub
