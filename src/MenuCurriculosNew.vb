@@ -363,7 +363,13 @@ Public Class MenuCurriculosNew
     Private Sub Actualiza(ByVal sender As Object, ByVal e As EventArgs)
 
         If EProfissional Then
-            CarregaModulosUFCD()
+            If _percurso = "FM" Then
+                CarregaModulosFM()
+            ElseIf lblNomeUnidade.Text = "Área: Formação Tecnológica " Then
+                CarregaModulosPPT()
+            Else
+                CarregaModulosUFCD()
+            End If
         Else
             PreencheDGVModulos()
         End If
