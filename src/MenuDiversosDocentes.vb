@@ -34,7 +34,9 @@ Public Class MenuDiversosDocentes
     End Sub
 
     Private Sub PreencheGrid(ByVal sender As Object, ByVal e As EventArgs)
+        dirtyWarning.SetWarningsToEnableTo(False)
         PreencheGrid()
+        dirtyWarning.SetWarningsToEnableTo(True)
     End Sub
 
     Private Sub PreencheGrid()
