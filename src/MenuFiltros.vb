@@ -33,6 +33,7 @@ Public Class MenuFiltros
     Private Const _campoParentesco As String = "Parentesco do E. Edu."
     Dim populated As Boolean = False
     Private _nomeUtilizador As String
+    Private _info As Info
 
     Private Class ASyncTaskObj
         Public Property UserName As String
@@ -42,9 +43,9 @@ Public Class MenuFiltros
 
     Private Structure Info
         ''' <summary>
-        ''' This is Shared, so there is one value for all instances of MenuFiltros.
+        ''' NumRegistos is held per instance of MenuFiltros; UltimaActualizacao is Shared.
         ''' </summary>
-        Public Shared Property NumRegistos As Integer
+        Public Property NumRegistos As Integer
         Public Shared Property UltimaActualizacao As DateTime
     End Structure
 
@@ -456,13 +457,13 @@ Public Class MenuFiltros
 
 
     Private Sub SetInfoResultCount(count As Integer)
-        Info.NumRegistos = count
+        _info.NumRegistos = count
         FillInfo()
     End Sub
 
 
     Private Sub FillInfo()
-        Me.lblInfo.Text = "Registos: {0}".FormatWith(Info.NumRegistos)
+        Me.lblInfo.Text = "Registos: {0}".FormatWith(_info.NumRegistos)
     End Sub
 
 End Class
