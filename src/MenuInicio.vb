@@ -45,13 +45,13 @@ Public Class MenuInicio
 
                 idsTurmas.Add(t.Pk_Turma)
 
-            End If
-            ' Closed classes show the full name with a suffix; open ones show the summary name.
-            If t.Termo Then
-                dt.Rows.Add(t.Pk_Turma, t.NomeTurma & " (encerrada)")
-            Else
-                dt.Rows.Add(t.Pk_Turma, t.NomeTurmaSumario)
+                ' Closed classes show the full name with a suffix; open ones show the summary name.
+                If t.Termo Then
+                    dt.Rows.Add(t.Pk_Turma, t.NomeTurma & " (encerrada)")
+                Else
+                    dt.Rows.Add(t.Pk_Turma, t.NomeTurmaSumario)
 
+                End If
             End If
 
             dt.AcceptChanges()
