@@ -39,10 +39,12 @@ Public Class MenuSumarios
 
         Dim docentesserv As New InovarServices.EducacaoFormacaoAdultos.DocenteService
 
-        ' Once shown, the roles tab stays visible for later classes until PopulateForm runs again.
+        ' The roles tab is shown or hidden again for each class that is chosen.
         If docentesserv.VerificaSeProfessorEDT(UserHelper.UtilizadorProgramaPKProfessor, message.Pk_Turma) Or UserHelper.TipoUtilizadorProgramaAdministrador Then
 
             TabPage2.Visible = True
+        Else
+            TabPage2.Visible = False
         End If
 
         MenuSumariosAulas1.Visible = True

@@ -376,6 +376,17 @@ Public Class SumariosTests
         ClicaOndeSeVe(cargos, "btApagar")
         Assert.Contains("Deseja apagar este sumário?", pergunta)
         Assert.Equal(0, Grelha("DGSumarios", cargos).Rows.Count)
+
+        ' a class the teacher does not direct hides the roles tab again
+        Dim outra = CInt(Exec(BdItem.Efa, "INSERT INTO Turma (Nome, Designacao, Fk_Curso, Inicio, Fim) SELECT @p0, '', Fk_Curso, Inicio, Fim FROM Turma WHERE Pk_Turma = @p1", "Outra " & Sufixo, IdTurma))
+        Dim header = Acha(Of EntradaProfessor)(Janela, "Cabecalho")
+        UserHelper.TipoUtilizadorProgramaAdministrador = True ' lists every class
+        header.PopulateForm()
+        UserHelper.TipoUtilizadorProgramaAdministrador = False
+        Acha(Of ComboBox)(header, "cmbTurma").SelectedValue = outra
+        SWF.Application.DoEvents()
+        Dim abas = CType(CType(Acha(Of TabControl)(Menu, "TabControl1"), SWF.Control).Controls(0), SWF.TabControl)
+        Assert.Equal({"Aulas"}, abas.TabPages.Cast(Of SWF.TabPage)().Select(Function(p) p.Text))
     End Sub
 
     <Fact>
