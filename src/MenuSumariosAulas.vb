@@ -187,8 +187,11 @@ Public Class MenuSumariosAulas
         CalculaAcumulado()
         DGHorasPorAluno.Clear()
 
-        ' With no summaries the student grid stays empty and _fk_sumario keeps its earlier value.
-        if _listasumarios.Count = 0 then Exit Sub 
+        ' With no summaries the student grid stays empty and _fk_sumario is reset to 0.
+        if _listasumarios.Count = 0 then
+            _fk_sumario = 0
+            Exit Sub
+        End If
 
         ' The first summary is selected and its students are loaded, so both grids show the same
         ' lesson.
@@ -376,6 +379,7 @@ Public Class MenuSumariosAulas
     End Sub
 
     Private Sub DGHorasPorAluno_CellClick(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.DataGridViewCellEventArgs) Handles DGHorasPorAluno.CellClick
+        If DGHorasPorAluno.SkipCellClick(e) Then Exit Sub
 
         If EFAService.TurmaComTermo(_fk_turma) Then Exit Sub
 
