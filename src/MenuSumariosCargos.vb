@@ -34,7 +34,7 @@ Public Class MenuSumariosCargos
 
         PreencheSumarios()
 
-        If Not UserHelper.TipoUtilizadorProgramaAdministrador Or Not UserHelper.TipoUtilizadorProgramaCoordenadorEFA Then
+        If Not UserHelper.TipoUtilizadorProgramaAdministrador AndAlso Not UserHelper.TipoUtilizadorProgramaCoordenadorEFA Then
             btNovo.Enabled = True
         End If
 

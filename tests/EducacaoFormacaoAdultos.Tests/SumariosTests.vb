@@ -353,6 +353,10 @@ Public Class SumariosTests
         SWF.Application.DoEvents()
         ClicaCelula(Grelha("DGCargos", cargos), 0, 0)
         Assert.Equal("Mediador", Acha(Of Label)(cargos, "lblTitulo").Text)
+        ' an administrator adds no role summary; the teacher who is the class director does
+        Assert.False(Acha(Of Button)(cargos, "btNovo").Enabled)
+        UserHelper.TipoUtilizadorProgramaAdministrador = False
+        ClicaCelula(Grelha("DGCargos", cargos), 0, 0)
         Dim avisos As New List(Of String)
         Responde(Sub(f)
                      Dim data = Acha(Of MaskedTextBox)(f, "txtData")
