@@ -307,7 +307,9 @@ Public Class MenuTurmasAvaliacao
             End With
         Next
 
-        DGHabilitacoesPorTurma.Sort(dgtAluno, System.ComponentModel.ListSortDirection.Ascending)
+        If UserHelper.UsaOrdenacaoAlfabetica Then
+            DGHabilitacoesPorTurma.Sort(dgtAluno, System.ComponentModel.ListSortDirection.Ascending)
+        End If
     End Sub
 
 
