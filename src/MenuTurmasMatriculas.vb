@@ -137,7 +137,14 @@ Public Class MenuTurmasMatriculas
 
         ' When both boxes are filled, the archive-number lookup runs second and decides the
         ' student.
-        If Trim(txtNumeroProcesso.Text) <> "" Then _AlunoIdent = Service.DaDadosAlunoMatricula(CInt(txtNumeroProcesso.Text))
+        Dim numProcesso As Integer
+        If Trim(txtNumeroProcesso.Text) <> "" Then
+            If Not Integer.TryParse(Trim(txtNumeroProcesso.Text), numProcesso) Then
+                MyMsg.W("O processo do aluno inserido não existe.")
+                Exit Sub
+            End If
+            _AlunoIdent = Service.DaDadosAlunoMatricula(numProcesso)
+        End If
         If Trim(txtNArquivo.Text) <> "" Then _AlunoIdent = New IdentAluno(IdentAluno.Columns.NArquivoMorto, Trim(txtNArquivo.Text))
 
         ' A key of 0 means neither lookup found a student.
@@ -257,17 +264,20 @@ Public Class MenuTurmasMatriculas
             jin.PopulateForm("Data de conclusão invalida.", Dtomatric.DataConclusao, False)
             AddHandler jin.NovaData, AddressOf GuardaDataConclusao
             jin.ShowDialog()
+            jin.Dispose()
         ElseIf e.ColumnIndex = 3 Then
             Dim JInsereData = New JInsereData
             JInsereData.PopulateForm("Data da matricula invalida.", Dtomatric.Data, True)
             AddHandler JInsereData.NovaData, AddressOf PassaData
             JInsereData.ShowDialog()
+            JInsereData.Dispose()
         Else
             ' Every other column opens the situation dialog, and the grid reloads when it closes.
             Dim frm = New EducacaoFormacaoAdultos.J_InserirSituacao
             frm.Populateform(Dtomatric)
             AddHandler frm.FormClosed, AddressOf RefrescaAlunos
             frm.ShowDialog()
+            frm.Dispose()
         End If
 
     End Sub

@@ -160,6 +160,10 @@ Public Class MatriculasTests
             Dim naoExiste = Aviso()
             Enter(caixa)
             Assert.Contains("O processo do aluno inserido não existe.", naoExiste)
+            caixa.Text = "12a"
+            Dim naoNumero = Aviso()
+            Enter(caixa)
+            Assert.Contains("O processo do aluno inserido não existe.", naoNumero)
             caixa.Text = Proc.ToString
             Enter(caixa)
             Dim mat = Conta(BdItem.Efa, "SELECT Pk_Matricula FROM Matricula WHERE Fk_Aluno = @p0 AND Fk_Turma = @p1", IdAluno, IdTurma)
