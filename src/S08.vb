@@ -60,7 +60,7 @@ Public Class S08
             clPrint.SetFormula(Of String)("Data ", Utils.ConstroiDataExtenso(Now, False))
             clPrint.SetFormula(Of String)("CargoDireccao", UserHelper.EscolaTipoChefeServicosAdministrativos.ToCrystal)
             clPrint.SetFormula(Of Boolean)("Estrangeiro", clAluno.Id_Nacionalidade <> 620)
-            clPrint.SetFormula(Of String)("Naturalidade", New InovarDal.DALMISI.Nacionalidade_Misi(clAluno.Id_Naturalidade).Nacionalidade)
+            clPrint.SetFormula(Of String)("Naturalidade", New InovarDal.DALMISI.Nacionalidade_Misi(clAluno.Id_NaturalidadePais).Nacionalidade)
             ' The printed module name is the button caption, so changing btPrint.Text changes the
             ' document.
             clPrint.Subreports(1).SetFormula(Of String)("NomeMod", Me.btPrint.Text)
