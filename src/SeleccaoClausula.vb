@@ -59,6 +59,7 @@ Public Class SeleccaoClausula
     Private Sub DGSeleccaoClausula_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DGSeleccaoClausula.CellDoubleClick
         ' Editing by double-click is limited to the same two roles.
         If (UserHelper.TipoUtilizadorProgramaAdministrador Or UserHelper.TipoUtilizadorProgramaCoordenadorEFA) = False Then Exit Sub
+        If DGSeleccaoClausula.SkipCellClick(e) Then Exit Sub
 
         Dim row = DGSeleccaoClausula.Rows(e.RowIndex)
 
@@ -171,8 +172,8 @@ Public Class SeleccaoClausula
         Me.Cursor = Cursors.WaitCursor
 
 
-        ' Deletes by currentRow's key but removes the grid's current row, so the two must refer to
-        ' the same clause.
+        ' The clause deleted is the grid's current row, the one removed below.
+        currentRow = DirectCast(DGSeleccaoClausula.CurrentRow.Tag, ContratosEFA)
         sContratos.ApagaContratosEFA(currentRow.Pk_ContratosEFA)
 
         DGSeleccaoClausula.Rows.Remove(DGSeleccaoClausula.CurrentRow)
