@@ -95,9 +95,9 @@ Public Module UiExtensions
     ''' <returns>True if all values are present in the original list; otherwise false</returns>
     <Runtime.CompilerServices.Extension()> _
     Public Function ContainsAll(Of T)(ByVal list As IEnumerable(Of T), ByVal ParamArray values() As T) As Boolean
-        ' Intersect drops duplicates, so repeated values give False: list {1, 2} with values (1,
-        ' 1) gives 1 versus 2. An empty values array gives True.
-        Return (list.Intersect(values).Count = values.Count)
+        ' Intersect drops duplicates, so it is compared with the distinct values: list {1, 2} with
+        ' values (1, 1) gives 1 versus 1. An empty values array gives True.
+        Return (list.Intersect(values).Count = values.Distinct().Count)
     End Function
 
     <Runtime.CompilerServices.Extension()> Public Sub Clear(grid As DataGridView)
@@ -130,7 +130,7 @@ Public Module UiExtensions
         ' With no stored Tag, or when repeats are allowed, the comparison is made against "-100"
         ' instead of the last value.
         If tag Is Nothing OrElse canRepeatEvent Then tag = "-100"
-        Dim result As Boolean = (combo.SelectedValue Is tag)
+        Dim result As Boolean = System.Object.Equals(combo.SelectedValue, tag)
 
         ' Tag keeps the current value so the next call can detect a repeat. It is updated on every
         ' call that gets this far.
@@ -278,7 +278,7 @@ Public Module UiExtensions
 
         ' Each child's descendants are disposed before the child itself. Setting child to Nothing
         ' only clears the loop variable.
-        For Each child As Control In control.Controls
+        For Each child As Control In control.Controls.Cast(Of Control)().ToArray()
 
             If child.HasChildren Then
                 DisposeChildren(child)
