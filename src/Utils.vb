@@ -752,7 +752,7 @@ Public Class Utils
         ' example, O'Neil becomes O' + chr(39) + 'Neil.
         Valor = Replace(Valor, "'", "' + chr(39) + '")
         Valor = Replace(Valor, """", "' + chr(34) + '")
-        Valor = Replace(Valor, vbCrLf, "' + chr(10) + chr(13) + '")
+        Valor = Replace(Valor, vbCrLf, "' + chr(13) + chr(10) + '")
         Return Valor
     End Function
 
@@ -788,7 +788,7 @@ Public Class Utils
 
     Public Shared Function PositiveIntegerComVazios1A5() As Gizmox.WebGUI.Forms.TextBoxValidation
         Dim errorMessage = "Este campo espera um número inteiro entre 1 e 5."
-        Dim regex = "[1-5]*"
+        Dim regex = "[1-5]?"
 
         Return GenericValidator(regex, errorMessage, "1-5")
     End Function
@@ -870,7 +870,7 @@ Public Class Utils
         req = myForm.Context.HttpContext.Request
         TheURI = req.Url
 
-        Return TheURI.Scheme & "://" & TheURI.Host & ":" & TheURI.Port & System.IO.Path.GetDirectoryName(TheURI.AbsolutePath) & "/"
+        Return TheURI.Scheme & "://" & TheURI.Host & ":" & TheURI.Port & Replace(System.IO.Path.GetDirectoryName(TheURI.AbsolutePath), "\", "/") & "/"
     End Function
 
     ''' <summary>
@@ -998,7 +998,8 @@ Public Class Utils
         Dim Ctrl As Gizmox.WebGUI.Forms.Control
 
         ' Each child is disposed before Clear, because Clear only detaches the controls.
-        For Each Ctrl In PA.Controls
+        For i As Integer = PA.Controls.Count - 1 To 0 Step -1
+            Ctrl = PA.Controls(i)
             Ctrl.Dispose()
         Next
         PA.Controls.Clear()
@@ -1009,14 +1010,17 @@ Public Class Utils
         Dim returnValue As String = ""
         Try
             'Get OperatingSystem information from the ManagementObject.
-            Dim searcher As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher("SELECT Caption FROM Win32_OperatingSystem")
-            ' When several instances return a Caption, the last one read is kept. Any WMI error
-            ' yields an empty string.
-            For Each os As System.Management.ManagementBaseObject In searcher.Get()
-                If os("Caption") Is Nothing Then Continue For
-                'Get the Caption values, and the first will be the PC OS info.
-                returnValue = os("Caption").ToString
-            Next
+            Using searcher As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher("SELECT Caption FROM Win32_OperatingSystem")
+                ' When several instances return a Caption, the last one read is kept. Any WMI error
+                ' yields an empty string.
+                Using results As System.Management.ManagementObjectCollection = searcher.Get()
+                    For Each os As System.Management.ManagementBaseObject In results
+                        If os("Caption") Is Nothing Then Continue For
+                        'Get the Caption values, and the first will be the PC OS info.
+                        returnValue = os("Caption").ToString
+                    Next
+                End Using
+            End Using
         Catch
         End Try
         Return returnValue.Trim
@@ -1041,17 +1045,20 @@ Public Class Utils
             ' Get total and available physical memory.
             Dim searcher As System.Management.SelectQuery = New System.Management.SelectQuery("Win32_ComputerSystem")
             Dim scope = New System.Management.ManagementScope("\\" & Environment.MachineName & "\root\CIMV2")
-            Dim objOS As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(scope, searcher)
-            ' The Win32_ComputerSystem query is replaced before Get runs, so only
-            ' Win32_OperatingSystem is queried.
-            searcher = New System.Management.SelectQuery("Win32_OperatingSystem")
-            objOS.Query = searcher
-            For Each os As System.Management.ManagementObject In objOS.Get()
-                memInfo.TotalPhysicalMemory = os.Properties("TotalVisibleMemorySize").Value
-                memInfo.FreePhysicalMemory = os.Properties("FreePhysicalMemory").Value
-                memInfo.FreeVirtualMemory = os.Properties("FreeVirtualMemory").Value
-                memInfo.TotalVirtualMemorySize = os.Properties("TotalVirtualMemorySize").Value
-            Next
+            Using objOS As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher(scope, searcher)
+                ' The Win32_ComputerSystem query is replaced before Get runs, so only
+                ' Win32_OperatingSystem is queried.
+                searcher = New System.Management.SelectQuery("Win32_OperatingSystem")
+                objOS.Query = searcher
+                Using osList As System.Management.ManagementObjectCollection = objOS.Get()
+                    For Each os As System.Management.ManagementObject In osList
+                        memInfo.TotalPhysicalMemory = os.Properties("TotalVisibleMemorySize").Value
+                        memInfo.FreePhysicalMemory = os.Properties("FreePhysicalMemory").Value
+                        memInfo.FreeVirtualMemory = os.Properties("FreeVirtualMemory").Value
+                        memInfo.TotalVirtualMemorySize = os.Properties("TotalVirtualMemorySize").Value
+                    Next
+                End Using
+            End Using
 
         Catch
         End Try
