@@ -194,7 +194,7 @@ Public Class Variaveis
                         UserHelper.TipoTipoUtilizadorPrograma = UserHelper.TipoTipoUtilizadorPrograma & "/Aluno"
                     End If
                 Case "CONSELHO EXECUTIVO"
-                    UserHelper.TipoUtilizadorProgramaServicos = True
+                    UserHelper.TipoUtilizadorProgramaExecutivo = True
                     If Trim(UserHelper.TipoTipoUtilizadorPrograma) = "" Then
                         UserHelper.TipoTipoUtilizadorPrograma = "Executivo"
                     Else
