@@ -59,9 +59,7 @@ Public Class WarningOnDirty
         'remove events
         Disable()
         ' Handlers must be removed before the list is replaced, because Disable walks this list.
-        For Each ctr As Control In gWatchedCtrls
-            ctr.DisposeChildren()
-        Next
+        gWatchedCtrls.Clear()
         'limpar lista de controlos monitorizados
         gWatchedCtrls = New List(Of Control)
     End Sub
