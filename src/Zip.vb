@@ -66,22 +66,28 @@ Public Class Zip
 
     Public Shared Sub DeCompress(zipFilePath As String, targetPath As String, password As String)
         Dim zipFile As New ICSharpCode.SharpZipLib.Zip.ZipFile(zipFilePath)
-
-        If Not String.IsNullOrEmpty(password) Then
-            zipFile.Password = password
-        End If
-
         Dim mStream As Stream = Nothing
-        For Each entry As ICSharpCode.SharpZipLib.Zip.ZipEntry In zipFile
-            mStream = zipFile.GetInputStream(entry)
-            ExtractFile(mStream, entry, targetPath)
-        Next
+        Try
+            If Not String.IsNullOrEmpty(password) Then
+                zipFile.Password = password
+            End If
 
-        If mStream IsNot Nothing Then
-            mStream.Dispose()
-        End If
+            For Each entry As ICSharpCode.SharpZipLib.Zip.ZipEntry In zipFile
+                mStream = zipFile.GetInputStream(entry)
+                Try
+                    ExtractFile(mStream, entry, targetPath)
+                Finally
+                    mStream.Dispose()
+                End Try
+            Next
 
-        zipFile.Close()
+        Finally
+            If mStream IsNot Nothing Then
+                mStream.Dispose()
+            End If
+
+            zipFile.Close()
+        End Try
     End Sub
 
     Public Shared Sub DeCompress(zipFilePath As String, targetPath As String)
@@ -178,8 +184,8 @@ Public Class Zip
             Exit Sub
         End If
 
-        Dim encoding = New System.Text.ASCIIEncoding()
-        ' ASCIIEncoding turns characters outside ASCII into '?'.
+        Dim encoding = New System.Text.UTF8Encoding()
+        ' UTF8Encoding keeps characters outside ASCII; ASCII text gives the same bytes.
         Dim fileAsByteArray As Byte() = encoding.GetBytes(json)
 
         Dim compressedFile As New ICSharpCode.SharpZipLib.Zip.ZipEntry(filename)
