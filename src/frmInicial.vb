@@ -174,7 +174,11 @@ Public Class frmInicial
     ''' </summary>
     Private Sub FazReset()
         'Chamado quando o reset chamado no menu diversos
-        Me.allControls.Remove(MenuItem.Diversos)
+        Dim antigo As UserControl = Nothing
+        If Me.allControls.TryGetValue(MenuItem.Diversos, antigo) Then
+            Me.allControls.Remove(MenuItem.Diversos)
+            antigo.Dispose()
+        End If
         Me.GetControlFromPanel(MenuItem.Diversos)
     End Sub
 
