@@ -85,7 +85,7 @@ Public Class EFA13
             rptDoc.SetFormula("Data ", ConstroiDataExtenso(Now, False))
             rptDoc.SetFormula("CargoDireccao", UserHelper.EscolaNomeChefeServicos)
             rptDoc.SetFormula("Estrangeiro", Aluno.Id_Nacionalidade <> 620)
-            rptDoc.SetFormula("Naturalidade", New DALMISI.Nacionalidade_Misi(Aluno.Id_Naturalidade).Nacionalidade)
+            rptDoc.SetFormula("Naturalidade", New DALMISI.Nacionalidade_Misi(Aluno.Id_NaturalidadePais).Nacionalidade)
 
             ' The footer shows the button caption as the module name, so changing the caption
             ' changes the printout.
