@@ -50,7 +50,7 @@ trap stop_db EXIT
 mysqladmin --socket="$sock" ping >/dev/null 2>&1 || start_db
 [[ ${1:-} == db ]] && { trap - EXIT; exit 0; }   # ./run.sh db: only start MariaDB and leave it running
 
-# Local mail server (J82): Postfix's smtp-sink (Postfix itself left unconfigured, not the system's MTA) accepts the
+# Local mail server: Postfix's smtp-sink (Postfix itself left unconfigured, not the system's MTA) accepts the
 # mail sent to 127.0.0.1:2525, where the seeded SMTP settings point, and keeps each message as a file in .build/correio
 export PASTA_CORREIO_SMTP="$build/correio"   # read by the tests
 if ! command -v smtp-sink >/dev/null; then

@@ -8,7 +8,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Alunos (J18–J26) on students each test inserts: names end in a unique suffix, process numbers are random
+' Alunos on students each test inserts: names end in a unique suffix, process numbers are random
 ' 9xxxxx. The program reads dates as the school's server did, in Portuguese (dd-mm-aaaa).
 Public Class AlunosTests
     Implements IDisposable
@@ -105,7 +105,7 @@ Public Class AlunosTests
     ' A number finds the one student and opens it (both tabs, AlunoEscolhido); a name with several matches lists
     ' them and a double click opens one; no match warns.
     <Fact>
-    Public Sub J18_ProcuraPorNumeroEPorNome()
+    Public Sub ProcuraPorNumeroEPorNome()
         Dim aluno = InsereAlunoComTurma()
         Dim outro = InsereAluno("Ana " & Sufixo, Processo + 1)
         Exec(BdItem.Efa, "INSERT INTO Matricula (Fk_Aluno, Fk_Turma, Data) VALUES (@p0, @p1, '2024-09-15')", outro, IdTurma)
@@ -139,7 +139,7 @@ Public Class AlunosTests
 
     ' A name shorter than three letters warns and is not searched (none found).
     <Fact>
-    Public Sub J18_NomeCurtoAvisaENaoProcura()
+    Public Sub NomeCurtoAvisaENaoProcura()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Dim depois As List(Of String) = Nothing
@@ -156,7 +156,7 @@ Public Class AlunosTests
     ' "+" clears the tab; name, sex and birth date (from the date pop-up) are saved as a new student with the next
     ' process number, and read back by a search.
     <Fact>
-    Public Sub J19_J20_NovoAlunoGravadoELido()
+    Public Sub NovoAlunoGravadoELido()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Clica(menu, "btNovo")
@@ -190,7 +190,7 @@ Public Class AlunosTests
     ' An opened student's fields edited and saved: the residence cascade and the postal code from the "?" look-up
     ' (typed locality, double click fills the three boxes) go to the record.
     <Fact>
-    Public Sub J20_J21_IdentificacaoEditadaComCodigoPostal()
+    Public Sub IdentificacaoEditadaComCodigoPostal()
         Dim aluno = InsereAluno("Paulo " & Sufixo, Processo)
         Dim cp4 = CStr(9000 + New Random().Next(999))
         Dim idCp = Exec(BdItem.Misi, "INSERT INTO T_Codigos_Postais (Codigo, CP3, Localidade) VALUES (@p0, '123', @p1)", cp4, "Terra " & Sufixo)
@@ -225,7 +225,7 @@ Public Class AlunosTests
 
     ' Without a name or a sex nothing is saved; a bad date in the pop-up is refused and the pop-up stays.
     <Fact>
-    Public Sub J20_NomeSexoEDataInvalida()
+    Public Sub NomeSexoEDataInvalida()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Clica(menu, "btNovo")
@@ -249,7 +249,7 @@ Public Class AlunosTests
 
     ' The masked panels show a reveal button; revealing shows the panel and logs who saw which student's data.
     <Fact>
-    Public Sub J22_DadosRevelamERegistam()
+    Public Sub DadosRevelamERegistam()
         Dim aluno = InsereAluno("Luís " & Sufixo, Processo)
         Dim menu As New MenuAlunos
         Using Abre(menu)
@@ -267,7 +267,7 @@ Public Class AlunosTests
 
     ' "S" only says where the SIGE export is done; "W" stays hidden.
     <Fact>
-    Public Sub J23_SigeAvisaWinga()
+    Public Sub SigeAvisaWinga()
         Dim menu As New MenuAlunos
         Using Abre(menu)
             Assert.False(Acha(Of Button)(menu, "btnSincronisacao").Visible)
@@ -280,7 +280,7 @@ Public Class AlunosTests
     ' The student's class, its areas (with "Formação Tecnológica") and units with their certification, and the
     ' certified hours per area.
     <Fact>
-    Public Sub J24_HabilitacoesEHorasCertificadas()
+    Public Sub HabilitacoesEHorasCertificadas()
         InsereAlunoComTurma()
         Dim menu As New MenuAlunos
         Using Abre(menu)
@@ -296,7 +296,7 @@ Public Class AlunosTests
 
     ' "G" stores the completion date (a bad one is refused), the tab reloads with it; "X" asks and clears it.
     <Fact>
-    Public Sub J25_DataDeConclusaoGuardadaEApagada()
+    Public Sub DataDeConclusaoGuardadaEApagada()
         Dim aluno = InsereAlunoComTurma()
         Dim menu As New MenuAlunos
         Using Abre(menu)
@@ -332,7 +332,7 @@ Public Class AlunosTests
 
     ' A double click on an uncertified unit certifies it (a bad date refused); on a certified one, "A" removes it.
     <Fact>
-    Public Sub J26_CertificacaoPelaLista()
+    Public Sub CertificacaoPelaLista()
         InsereAlunoComTurma()
         Dim menu As New MenuAlunos
         Using Abre(menu)

@@ -8,7 +8,7 @@ Imports Xunit
 Imports GW = Gizmox.WebGUI.Forms
 Imports SWF = System.Windows.Forms
 
-' The start (J1) and the logon page (J4, J5): frmLogin as the start shows it, the notice answered.
+' The start and the logon page: frmLogin as the start shows it, the notice answered.
 Public Class ArranqueTests
 
     Private Const AVISO_SEM = "Este módulo foi descontinuado e está integrado no Inovar Alunos. por favor aceda por lá."
@@ -213,7 +213,7 @@ Public Class ArranqueTests
         End Try
     End Sub
 
-    ' J1 on a server without the program's databases (throwaway names, in an application domain of its own
+    ' The start on a server without the program's databases (throwaway names, in an application domain of its own
     ' whose settings name them): Application_Start creates each database of db/ with its scripts and records
     ' the version; started again, it sends school 1 to telemetry.
     <Fact>

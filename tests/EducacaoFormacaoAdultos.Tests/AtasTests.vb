@@ -5,7 +5,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Atas (J78–J84) on a class each test inserts: teachers Ana and Rui (with e-mail) teach its module; one meeting on
+' Atas on a class each test inserts: teachers Ana and Rui (with e-mail) teach its module; one meeting on
 ' 10-12-2024 14:30 (nº 3, room S<sufixo>, Ana presides, Rui writes) with one agenda item and one other member.
 Public Class AtasTests
     Implements IDisposable
@@ -97,7 +97,7 @@ Public Class AtasTests
     End Function
 
     <Fact>
-    Public Sub J78_ListaEAbreAReuniao()
+    Public Sub ListaEAbreAReuniao()
         Using Abre()
             Assert.Equal({"10-12-2024|14:30"}, Linhas(Lista, 2))
             ClicaCelula(Lista, 0, 0)
@@ -112,7 +112,7 @@ Public Class AtasTests
 
     ' A new notice with a member and an agenda item, then edited, then closed (read-only when opened again).
     <Fact>
-    Public Sub J79_CriaEditaEEncerra()
+    Public Sub CriaEditaEEncerra()
         Using Abre()
             Clica(Acha(Of SWF.Control)(Menu, "ListagemActas3"), "BtNovo")
             Preenche("15-01-2025", "10:00", "4")
@@ -151,7 +151,7 @@ Public Class AtasTests
 
     ' The input checks of "G", and removing a member of a saved notice.
     <Fact>
-    Public Sub J79_ValidacoesEApagarElemento()
+    Public Sub ValidacoesEApagarElemento()
         Using Abre()
             Clica(Acha(Of SWF.Control)(Menu, "ListagemActas3"), "BtNovo")
             Conv(Of MaskedTextBox)("txtData").Text = ""
@@ -181,7 +181,7 @@ Public Class AtasTests
     End Sub
 
     <Fact>
-    Public Sub J80_ApagaAReuniao()
+    Public Sub ApagaAReuniao()
         Using Abre()
             ClicaCelula(Lista, 0, 0)
             Dim vistos = Responde(Sub(f) Clica(f, "BtSim"))
@@ -210,7 +210,7 @@ Public Class AtasTests
 
     ' Uploads an attachment (column "A."), downloads it (double-click), removes it (menu "Apagar"); then the checks.
     <Fact>
-    Public Sub J81_AnexoCarregaDescarregaApaga()
+    Public Sub AnexoCarregaDescarregaApaga()
         Dim caminho = Path.Combine(Path.GetTempPath(), "anexo" & Sufixo & ".txt")
         File.WriteAllText(caminho, "Conteúdo do anexo " & Sufixo)
         Using Abre()
@@ -245,7 +245,7 @@ Public Class AtasTests
 
     ' "E" saves and mails the notice: the local server (run.sh) keeps one message per teacher of the class.
     <Fact>
-    Public Sub J82_EnviaConvocatoriaAosProfessores()
+    Public Sub EnviaConvocatoriaAosProfessores()
         Dim pasta = Environment.GetEnvironmentVariable("PASTA_CORREIO_SMTP")
         Assert.False(String.IsNullOrEmpty(pasta), "PASTA_CORREIO_SMTP: the local mail server's folder (run.sh)")
         Using Abre()
@@ -274,7 +274,7 @@ Public Class AtasTests
     End Sub
 
     <Fact>
-    Public Sub J83_EFA17Convocatoria()
+    Public Sub EFA17Convocatoria()
         Using Abre()
             ClicaCelula(Lista, 0, 0)
             Dim pdf = Imprime("EFA17", "convocatoria.pdf")
@@ -286,7 +286,7 @@ Public Class AtasTests
 
     ' EFA18 as PDF and as Word (a zip holding the .doc), with the class's teachers ticked.
     <Fact>
-    Public Sub J84_EFA18ActaPdfEWord()
+    Public Sub EFA18ActaPdfEWord()
         Using Abre()
             ClicaCelula(Lista, 0, 0)
             Dim opcoes = Function(formato As String) Sub(f As SWF.Form)

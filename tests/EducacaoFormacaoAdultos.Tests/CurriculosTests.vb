@@ -5,7 +5,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Cursos/Turmas > Currículos (J27–J37) and its reports (J60–J64) on a class each test inserts: path 11 ("S3 - Dupla
+' Cursos/Turmas > Currículos and its reports on a class each test inserts: path 11 ("S3 - Dupla
 ' Certificação", course 341001), area "Área <s>" with unit "UC<s>" (50 h) and UFCD "U<s>" (25 h) taught by "Prof <s>".
 Public Class CurriculosTests
     Implements IDisposable
@@ -149,7 +149,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J27_TurmaAreasEUnidades()
+    Public Sub TurmaAreasEUnidades()
         Using Abre()
             Dim t = G("DGPercursos")
             Dim i = Clique(t, 3, "Cur " & Suf)
@@ -165,7 +165,7 @@ Public Class CurriculosTests
 
     ' S3 - Tipo A (path 6) asks for its 2 optional units; B1 (path 1) has none and is saved at once.
     <Fact>
-    Public Sub J28_CriaTurmaComESemUnidadesOpcionais()
+    Public Sub CriaTurmaComESemUnidadesOpcionais()
         Using Abre()
             Dim poucas As List(Of String) = Nothing
             R(Sub(f)
@@ -198,7 +198,7 @@ Public Class CurriculosTests
 
     ' A professional path with a course code: several levels of 341001 let the user pick one; its UFCD come with the class.
     <Fact>
-    Public Sub J28_CriaTurmaProfissionalComCodigo()
+    Public Sub CriaTurmaProfissionalComCodigo()
         Using Abre()
             R(Sub(f)
                          Percurso(f, 11, "Nova P " & Suf)
@@ -217,7 +217,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J28_VerificacoesDaNovaTurma()
+    Public Sub VerificacoesDaNovaTurma()
         Using Abre()
             Dim vistos As New List(Of List(Of String))
             R(Sub(f)
@@ -254,7 +254,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J29_EditaTurma()
+    Public Sub EditaTurma()
         Using Abre()
             Dim i = Clique(G("DGPercursos"), 3, "Cur " & Suf)
             R(Sub(f)
@@ -272,7 +272,7 @@ Public Class CurriculosTests
 
     ' Refused while the class has students; deleted (with its modules) once it has none.
     <Fact>
-    Public Sub J30_ApagaTurma()
+    Public Sub ApagaTurma()
         Dim outra = NovaTurma(1, "Com alunos")
         Matricula(outra)
         Using Abre()
@@ -292,7 +292,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J31_GuardaMediador()
+    Public Sub GuardaMediador()
         Using Abre()
             Clique(G("DGPercursos"), 3, "Cur " & Suf)
             Dim vistos = Aviso()
@@ -308,7 +308,7 @@ Public Class CurriculosTests
 
     ' A second teacher for the UFCD, from 01-02 to 30-06 (a date outside the class is refused first).
     <Fact>
-    Public Sub J32_PeriodoDoProfessorNoModulo()
+    Public Sub PeriodoDoProfessorNoModulo()
         Dim outro = Exec(BdItem.Ident, "INSERT INTO Professor (Nome) VALUES (@p0)", "Zé " & Suf)
         Using Abre()
             Area("Formação Tecnológica")
@@ -342,7 +342,7 @@ Public Class CurriculosTests
 
     ' Course 341001 offers the MISI courses 341…; the area gets MISI discipline 5.
     <Fact>
-    Public Sub J33_CorrespondenciaMISI()
+    Public Sub CorrespondenciaMISI()
         Dim semCurso = NovaTurma(11, "Sem MISI", 999001)
         Using Abre()
             Dim nativa = DirectCast(CType(G("DGPercursos"), SWF.Control).Controls(0), SWF.DataGridView)
@@ -379,7 +379,7 @@ Public Class CurriculosTests
     ' With students the module stays (also for a support user, whose password the sign-in check refuses); with summaries
     ' the service refuses; otherwise it goes and its hours leave the area.
     <Fact>
-    Public Sub J34_ApagaModulo()
+    Public Sub ApagaModulo()
         Using Abre()
             Area("Formação Tecnológica")
             ClicaCelula(G("DGUnidadesPorArea"), 0, 0)
@@ -397,7 +397,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J34_ApagaModuloComAlunos()
+    Public Sub ApagaModuloComAlunos()
         Matricula()
         Using Abre(inovar:=True)
             Area("Área " & Suf)
@@ -424,7 +424,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J35_AdicionaUFCDTurmaFM()
+    Public Sub AdicionaUFCDTurmaFM()
         NovaTurma(17, "FM")
         Using Abre()
             Clique(G("DGPercursos"), 3, "FM " & Suf)
@@ -451,7 +451,7 @@ Public Class CurriculosTests
 
     ' The class's course 341001 (level picked among two) brings its 4 UFCD; another code (481038) asks first.
     <Fact>
-    Public Sub J36_RecuperaModulosDoCodigo()
+    Public Sub RecuperaModulosDoCodigo()
         Using Abre()
             Clique(G("DGPercursos"), 3, "Cur " & Suf)
             Dim vistos As New List(Of List(Of String))
@@ -490,7 +490,7 @@ Public Class CurriculosTests
 
     ' A B1 class with only CE_B1_A gets back two of the four units it lacks.
     <Fact>
-    Public Sub J37_RecuperaModulosEscolares()
+    Public Sub RecuperaModulosEscolares()
         Dim b1 = NovaTurma(1, "B1")
         Exec(BdItem.Efa, "INSERT INTO ModuloTurma (Fk_Modulo, Fk_Turma) VALUES (1, @p0)", b1)
         Using Abre(inovar:=True)
@@ -509,7 +509,7 @@ Public Class CurriculosTests
         End Using
     End Sub
 
-#Region "Relatórios (J60–J64)"
+#Region "Relatórios"
 
     ' Two summaries by Prof: 03-03-2025 3 h in the area (the student missed 1 h) and 04-03-2025 2 h of UFCD; a
     ' non-teaching hour (cargo) on 05-03-2025.
@@ -537,7 +537,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J60_J64_RelatoriosDaTurma()
+    Public Sub RelatoriosDaTurma()
         Aulas()
         Using Abre()
             Clique(G("DGPercursos"), 3, "Cur " & Suf)
@@ -569,7 +569,7 @@ Public Class CurriculosTests
     End Sub
 
     <Fact>
-    Public Sub J60_J64_SemTurma()
+    Public Sub SemTurma()
         Using Abre()
             ReportHelper.Reporting_FK_Turma_Sumarios = 0
             For Each b In {"btEFA03|Tem que selecionar uma turma!", "btEFA04|Tem que selecionar uma turma!", "btEFA05|Tem que selecionar uma turma antes de tentar imprimir o documento.",

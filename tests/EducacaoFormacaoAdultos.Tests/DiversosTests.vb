@@ -6,7 +6,7 @@ Imports MySqlConnector
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Diversos (J87–J94) through MenuDiversos as the main form makes it, signed in as admin (or a user the test makes).
+' Diversos through MenuDiversos as the main form makes it, signed in as admin (or a user the test makes).
 Public Class DiversosTests
     Implements IDisposable
 
@@ -92,7 +92,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J87_DadosDaEscolaGravadosELidos()
+    Public Sub DadosDaEscolaGravadosELidos()
         Dim antes = Tabela(BdItem.Ident, "SELECT * FROM Escola WHERE Pk_Escola = 1").Rows(0)
         Try
             Dim menu As New MenuDiversos
@@ -137,7 +137,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J87_NifInvalidoNaoGrava()
+    Public Sub NifInvalidoNaoGrava()
         Dim menu As New MenuDiversos
         Using Abre(menu)
             For Each nif In {"", "abc", "123456780"}
@@ -164,7 +164,7 @@ Public Class DiversosTests
     End Function
 
     <Fact>
-    Public Sub J88_UtilizadoresPorLetra()
+    Public Sub UtilizadoresPorLetra()
         NovoUtilizador("zz" & Sufixo, "Zacarias " & Sufixo, "CONSULTA")
         NovoUtilizador("zy" & Sufixo, "Zulmira " & Sufixo)
         NovoUtilizador("xx" & Sufixo, "Xavier " & Sufixo)
@@ -186,7 +186,7 @@ Public Class DiversosTests
 
     ' A user who is not an administrator sees only their own user, on the Utilizadores tab.
     <Fact>
-    Public Sub J88_NaoAdministradorVeSoOSeu()
+    Public Sub NaoAdministradorVeSoOSeu()
         NovoUtilizador("cc" & Sufixo, "Consulta " & Sufixo, "CONSULTA")
         Dim menu As New MenuDiversos
         UserHelper.TipoUtilizadorProgramaAdministrador = False
@@ -219,7 +219,7 @@ Public Class DiversosTests
     End Function
 
     <Fact>
-    Public Sub J89_CriaUtilizadorQueEntraEMudaSenha()
+    Public Sub CriaUtilizadorQueEntraEMudaSenha()
         Dim login = "novo" & Sufixo
         Dim menu As New MenuDiversos
         Using Abre(menu)
@@ -265,7 +265,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J89_VerificacoesDoUtilizador()
+    Public Sub VerificacoesDoUtilizador()
         Dim existente = "ex" & Sufixo
         NovoUtilizador(existente, "Existente " & Sufixo)
         Dim menu As New MenuDiversos
@@ -297,7 +297,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J90_SincronizaProfessoresComUtilizadores()
+    Public Sub SincronizaProfessoresComUtilizadores()
         Dim nif = New Random().Next(100000000, 999999998)
         Dim prof = CInt(Exec(BdItem.Ident, "INSERT INTO Professor (Nome, NomeReduzido, NumeroContribuinte) VALUES (@p0, @p1, @p2)", "Teodoro Mendes " & Sufixo, "Teodoro", nif))
         ' GestRec (private) in use: its staff renames that teacher and brings one who is not a teacher yet
@@ -331,7 +331,7 @@ Public Class DiversosTests
     End Function
 
     <Fact>
-    Public Sub J91_ConfiguracaoEGrelhaGravadasELidas()
+    Public Sub ConfiguracaoEGrelhaGravadasELidas()
         Dim antes = Tabela(BdItem.Efa, "SELECT * FROM ConfiguracaoDiversos ORDER BY Pk_ConfiguracaoDiversos LIMIT 1").Rows(0)
         Dim grelhaAntes = Tabela(BdItem.Efa, "SELECT Ordem, Inicio, Fim FROM ConfiguracaoGrelhaHoraria")
         Try
@@ -382,7 +382,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J92_FicheiroJPMComOsAlunosEscolhidos()
+    Public Sub FicheiroJPMComOsAlunosEscolhidos()
         Dim turma = CInt(Exec(BdItem.Efa, "INSERT INTO Turma (Nome, Designacao, Inicio, Fim) VALUES (@p0, @p0, CURDATE(), CURDATE() + INTERVAL 6 MONTH)", "JPM " & Sufixo))
         For Each a In {"Ana 901 2000-01-02", "Bruno 902 1999-05-06"}
             Dim p = a.Split(" "c)
@@ -421,7 +421,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J93_SumariosPorDisciplinaPassamParaModulo()
+    Public Sub SumariosPorDisciplinaPassamParaModulo()
         Dim nif = Valor(BdItem.Ident, "SELECT Nif FROM Escola WHERE Pk_Escola = 1")
         Dim turma = CInt(Exec(BdItem.Efa, "INSERT INTO Turma (Nome, Designacao) VALUES (@p0, @p0)", "Migra " & Sufixo))
         Dim disc = CInt(Exec(BdItem.Efa, "INSERT INTO Disciplina (Designacao) VALUES (@p0)", "Disciplina " & Sufixo))
@@ -455,7 +455,7 @@ Public Class DiversosTests
     End Sub
 
     <Fact>
-    Public Sub J94_DestaqueEditadoApareceNaEntrada()
+    Public Sub DestaqueEditadoApareceNaEntrada()
         Dim antes = Tabela(BdItem.Destaques, "SELECT * FROM Destaques WHERE Ano = 2015 AND Aplicacao = 'InovarEFA'")
         Try
             Dim menu As New MenuDiversos

@@ -4,7 +4,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Faltas (J15–J17) on a class each test inserts: area "Linguagem" (UC-B and UC-A, 10 h each) and
+' Faltas on a class each test inserts: area "Linguagem" (UC-B and UC-A, 10 h each) and
 ' "Matemática" (UC-M, 10 h); Bruno (proc. 1) absent 1 h; Ana (proc. 2) absent 3 h and 1 h justified
 ' in UC-A, 0:30 recovered in UC-B and present (00:00) once: 4 of 30 h not recovered, over 10 %.
 Public Class FaltasTests
@@ -74,7 +74,7 @@ Public Class FaltasTests
     End Function
 
     <Fact>
-    Public Sub J15_TurmaAlunoAreaModuloFaltas()
+    Public Sub TurmaAlunoAreaModuloFaltas()
         Dim menu As New MenuInicio
         Using Abre(menu)
             Dim al = Grelha(menu, "DGAluno")
@@ -96,7 +96,7 @@ Public Class FaltasTests
 
     ' Alphabetical order when the setting says so.
     <Fact>
-    Public Sub J15_OrdemAlfabetica()
+    Public Sub OrdemAlfabetica()
         Dim menu As New MenuInicio
         Using Abre(menu, True)
             Assert.StartsWith("2|Ana", Linhas(Grelha(menu, "DGAluno"))(0))
@@ -105,7 +105,7 @@ Public Class FaltasTests
 
     ' Ticking J and R of an absence saves it at once; the module totals follow on the next click.
     <Fact>
-    Public Sub J16_JustificaERecuperaGuarda()
+    Public Sub JustificaERecuperaGuarda()
         Dim menu As New MenuInicio
         Using Abre(menu)
             ClicaCelula(Grelha(menu, "DGAluno"), 1, 1)
@@ -128,7 +128,7 @@ Public Class FaltasTests
     ' Every unjustified absence of the clicked student, recovered ones included, newest first; nothing while no
     ' class and so no student is listed.
     <Fact>
-    Public Sub J17_TodasAsInjustificadas()
+    Public Sub TodasAsInjustificadas()
         Dim menu As New MenuInicio
         Using Abre(menu, turma:=False)
             Clica(menu, "Button1")

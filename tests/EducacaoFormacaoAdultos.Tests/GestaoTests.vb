@@ -6,7 +6,7 @@ Imports NPOI.HSSF.UserModel
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Área Gestão (J85–J86) on two classes each test inserts (names end in a unique suffix), starting in 2040 so the
+' Área Gestão on two classes each test inserts (names end in a unique suffix), starting in 2040 so the
 ' default date (this school year) takes them both.
 Public Class GestaoTests
 
@@ -73,7 +73,7 @@ Public Class GestaoTests
     End Function
 
     <Fact>
-    Public Sub J85_ListagemFiltradaPorData()
+    Public Sub ListagemFiltradaPorData()
         InsereTurmas()
         Dim menu As New MenuGestao
         Using janela = Abre(menu)
@@ -111,7 +111,7 @@ Public Class GestaoTests
     End Sub
 
     <Fact>
-    Public Sub J86_ExportaExcel()
+    Public Sub ExportaExcel()
         InsereTurmas()
         Dim menu As New MenuGestao
         Using janela = Abre(menu)

@@ -4,7 +4,7 @@ Imports Xunit
 Imports G = Gizmox.WebGUI.Forms
 Imports SWF = System.Windows.Forms
 
-' J12, J13: the header strips (student, class picker) and the menu bar.
+' The header strips (student, class picker) and the menu bar.
 Public Class HeaderTests
 
     Private Class Ouvinte(Of T As MessageBase)
@@ -45,7 +45,7 @@ Public Class HeaderTests
         UserHelper.UtilizadorProgramaPKProfessor = 0
     End Sub
 
-    ' J12: Alunos shows the student strip; a chosen student shows "número - nome", the class and the photo.
+    ' Alunos shows the student strip; a chosen student shows "número - nome", the class and the photo.
     <Fact>
     Public Sub AlunoEscolhidoMostraNumeroNomeTurmaEFoto()
         Dim u = Unico(), num = New Random().Next(100000, 999999)
@@ -78,7 +78,7 @@ Public Class HeaderTests
         End Using
     End Sub
 
-    ' J13: a teacher's picker lists only the classes they teach or direct (closed ones marked); a pick
+    ' A teacher's picker lists only the classes they teach or direct (closed ones marked); a pick
     ' publishes the class with its course's data.
     <Fact>
     Public Sub ProfessorEscolheUmaDasSuasTurmas()
@@ -117,7 +117,7 @@ Public Class HeaderTests
         End Try
     End Sub
 
-    ' J13 / BarraMenu: a consultation user sees only Sumários and Sair, and only classes open to consultation.
+    ' BarraMenu: a consultation user sees only Sumários and Sair, and only classes open to consultation.
     <Fact>
     Public Sub ConsultaVeSoSumariosETurmasAbertasAConsulta()
         Dim u = Unico()

@@ -5,7 +5,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Cursos/Turmas > Matrículas, Avaliação, Carga Horária (J38–J52) and their reports (J53–J59, J65), through MenuTurmas, on a
+' Cursos/Turmas > Matrículas, Avaliação, Carga Horária and their reports, through MenuTurmas, on a
 ' class each test inserts: "Mat <s>" (path 11) with unit "MC<s>" of area "Área <s>" taught by "Prof <s>", and student
 ' "Aluno <s>" with process number Proc.
 Public Class MatriculasTests
@@ -140,7 +140,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J38_J39_MatriculaPorProcesso()
+    Public Sub MatriculaPorProcesso()
         Using Abre()
             ' a class created in Currículos (path B1, saved at once) is listed here at once
             R(Sub(f)
@@ -179,7 +179,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J40_J41_J42_ApagaDatasESituacao()
+    Public Sub ApagaDatasESituacao()
         Dim mat = Matricula()
         Dim outro = Matricula(CInt(Exec(BdItem.Ident, "INSERT INTO IdentAluno (Nome, NumeroProcesso) VALUES (@p0, @p1)", "Outro " & Suf, Proc + 1)))
         Using Abre()
@@ -229,7 +229,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J43_J44_NumeraEMudaDatas()
+    Public Sub NumeraEMudaDatas()
         Dim b = Matricula(CInt(Exec(BdItem.Ident, "INSERT INTO IdentAluno (Nome, NumeroProcesso) VALUES (@p0, @p1)", "B " & Suf, Proc + 2)))
         Dim a = Matricula(CInt(Exec(BdItem.Ident, "INSERT INTO IdentAluno (Nome, NumeroProcesso) VALUES (@p0, @p1)", "A " & Suf, Proc + 3)), "2025-02-01")
         Using Abre(numeracao:=True)
@@ -254,7 +254,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J45_Clausulas()
+    Public Sub Clausulas()
         Dim mat = Matricula()
         Using Abre()
             Turma()
@@ -301,7 +301,7 @@ Public Class MatriculasTests
     End Function
 
     <Fact>
-    Public Sub J47_J51_Avaliacao()
+    Public Sub AvaliacaoDaTurma()
         Dim mat = Matricula()
         Dim s = Exec(BdItem.Efa, "INSERT INTO Sumario (Fk_Modulo, TipoModulo, Data, HoraInicio, HoraFim, Fk_Turma, Fk_Disciplina, Fk_Professor) VALUES (@p0, 'Escolar', '2025-03-03', '09:00', '12:00', @p1, @p2, @p3)", IdModTurma, IdTurma, IdArea, IdProf)
         Exec(BdItem.Efa, "INSERT INTO Ausencia (Fk_Sumario, Fk_Aluno, HorasAusencia) VALUES (@p0, @p1, '01:00')", s, IdAluno)
@@ -336,7 +336,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J51_ImportaAvaliacoes()
+    Public Sub ImportaAvaliacoes()
         Dim mat = Matricula()
         Dim ficheiro = Path.Combine(Path.GetTempPath(), "avals" & Suf & ".txt")
         File.WriteAllText(ficheiro, Proc & ";MC" & Suf & ";Muito bom;20-06-2025" & vbLf & "1999999999;MC" & Suf & ";X;20-06-2025" & vbLf)
@@ -363,7 +363,7 @@ Public Class MatriculasTests
     End Sub
 
     <Fact>
-    Public Sub J52_CargaHorariaDuasVezes()
+    Public Sub CargaHorariaDuasVezes()
         Using Abre()
             Dim ch = Acha(Of MenuCargaHoraria)(Menu, "MenuCargaHoraria1")
             Clique(Acha(Of DataGridView)(ch, "DGProfessores"), 0, "Prof " & Suf)
@@ -402,7 +402,7 @@ Public Class MatriculasTests
     End Function
 
     <Fact>
-    Public Sub J53_J59_RelatoriosDasMatriculas()
+    Public Sub RelatoriosDasMatriculas()
         Dim mat = Matricula()
         Exec(BdItem.Efa, "INSERT INTO ContratosEFA (Fk_Matricula, Clausula, Titulo, Descricao) VALUES (@p0, '1.ª', @p1, 'D')", mat, "Objeto " & Suf)
         Exec(BdItem.Ident, "UPDATE IdentAluno SET Id_NaturalidadePais = 76 WHERE Pk_IdentAluno = @p0", IdAluno) ' born in Brazil

@@ -90,10 +90,10 @@ Public Class ProgramaTests
             janela.Show()
             SWF.Application.DoEvents()
             Assert.Equal("Supervisor", UserHelper.TipoTipoUtilizadorPrograma)
-            ' J8: the session settings are loaded before the header's simple strip shows the school's name
+            ' the session settings are loaded before the header's simple strip shows the school's name
             Assert.Equal(CStr(Valor(BdItem.Ident, "SELECT NomeEscola FROM Escola WHERE Pk_Escola = 1")), Acha(Of Label)(janela, "lblNomeEscola").Text)
 
-            ' J10: the collapse button hides the header and gives its height to the content; a second click restores it
+            ' the collapse button hides the header and gives its height to the content; a second click restores it
             Dim cabecalho = Acha(Of SWF.Control)(janela, "Cabecalho"), conteudo = Acha(Of SWF.Control)(janela, "Conteudo"), altura = conteudo.Height
             Clica(janela, "btColapsar")
             Assert.Equal({False, 9, altura + 130}, {CObj(cabecalho.Visible), conteudo.Top, conteudo.Height})
@@ -106,7 +106,7 @@ Public Class ProgramaTests
                                                                                                                  t.Text = CStr(Processo)
                                                                                                                  Invoca(CType(t, SWF.Control).Controls(0), "OnKeyDown", New SWF.KeyEventArgs(SWF.Keys.Enter))
                                                                                                              End Sub)
-            ' J20–J21: with the student's data shown, the Contactos group (postal code and its "?") lies whole in the content panel
+            ' with the student's data shown, the Contactos group (postal code and its "?") lies whole in the content panel
             Clica(alunos, "btRGPDpnlAluno")
             Clica(alunos, "btRGPDpnlContactos")
             Dim ecra = Function(c As SWF.Control) c.RectangleToScreen(c.ClientRectangle)
@@ -117,7 +117,7 @@ Public Class ProgramaTests
             Dim actas = Abre(Of MenuActas)(janela, "lblActas", "DGListagemActas", "14:30", Sub(s) Acha(Of ComboBox)(s, "cmbTurma").SelectedValue = IdTurma)
             ' the print bar fills its 25-px table row, as designed (no margin unless one is set)
             Assert.Equal(25, Acha(Of SWF.Control)(actas, "BarraImpressoes1").Height)
-            ' J14: "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
+            ' "?" of the Atas print bar lists its reports; a double click on EFA17 prints the clicked meeting's notice
             ClicaCelula(Acha(Of DataGridView)(actas, "DGListagemActas"), 0, 0)
             Dim pdf = Download("convocatoria.pdf")
             File.Delete(pdf)
@@ -139,7 +139,7 @@ Public Class ProgramaTests
                                                                                       End While
                                                                                   End Sub)
             Dim diversos = Abre(Of MenuDiversos)(janela, "lblDiversos", "DGUtilizadores", "Aa Programa " & Suf, Sub(s) Acha(Of TabControl)(s, "TabDiversos").SelectedIndex = 1)
-            ' a section is built once (J9); saving the configuration rebuilds Diversos (FazReset)
+            ' a section is built once; saving the configuration rebuilds Diversos (FazReset)
             Clica(janela, "LblInicial")
             Assert.Same(faltas, Seccao(Of MenuInicio)(janela))
             Clica(janela, "lblDiversos")

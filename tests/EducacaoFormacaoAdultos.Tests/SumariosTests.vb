@@ -6,7 +6,7 @@ Imports InovarMais.Core.[Shared]
 Imports Xunit
 Imports SWF = System.Windows.Forms
 
-' Sumários (J66–J77) on a class each test inserts, picked in the header as a person does: a vocational
+' Sumários on a class each test inserts, picked in the header as a person does: a vocational
 ' course with module LC1 (area "Linguagem", 50 h, teacher Rita, also the class mediator) and UFCD U (25 h);
 ' Ana and Bruno enrolled, Carla left; two lessons of LC1: a week ago 09:00-10:30 "Apresentação" and two
 ' days ago 14:00-17:00 "Leitura de textos", where Ana missed 01:00 and Bruno 03:00 (justified).
@@ -132,7 +132,7 @@ Public Class SumariosTests
     End Function
 
     <Fact>
-    Public Sub J66_ModulosSumariosEPresencas()
+    Public Sub ModulosSumariosEPresencas()
         Abre()
         Assert.True(Acha(Of SWF.Control)(Menu, "MenuSumariosAulas1").Visible)
         Dim mods = Grelha("DGListaAreas")
@@ -176,7 +176,7 @@ Public Class SumariosTests
     End Function
 
     <Fact>
-    Public Sub J67_RegistaSumarioEVerificacoes()
+    Public Sub RegistaSumarioEVerificacoes()
         Abre()
         Dim numero = "", recuperado = "", avisos As New List(Of String), horaErrada = ""
         Responde(Sub(f)
@@ -226,7 +226,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J68_J69_AlteraEApagaSumario()
+    Public Sub AlteraEApagaSumario()
         Abre()
         Dim inicio = ""
         Responde(Sub(f)
@@ -265,7 +265,7 @@ Public Class SumariosTests
     End Function
 
     <Fact>
-    Public Sub J70_AnexosDoSumario()
+    Public Sub AnexosDoSumario()
         Abre()
         Dim ficheiro = Path.Combine(Path.GetTempPath(), "plano-" & Sufixo & ".txt")
         File.WriteAllText(ficheiro, "Plano da aula")
@@ -299,7 +299,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J71_FaltaAAulaToda()
+    Public Sub FaltaAAulaToda()
         Abre()
         Dim al = Grelha("DGHorasPorAluno")
         ClicaCaixa(al, 5, 0)
@@ -311,7 +311,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J72_FaltaParcialEVerificacoes()
+    Public Sub FaltaParcialEVerificacoes()
         Abre()
         Dim prevista = "", avisos As New List(Of String)
         Responde(Sub(f)
@@ -346,7 +346,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J73_SumariosDeCargos()
+    Public Sub SumariosDeCargos()
         Abre()
         Dim cargos = Acha(Of SWF.Control)(Menu, "MenuSumariosCargos1")
         Acha(Of TabControl)(Menu, "TabControl1").SelectedIndex = 1
@@ -394,7 +394,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J74_ConsultaFaltasDoAluno()
+    Public Sub ConsultaFaltasDoAluno()
         Abre(True)
         Dim consulta = Acha(Of SWF.Control)(Menu, "MenuAnaliseFaltas1")
         Assert.Equal({"Ana " & Sufixo & "|1", "Bruno " & Sufixo & "|2", "Carla " & Sufixo & "|3"}, Linhas(Grelha("DGAlunos", consulta), 2))
@@ -418,7 +418,7 @@ Public Class SumariosTests
     End Function
 
     <Fact>
-    Public Sub J75_EFA02RegistoDeSumarios()
+    Public Sub EFA02RegistoDeSumarios()
         Abre()
         Dim pdf = Texto(Imprime(Of EFA02)("btEFA02", Sub(f) Clica(f, "btTodos")))
         Assert.StartsWith("%PDF", pdf)
@@ -428,7 +428,7 @@ Public Class SumariosTests
     End Sub
 
     <Fact>
-    Public Sub J76_EFA15HorasFrequentadas()
+    Public Sub EFA15HorasFrequentadas()
         Abre()
         Dim pdf = Texto(Imprime(Of EFA15)("btEFA04", Sub(f)
                                                          Acha(Of DateTimePicker)(f, "dtpInicio").Value = Today.AddDays(-30)
@@ -451,7 +451,7 @@ Public Class SumariosTests
     End Function
 
     <Fact>
-    Public Sub J77_EFA16MapaDeFaltasPdfEZip()
+    Public Sub EFA16MapaDeFaltasPdfEZip()
         Abre()
         ' 12 more units of the area: two pages of 11
         Dim area = CInt(Valor(BdItem.Efa, "SELECT Fk_Disciplina FROM Modulo m JOIN ModuloTurma mt ON mt.Fk_Modulo = m.Pk_Modulo WHERE mt.Pk_ModuloTurma = @p0", IdModulo))

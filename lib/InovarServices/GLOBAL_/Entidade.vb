@@ -21,7 +21,7 @@ Namespace InovarServices.GLOBAL_
 
     End Class
 
-    ' A exportação para o SIGE faz-se no Inovar Alunos (J23): o separador de identificação só cria estes serviços.
+    ' A exportação para o SIGE faz-se no Inovar Alunos: o separador de identificação só cria estes serviços.
     Partial Public Class Sige2Service
     End Class
 
