@@ -297,14 +297,14 @@ Public Class ConvocatoriaEFA
         Dim cActasOutrosElementos As List(Of DTOActasOutrosElementos) = New List(Of DTOActasOutrosElementos)
         Dim cListOutrosElementos As List(Of DTOElemento) = New List(Of DTOElemento)
 
-        For Each Trabalho As DataGridViewRow In DGOutrosElemtosActa.Rows
-            Dim ordemTrabalho = CType(Trabalho.Tag, DTOElemento)
-            ordemTrabalho.NomeDisciplina = Trabalho.Cells(dgtDisciplina.Name).Value.ToString
-            ordemTrabalho.NomeElemento = Trabalho.Cells(dgtProfessor.Name).Value.ToString
-            If Trim(ordemTrabalho.NomeDisciplina) <> "" AndAlso Trim(ordemTrabalho.NomeElemento) <> "" Then
-                cActasOutrosElementos.Add(New DTOActasOutrosElementos(ordemTrabalho.idElemento, ordemTrabalho.NomeDisciplina, ordemTrabalho.NomeElemento))
+        For Each linhaElemento As DataGridViewRow In DGOutrosElemtosActa.Rows
+            Dim elemento = CType(linhaElemento.Tag, DTOElemento)
+            elemento.NomeDisciplina = linhaElemento.Cells(dgtDisciplina.Name).Value.ToString
+            elemento.NomeElemento = linhaElemento.Cells(dgtProfessor.Name).Value.ToString
+            If Trim(elemento.NomeDisciplina) <> "" AndAlso Trim(elemento.NomeElemento) <> "" Then
+                cActasOutrosElementos.Add(New DTOActasOutrosElementos(elemento.idElemento, elemento.NomeDisciplina, elemento.NomeElemento))
             End If
-            cListOutrosElementos.Add(ordemTrabalho)
+            cListOutrosElementos.Add(elemento)
         Next
 
         Dim ActaBloqueada As Boolean = ckbEncerrada.Checked

@@ -69,19 +69,19 @@ Public Class DadosConfiguracoes
         Dim sumarioSim As Boolean = rbtSimSumario.Checked
         ' This holds the alphabetical-order choice. It is saved as the ordering flag and copied to
         ' UserHelper.UsaOrdenacaoAlfabetica.
-        Dim sumarprocessoordem As Boolean = rbtAlfabeticamente.Checked
+        Dim ordenacaoAlfabetica As Boolean = rbtAlfabeticamente.Checked
         ' The grid is saved even when ckbGrelha is unchecked. ckbGrelha.Checked is sent
         ' separately.
         Dim grelhahoraria As InovarServices.EducacaoFormacaoAdultos.ConfigTurmaGrelhaHoraria = CcGrelhaHoraria1.Save()
         Dim numMinutos As Integer = CcGrelhaHoraria1.GetNumMinutos()
         servDIV.GuardaConfiguracoes(_Pk, numeracaoSim, gestrec, gestrecP, _
                                     txtServidorSMTP.Text, txtLoginSMTP.Text, txtPasswordSMTP.Text, _
-                                    sumarioSim, sumarprocessoordem, grelhahoraria, ckbGrelha.Checked, numMinutos, _
+                                    sumarioSim, ordenacaoAlfabetica, grelhahoraria, ckbGrelha.Checked, numMinutos, _
                                     txtPorta.Text, ckbSSL.Checked)
         MyMsg.W("Dados guardados com sucesso.", AddressOf PopulateForm)
         ' UserHelper is updated only after GuardaConfiguracoes returns, and before Reset is
         ' raised.
-        UserHelper.UsaOrdenacaoAlfabetica = sumarprocessoordem
+        UserHelper.UsaOrdenacaoAlfabetica = ordenacaoAlfabetica
         UserHelper.UsaNumeracao = numeracaoSim
         UserHelper.SumariosPorDisciplina = sumarioSim
         RaiseEvent Reset()

@@ -20,13 +20,13 @@ Public Class EFA09
         Dim dt As DataTable = (New InovarServices.EducacaoFormacaoAdultos.ReportService).ImprimirMapa09(pkTurma, UserHelper.UsaOrdenacaoAlfabetica, UserHelper.UsaNumeracao)
         Dim cargo As String = "O(A) Director(a) de Turma"
 
-        Dim oAno As New DALEducacaoFormacaoAdultos.Turma(pkTurma)
+        Dim turma As New DALEducacaoFormacaoAdultos.Turma(pkTurma)
         Dim imagem As System.IO.Stream = Nothing
 
         ' Logos depend on the class's financing.
-        Dim myLogos As DataTable = LogotiposHelper.GetDTLogos(oAno.Financiamento)
+        Dim myLogos As DataTable = LogotiposHelper.GetDTLogos(turma.Financiamento)
 
-        Dim dalEscola As New DALIDENT.EscolasAgrupamento(DALIDENT.EscolasAgrupamento.Columns.Pk_EscolaAgrupamento, oAno.Fk_Escola)
+        Dim dalEscola As New DALIDENT.EscolasAgrupamento(DALIDENT.EscolasAgrupamento.Columns.Pk_EscolaAgrupamento, turma.Fk_Escola)
 
         ' Disposed only after SendFile has sent the PDF.
         Using rpt As New EB019_RelacaoTurma_Fotografias
@@ -35,8 +35,8 @@ Public Class EFA09
             rpt.Subreports(0).Database.Tables(0).SetDataSource(myLogos)
             rpt.Subreports(0).SetFormula("NomeEscola", UserHelper.EscolaNomeEscolaImpressao)
             rpt.SetFormula("Escola", Utils.FazTexto(dalEscola.NomeEscola))
-			rpt.SetFormula("Ano", oAno.Designacao)
-            rpt.SetFormula("Turma", oAno.Nome)
+			rpt.SetFormula("Ano", turma.Designacao)
+            rpt.SetFormula("Turma", turma.Nome)
 
 
             rpt.SetFormula("CargoAssinatura", cargo)

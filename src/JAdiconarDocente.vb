@@ -9,13 +9,13 @@ Public Class JAdiconarDocente
     Public Sub PopulateForm()
 
         Dim _DiversosService = New InovarServices.EducacaoFormacaoAdultos.DiversosService
-        Dim RutilValor As Boolean = _DiversosService.VerificaGestReq
+        Dim temGestRec As Boolean = _DiversosService.VerificaGestReq
 
         ' Warnings are off while rows are loaded, so the fill itself is not taken as a user edit.
         dirtyWarning.SetWarningsToEnableTo(False)
         dirtyWarning.SetOriginalWarningControlTemplate()
 
-        btnSincronizar.Visible = RutilValor
+        btnSincronizar.Visible = temGestRec
 
         _Lista = (New InovarServices.EducacaoFormacaoAdultos.DiversosService).LoadDocentesParaPesquisa()
         Me.DGEditarDocente.Clear
@@ -115,7 +115,7 @@ Public Class JAdiconarDocente
         Next
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSincronizar.Click
+    Private Sub btnSincronizar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSincronizar.Click
 
         Dim US As New InovarServices.GLOBAL_.UtilizadorService
 

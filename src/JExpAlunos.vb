@@ -35,7 +35,7 @@ Public Class JExpAlunos
     End Sub
 
     Private Sub BtGravar_Click(sender As Object, e As EventArgs) Handles BtGravar.Click
-        Dim alunosAeNOools As New List(Of IdentAluno)
+        Dim alunosAExportar As New List(Of IdentAluno)
 
         For Each row As DataGridViewRow In DGAlunos.Rows
             ' Every row starts ticked when loaded, so only rows the user cleared are skipped.
@@ -47,11 +47,11 @@ Public Class JExpAlunos
 
             ' Tag holds the IdentAluno stored when the row was loaded.
             Dim aluno As IdentAluno = CType(row.Tag, IdentAluno)
-            alunosAeNOools.Add(aluno)
+            alunosAExportar.Add(aluno)
 
         Next row
 
-        If alunosAeNOools.Count = 0 Then
+        If alunosAExportar.Count = 0 Then
             MyMsg.W("Tem que selecionar pelo menos um aluno para exportar!")
             Return
         End If
@@ -61,7 +61,7 @@ Public Class JExpAlunos
             )
 
         ' Ids are de-duplicated before export, and the file is sent as ALUNOS.TXT.
-        Dim path As String = api.ListarCaminhoFicheiro(alunosAeNOools.Select(Function(x) x.Pk_IdentAluno).Distinct().ToList(), _
+        Dim path As String = api.ListarCaminhoFicheiro(alunosAExportar.Select(Function(x) x.Pk_IdentAluno).Distinct().ToList(), _
                                                        CInt(cmbTurma.SelectedValue))
 
         SendFile(path, "ALUNOS.TXT", InovarMais.Core.Shared.DownloadContentType.Txt)

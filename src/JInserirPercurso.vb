@@ -150,8 +150,8 @@ Public Class JInserirPercurso
         new_dt_turmas.Columns.Add("Value", GetType(String))
         new_dt_turmas.AcceptChanges()
 
-        For Each curso As InovarDal.DALEducacaoFormacaoAdultos.Turma In MyTurmaCollection
-            new_dt_turmas.Rows.Add(curso.Pk_Turma, curso.Nome)
+        For Each turma As InovarDal.DALEducacaoFormacaoAdultos.Turma In MyTurmaCollection
+            new_dt_turmas.Rows.Add(turma.Pk_Turma, turma.Nome)
         Next
 
         ' Turmas are listed sorted by name.

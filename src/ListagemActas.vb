@@ -80,12 +80,12 @@ Public Class ListagemActas
     Private Sub SetToolTipToAttachement(ByVal row As Integer, ByVal anexo As String)
 
         Dim tooltip As String = "Clique para adicionar/alterar o anexo" & vbCrLf & "Clique direito ou Delete para eliminá-lo"
-        Dim tooltipendo As String = tooltip & vbCrLf & "Duplo click para descarregar o anexo: "
+        Dim tooltipComAnexo As String = tooltip & vbCrLf & "Duplo click para descarregar o anexo: "
 
         Dim cell As DataGridViewCell
 
         For Each cell In DGListagemActas.Rows(row).Cells
-            cell.ToolTipText = If(anexo = "", "", tooltipendo & anexo)
+            cell.ToolTipText = If(anexo = "", "", tooltipComAnexo & anexo)
             cell.Update()
         Next
 

@@ -547,15 +547,15 @@ Public Class MenuAlunosIdentificacao
         msktxtDataNascimento.Text = Data
     End Sub
 
-    Private Sub msktxtDataEmissaoBI_Click(sender As Object, e As EventArgs) Handles msktxtValidade.Click
+    Private Sub msktxtValidade_Click(sender As Object, e As EventArgs) Handles msktxtValidade.Click
         Dim frm As New JInsereData
 
         frm.PopulateForm("Data de Validade", msktxtValidade.Text, False)
-        AddHandler frm.NovaData, AddressOf RefreshDataDeEmissaoBI
+        AddHandler frm.NovaData, AddressOf RefreshDataDeValidade
         frm.ShowDialog()
     End Sub
 
-    Private Sub RefreshDataDeEmissaoBI(ByVal Data As String)
+    Private Sub RefreshDataDeValidade(ByVal Data As String)
         msktxtValidade.Text = Data
     End Sub
 

@@ -39,8 +39,8 @@ Public Class MenuDiversosUtilizadores
         'se for administrador verificamos se tem o GestRec ou GestRecP
         Dim temGestRec = UserHelper.EscolaTemProgramaGestRec OrElse UserHelper.EscolaTemProgramaGestRecP
 
-        Dim victoria As Boolean = True
-        Dim victoriaP As Boolean = True
+        Dim temBDGestRec As Boolean = True
+        Dim temBDPessoal As Boolean = True
 
         If temGestRec Then
             'verificamos se existe uma base de dados gestrec ou inovarpessoal 
@@ -50,13 +50,13 @@ Public Class MenuDiversosUtilizadores
                 Dim pessoal As New InovarDal.DALGESTREC.Pessoal(1)
             Catch ex As Exception
                 'não há base de dados gestrec
-                victoria = False
+                temBDGestRec = False
             End Try
             Try
                 Dim pessoal As New InovarDal.DALPESSOAL.Pessoal(1)
             Catch ex As Exception
                 'não há base de dados inovarpessoal
-                victoriaP = False
+                temBDPessoal = False
             End Try
         End If
 
@@ -65,7 +65,7 @@ Public Class MenuDiversosUtilizadores
         ' Schools with it get the panel only if at least one of the two databases answered.
         euser = True
         If temGestRec Then
-            If victoria = False AndAlso victoriaP = False Then
+            If temBDGestRec = False AndAlso temBDPessoal = False Then
                 euser = False
             Else
                 euser = True
@@ -255,12 +255,12 @@ Public Class MenuDiversosUtilizadores
         If UserHelper.EscolaTemProgramaGestRec Then
 
             ' GestRec is checked before GestRecP, so a school with both always takes this branch.
-            Dim quedeu As Boolean = False
+            Dim temBDPessoal As Boolean = False
             Try
                 ' Building this object is only a probe. If it throws, the school has no
                 ' inovarpessoal database, and GestRec is synchronised in its place.
                 Dim p As New InovarDal.DALPESSOAL.Pessoal(0)
-                quedeu = True
+                temBDPessoal = True
             Catch ex As Exception
                 'se não tem o inovarpessoal.
                 'recupera gestrec antes de tentar com inovarpessoal
@@ -268,7 +268,7 @@ Public Class MenuDiversosUtilizadores
                 nTotal = gService.RecuperaActualizaDadosGestRec(UserHelper.IDDaEscola, False, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
             End Try
 
-            If quedeu = True Then   'se tiver
+            If temBDPessoal = True Then   'se tiver
                 'recupera inovarpessoal
                 nTotal = gService.RecuperaActualizaDadosGalmelioPessoal(UserHelper.IDDaEscola, UserHelper.NomeTipoUtilizadorPrograma, InovarMais.Core.Web.Extensions.UI.General.GetCallerIP(Me), False, True)
             End If

@@ -160,11 +160,11 @@ Public Class MenuSumariosAulas
 
         DGSumarios.Clear()
 
-        For Each xx In _listasumarios
+        For Each sumario In _listasumarios
             ' When the end time is earlier than the start, the lesson is taken to cross midnight
             ' and 24 hours are added. Example: 22:00 to 01:30 gives -20:30, so Hours is -20 and
             ' Minutes -30, and New TimeSpan(4, -30, 0) is 03:30.
-            Dim _duracao As TimeSpan = xx.HoraFim - xx.HoraInicio
+            Dim _duracao As TimeSpan = sumario.HoraFim - sumario.HoraInicio
             If _duracao.Hours < 0 Then
                 Dim novahora = 24 + _duracao.Hours
                 Dim novaduracao As New TimeSpan(novahora, _duracao.Minutes, 0)
@@ -174,15 +174,15 @@ Public Class MenuSumariosAulas
             ' duration of a day or more would start with "d." and the hour part would carry it.
             Dim horaduracao As String = Split(_duracao.ToString, ":")(0)
             Dim minutoduracao As String = Split(_duracao.ToString, ":")(1)
-            DGSumarios.Rows.Add(xx.Data.To_ddmmyyyy_ZeroPadded & " " & xx.HoraInicio.ToShortTimeString & "/" & xx.HoraFim.ToShortTimeString, xx.Sumario & If(Not xx.NomeProfessor = "", " / (" & xx.NomeProfessor & ")", ""), "D:" & horaduracao & ":" & minutoduracao)
+            DGSumarios.Rows.Add(sumario.Data.To_ddmmyyyy_ZeroPadded & " " & sumario.HoraInicio.ToShortTimeString & "/" & sumario.HoraFim.ToShortTimeString, sumario.Sumario & If(Not sumario.NomeProfessor = "", " / (" & sumario.NomeProfessor & ")", ""), "D:" & horaduracao & ":" & minutoduracao)
             DGSumarios.RowsDefaultCellStyle.WrapMode = Gizmox.WebGUI.Forms.DataGridViewTriState.[True]
             DGSumarios.AutoResizeRows()
             ' PreencheAlunoTurma reads this map by _fk_sumario, so every summary shown must be
             ' stored here before students are loaded. An existing key keeps its first value.
-            If Not dicionariohorasduracao.ContainsKey(xx.Pk_Sumario) Then
-                dicionariohorasduracao.Add(xx.Pk_Sumario, horaduracao & ":" & minutoduracao)
+            If Not dicionariohorasduracao.ContainsKey(sumario.Pk_Sumario) Then
+                dicionariohorasduracao.Add(sumario.Pk_Sumario, horaduracao & ":" & minutoduracao)
             End If
-            DGSumarios.LastRow.Tag = xx
+            DGSumarios.LastRow.Tag = sumario
         Next
         CalculaAcumulado()
         DGHorasPorAluno.Clear()
@@ -197,9 +197,9 @@ Public Class MenuSumariosAulas
         ' lesson.
         DGSumarios.CurrentCell = DGSumarios.Rows(0).Cells(0)
 
-        Dim xy As DTOSumario = DGSumarios.CurrentRow.Tag
+        Dim sumarioSeleccionado As DTOSumario = DGSumarios.CurrentRow.Tag
 
-        _fk_sumario = xy.Pk_Sumario
+        _fk_sumario = sumarioSeleccionado.Pk_Sumario
         PreencheAlunoTurma()
     End Sub
 
@@ -265,9 +265,9 @@ Public Class MenuSumariosAulas
 
         DGHorasPorAluno.Clear()
 
-        For Each xx In _listaAlunos
+        For Each aluno In _listaAlunos
             Dim aux_duracao As String = dicionariohorasduracao(_fk_sumario)
-            Dim _ausencia As String = xx.Ausencia
+            Dim _ausencia As String = aluno.Ausencia
             If _ausencia = "" Then
                 _ausencia = "00:00"
             Else
@@ -282,12 +282,12 @@ Public Class MenuSumariosAulas
 
             ' The last value ticks the absence box when presence is 00:00, that is, when the
             ' student missed the whole lesson.
-            DGHorasPorAluno.Rows.Add(xx.Processo, xx.Nome, _duracaohora & ":" & _duracaominuto, _ausencia, "F", (_duracaohora & ":" & _duracaominuto = "00:00"))
-            DGHorasPorAluno.LastRow.Tag = xx
+            DGHorasPorAluno.Rows.Add(aluno.Processo, aluno.Nome, _duracaohora & ":" & _duracaominuto, _ausencia, "F", (_duracaohora & ":" & _duracaominuto = "00:00"))
+            DGHorasPorAluno.LastRow.Tag = aluno
 
             ' Rows with a justified absence are made read-only, so the absence can no longer be
             ' changed from the grid.
-            If xx.Justificada Then
+            If aluno.Justificada Then
                 DGHorasPorAluno.LastRow.Cells(Me.dgtProcesso.Name).ReadOnly = True
                 DGHorasPorAluno.LastRow.Cells(Me.dgtNome.Name).ReadOnly = True
                 DGHorasPorAluno.LastRow.Cells(Me.dgtHorasDePresenca.Name).ReadOnly = True
@@ -297,7 +297,7 @@ Public Class MenuSumariosAulas
             End If
             ' Students not enrolled are made read-only and shaded. The click handlers also exit
             ' for them.
-            If Not xx.Matriculado Then
+            If Not aluno.Matriculado Then
                 DGHorasPorAluno.LastRow.Cells(Me.dgtProcesso.Name).ReadOnly = True
                 DGHorasPorAluno.LastRow.Cells(Me.dgtNome.Name).ReadOnly = True
                 DGHorasPorAluno.LastRow.Cells(Me.dgtHorasDePresenca.Name).ReadOnly = True
