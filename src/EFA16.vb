@@ -7,7 +7,6 @@ Imports InovarMais.Core.Web.Extensions
 Imports InovarServices
 Imports InovarServices.GLOBAL_
 Imports InovarServices.EducacaoFormacaoAdultos
-Imports D2 = InovarServices.EducacaoFormacaoAdultos.EFA015e16
 Imports InovarDal
 
 Partial Public Class EFA16
@@ -54,7 +53,7 @@ Partial Public Class EFA16
                             tipo As DownloadContentType)
 
         ' DADOS DO RELATORIO
-        Dim rel = New D2()
+        Dim rel = New EFA015e16()
         rel.Generate(fkTurma, inicio, termo, numMinutos, False)
 
         ' TURMA

@@ -5,7 +5,6 @@ Imports InovarMais.Core.Web.Extensions
 Imports InovarServices
 Imports InovarServices.GLOBAL_
 Imports InovarServices.DALDTOs
-Imports D1 = InovarServices.EducacaoFormacaoAdultos.EFA017e09
 Imports InovarDal
 Imports InovarMais.Core.Shared
 Imports InovarServices.EducacaoFormacaoAdultos
@@ -57,13 +56,13 @@ Partial Public Class EFA17
         ' The agenda table and the report are disposed only after SendFile has used them.
         Using dt = ImprimeMapa109(pkEquipa)
             Using R109 = New EB109_Convocatoria()
-                Dim i1 = New Integer() {oEPA.Fk_Sala}
+                Dim idsSala = New Integer() {oEPA.Fk_Sala}
                 ' The room is looked up from a one-item list; if it is not found, Sala prints
                 ' empty.
-                Dim oH = SalasService.DaListaDeSalas(i1.ToList).FirstOrDefault
-                Dim saltitos As String = ""
-                If oH IsNot Nothing Then
-                    saltitos = oH.Abreviatura
+                Dim sala = SalasService.DaListaDeSalas(idsSala.ToList).FirstOrDefault
+                Dim abreviaturaSala As String = ""
+                If sala IsNot Nothing Then
+                    abreviaturaSala = sala.Abreviatura
                 End If
 
                 ' Formula text is read as a Crystal expression, so string values are passed as
@@ -72,7 +71,7 @@ Partial Public Class EFA17
                 R109.DataDefinition.FormulaFields("TipoConvocatoria").Text = "'Reunião Conselho de Turma'"
                 R109.DataDefinition.FormulaFields("DataReuniao").Text = "'" & oEPA.Data.To_ddmmyyyy_ZeroPadded & "'"
                 R109.DataDefinition.FormulaFields("HorasReuniao").Text = "'" & oEPA.Hora & "'"
-                R109.DataDefinition.FormulaFields("Sala").Text = saltitos.ToCrystal
+                R109.DataDefinition.FormulaFields("Sala").Text = abreviaturaSala.ToCrystal
                 R109.DataDefinition.FormulaFields("Turma").Text = oT.Nome.ToCrystal
                 ' Subreport 0 lists the agenda from the table built by ImprimeMapa109.
                 R109.Subreports(0).Database.Tables(0).SetDataSource(dt)

@@ -1,4 +1,3 @@
-Imports Request = System.Web.HttpContext
 
 Imports System.Configuration
 Imports Gizmox.WebGUI.Forms

@@ -71,7 +71,7 @@ Public Class JEscolhe_SeparaActaReuniao
     Private Function GetDisciplinasSelecionadas() As List(Of Integer)
         Dim r As New List(Of Integer)
         For Each v As DataGridViewRow In DGDisciplinas.Rows
-            Dim selecionado = DirectCast(v, DataGridViewRow).Cells(0).Value
+            Dim selecionado = v.Cells(0).Value
             If selecionado Then
                 r.Add(TryCast(CType(v, DataGridViewBand).Tag, InovarDal.DALIDENT.Professor).Pk_Professor)
             End If

@@ -98,22 +98,22 @@ Public Class MenuCurriculosNew
         Dim listaTurmas As List(Of DTOTurma) = Service.DaTurmas()
         DGPercursos.Clear()
 
-        For Each TurmaINDA As DTOTurma In listaTurmas
+        For Each turma As DTOTurma In listaTurmas
             ' Teachers see only the classes they have access to.
-            If VerificaUtilizador(TurmaINDA.Pk_Turma) = False Then Continue For
+            If VerificaUtilizador(turma.Pk_Turma) = False Then Continue For
             ' Classes with a termo are hidden unless ckbTermos is checked.
-            If Not ckbTermos.Checked And TurmaINDA.Termo Then Continue For
+            If Not ckbTermos.Checked And turma.Termo Then Continue For
 
-            Dim Curso As DTOCurso = Service.DaDadosDoCurso(TurmaINDA.Pk_Curso)
-            Dim desig As String = TurmaINDA.Percurso
+            Dim Curso As DTOCurso = Service.DaDadosDoCurso(turma.Pk_Curso)
+            Dim desig As String = turma.Percurso
             ' Professional courses append the class designation to the percurso name.
-            If Curso.Profissional Then desig += " - " & TurmaINDA.Designacao
+            If Curso.Profissional Then desig += " - " & turma.Designacao
 
             ' Values follow the designer column order: designation, Finan., L.E., Turma, Início,
             ' Fim, Termo. The eighth column is left empty.
-            DGPercursos.Rows.Add(desig, TurmaINDA.Financiamento, TurmaINDA.Disciplina, TurmaINDA.NomeTurma, TurmaINDA.Inicio, TurmaINDA.Fim, TurmaINDA.Termo)
+            DGPercursos.Rows.Add(desig, turma.Financiamento, turma.Disciplina, turma.NomeTurma, turma.Inicio, turma.Fim, turma.Termo)
             ' The click handlers read the class back from this tag.
-            DGPercursos.LastRow().Tag = TurmaINDA
+            DGPercursos.LastRow().Tag = turma
 
         Next
 
@@ -502,7 +502,7 @@ Public Class MenuCurriculosNew
             DGUnidadesPorArea.Rows.Remove(ModuloDG)
             ' Takes the deleted module's hours off the area's hours cell without reloading. For
             ' example, an area showing 200 hours loses a 25-hour module and then shows 175.
-            DGAreasPorCurso.CurrentRow.Cells(1).Value = CInt(DGAreasPorCurso.CurrentRow.Cells(1).Value) - CInt(ModuloTagDTO.Horas)
+            DGAreasPorCurso.CurrentRow.Cells(1).Value = CInt(DGAreasPorCurso.CurrentRow.Cells(1).Value) - ModuloTagDTO.Horas
         End If
 
     End Sub
@@ -612,7 +612,7 @@ Public Class MenuCurriculosNew
             DGUnidadesPorArea.Rows.Remove(ModuloDG)
             ' The area's hours cell drops by the deleted module's hours, in the same way as in
             ' ApagaModulo.
-            DGAreasPorCurso.CurrentRow.Cells(1).Value = CInt(DGAreasPorCurso.CurrentRow.Cells(1).Value) - CInt(ModuloTagDTO.Horas)
+            DGAreasPorCurso.CurrentRow.Cells(1).Value = CInt(DGAreasPorCurso.CurrentRow.Cells(1).Value) - ModuloTagDTO.Horas
         End If
 
     End Sub

@@ -153,9 +153,9 @@ Public Class MenuTurmasMatriculas
             Exit Sub
         End If
 
-        Dim estamancoFreq As Boolean = Service.VerificaSeAlunoEstaMatriculadoNaTurma(_AlunoIdent.Pk_IdentAluno, dtn.Pk_Turma)
+        Dim jaMatriculado As Boolean = Service.VerificaSeAlunoEstaMatriculadoNaTurma(_AlunoIdent.Pk_IdentAluno, dtn.Pk_Turma)
 
-        If estamancoFreq Then
+        If jaMatriculado Then
             MyMsg.W("O Aluno já está matriculado nesta turma!")
             Exit Sub
         End If
@@ -257,15 +257,13 @@ Public Class MenuTurmasMatriculas
         _AlunoIdent = Service.DaDadosAlunoMatricula(Dtomatric.Processo)
         _Pk_Matricula = Dtomatric.Pk_Matricula
 
-        ' Index 6 is dgtDataConc and index 3 is dgtData, by their order in the designer's column
-        ' list; moving columns changes which dialog opens.
-        If e.ColumnIndex = 6 Then
+        If e.ColumnIndex = dgtDataConc.Index Then
             Dim jin = New JInsereData
             jin.PopulateForm("Data de conclusão invalida.", Dtomatric.DataConclusao, False)
             AddHandler jin.NovaData, AddressOf GuardaDataConclusao
             jin.ShowDialog()
             jin.Dispose()
-        ElseIf e.ColumnIndex = 3 Then
+        ElseIf e.ColumnIndex = dgtData.Index Then
             Dim JInsereData = New JInsereData
             JInsereData.PopulateForm("Data da matricula invalida.", Dtomatric.Data, True)
             AddHandler JInsereData.NovaData, AddressOf PassaData

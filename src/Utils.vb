@@ -699,13 +699,13 @@ Public Class Utils
         'COLOCAR O DIA DA SEMANA
         Select Case Data.DayOfWeek
 
-            Case 0 : DiaSemana = "domingo"
-            Case 1 : DiaSemana = "segunda-feira"
-            Case 2 : DiaSemana = "terça-feira"
-            Case 3 : DiaSemana = "quarta-feira"
-            Case 4 : DiaSemana = "quinta-feira"
-            Case 5 : DiaSemana = "sexta-feira"
-            Case 6 : DiaSemana = "sábado"
+            Case DayOfWeek.Sunday : DiaSemana = "domingo"
+            Case DayOfWeek.Monday : DiaSemana = "segunda-feira"
+            Case DayOfWeek.Tuesday : DiaSemana = "terça-feira"
+            Case DayOfWeek.Wednesday : DiaSemana = "quarta-feira"
+            Case DayOfWeek.Thursday : DiaSemana = "quinta-feira"
+            Case DayOfWeek.Friday : DiaSemana = "sexta-feira"
+            Case DayOfWeek.Saturday : DiaSemana = "sábado"
 
         End Select
 
