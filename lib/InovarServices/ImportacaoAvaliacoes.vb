@@ -25,10 +25,10 @@ Namespace InovarServices
                 Dim aluno = SQL.Q(BdItem.Ident, "SELECT Pk_IdentAluno FROM IdentAluno WHERE NumeroProcesso = @p0", processo)
                 If aluno.Rows.Count = 0 Then Continue For
                 Dim valores = {CObj(_idTurma), aluno.Rows(0)(0), c(1).Trim, CDate(data).ToString("dd-MM-yyyy"), c(2).Trim}
-                Dim feitas = SQL.Q(BdItem.Efa, "SELECT l.Pk_LinhaMatricula FROM LinhaMatricula l JOIN Matricula m ON m.Pk_Matricula = l.Fk_Matricula " &
+                Dim encontradas = SQL.Q(BdItem.Efa, "SELECT l.Pk_LinhaMatricula FROM LinhaMatricula l JOIN Matricula m ON m.Pk_Matricula = l.Fk_Matricula " &
                     "JOIN ModuloTurma mt ON mt.Pk_ModuloTurma = l.Fk_ModuloTurma JOIN Modulo mo ON mo.Pk_Modulo = mt.Fk_Modulo " &
                     "WHERE m.Fk_Turma = @p0 AND m.Fk_Aluno = @p1 AND mo.CodigoDesignativo = @p2", valores).Rows.Count
-                If feitas > 0 Then
+                If encontradas > 0 Then
                     SQL.X(BdItem.Efa, "UPDATE LinhaMatricula l JOIN Matricula m ON m.Pk_Matricula = l.Fk_Matricula JOIN ModuloTurma mt ON mt.Pk_ModuloTurma = l.Fk_ModuloTurma " &
                         "JOIN Modulo mo ON mo.Pk_Modulo = mt.Fk_Modulo SET l.Data = @p3, l.AvaliacaoDescritiva = @p4 " &
                         "WHERE m.Fk_Turma = @p0 AND m.Fk_Aluno = @p1 AND mo.CodigoDesignativo = @p2", valores)

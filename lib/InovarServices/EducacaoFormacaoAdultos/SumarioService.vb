@@ -84,12 +84,12 @@ Namespace InovarServices.EducacaoFormacaoAdultos
             Guarda(pkSumario, numSumario, 0, fkDisciplina, pkTurma, data, horaInicio, horaFim, texto, tipoModulo, nomeReduzidoProfessor, idProfessor)
         End Sub
 
-        Private Sub Guarda(pk As Integer, num As Integer, fkModulo As Integer, fkDisciplina As Integer, pkTurma As Integer, data As Date, hi As String,
-                           hf As String, texto As String, tipo As String, nomeProfessor As String, idProfessor As Integer)
+        Private Sub Guarda(pk As Integer, num As Integer, fkModulo As Integer, fkDisciplina As Integer, pkTurma As Integer, data As Date, horaInicio As String,
+                           horaFim As String, texto As String, tipo As String, nomeProfessor As String, idProfessor As Integer)
             Dim colunas = "Fk_Modulo = @p1, Fk_Disciplina = @p2, Fk_Turma = @p3, Data = @p4, HoraInicio = @p5, HoraFim = @p6, Sumario = @p7, " &
                 "TipoModulo = @p8, NomeProfessor = @p9, Fk_Professor = @p10, NumSumario = @p11"
             SQL.X(BdItem.Efa, If(pk = 0, "INSERT INTO Sumario SET " & colunas, "UPDATE Sumario SET " & colunas & " WHERE Pk_Sumario = @p0"),
-                  pk, fkModulo, fkDisciplina, pkTurma, data.Date, Hora(hi), Hora(hf), texto, tipo, If(nomeProfessor, ""), idProfessor, num)
+                  pk, fkModulo, fkDisciplina, pkTurma, data.Date, Hora(horaInicio), Hora(horaFim), texto, tipo, If(nomeProfessor, ""), idProfessor, num)
         End Sub
 
         ' "8:00 " dá "08:00".
