@@ -53,7 +53,6 @@ Public Class MenuAlunosHabilitacoes
 
         PreenchePercursos()
         cmbCurriculoSelectedValueChanged()
-        cmbAreasSelectedValueChanged()
         dirtyWarnig.SetWarningsToEnableTo(True)
     End Sub
 #End Region
@@ -126,8 +125,8 @@ Public Class MenuAlunosHabilitacoes
         dt.AcceptChanges()
 
         ' The flag stays False while the combo is rebound, so the SelectedValueChanged events
-        ' raised during binding are ignored. PopulateForm and cmbCurriculoSelectedValueChanged
-        ' load the first selection themselves.
+        ' raised during binding are ignored. cmbCurriculoSelectedValueChanged loads the first
+        ' selection itself.
         jaPreencheuCombo = False
 
         ' DisplayMember and ValueMember are set before DataSource, so SelectedValue is already the
@@ -157,10 +156,10 @@ Public Class MenuAlunosHabilitacoes
         ' PreencheComboAreas, whose modules come from the professional evaluation load.
         If idDisciplina = 3000 Then
             Dim listaHabilitacoesProfissional As List(Of DTOHablitacoes) = Service.CarregaAvaliacaoAlunoProfissionalEFA(_Pk_Aluno, idturma)
-            ' An empty result clears the grid and returns.
-            If listaHabilitacoesProfissional.Count = 0 Then DGHabilitacoesPorAluno.Clear() : Exit Sub
-
+            ' The grid is cleared first, so an empty result leaves it empty.
             DGHabilitacoesPorAluno.Clear()
+            If listaHabilitacoesProfissional.Count = 0 Then Exit Sub
+
             For Each line As DTOHablitacoes In listaHabilitacoesProfissional
                 DGHabilitacoesPorAluno.Rows.Add(line.Modulo, line.Certificacao, line.Data, line.AvaliacaoDescritivas)
                 ' The DTO is kept on the row so the double-click handler can open the
@@ -171,9 +170,9 @@ Public Class MenuAlunosHabilitacoes
             DGHabilitacoesPorAluno.Sort(dgtArea_Unidade, System.ComponentModel.ListSortDirection.Ascending)
         Else
             Dim listaHabilitacoes As List(Of DTOHablitacoes) = Service.CarregaAvaliacaoAlunoEFA(_Pk_Aluno, idDisciplina, idturma)
-            If listaHabilitacoes.Count = 0 Then DGHabilitacoesPorAluno.Clear() : Exit Sub
-
             DGHabilitacoesPorAluno.Clear()
+            If listaHabilitacoes.Count = 0 Then Exit Sub
+
             For Each line As DTOHablitacoes In listaHabilitacoes
                 DGHabilitacoesPorAluno.Rows.Add(line.Modulo, line.Certificacao, line.Data, line.AvaliacaoDescritivas)
                 DGHabilitacoesPorAluno.LastRow.Tag = line
