@@ -43,13 +43,7 @@ Public Class ASilenceSyncTask
     End Sub
 
     Private Sub RunLongTaskWithouParams(ByVal longTask As FunctNoParams)
-        Try
-            result = longTask.Invoke()
-        Catch ex As Exception
-            result = Nothing
-        Finally
-            taskFinished = True
-        End Try
+        RunLongTask(New TaskArgs With {.LongRunnigTask = Function(args) longTask.Invoke()})
     End Sub
 
     Private Sub RunAfter(ByVal sender As Object, ByVal e As EventArgs)
