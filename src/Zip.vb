@@ -66,26 +66,18 @@ Public Class Zip
 
     Public Shared Sub DeCompress(zipFilePath As String, targetPath As String, password As String)
         Dim zipFile As New ICSharpCode.SharpZipLib.Zip.ZipFile(zipFilePath)
-        Dim mStream As Stream = Nothing
         Try
             If Not String.IsNullOrEmpty(password) Then
                 zipFile.Password = password
             End If
 
             For Each entry As ICSharpCode.SharpZipLib.Zip.ZipEntry In zipFile
-                mStream = zipFile.GetInputStream(entry)
-                Try
+                Using mStream = zipFile.GetInputStream(entry)
                     ExtractFile(mStream, entry, targetPath)
-                Finally
-                    mStream.Dispose()
-                End Try
+                End Using
             Next
 
         Finally
-            If mStream IsNot Nothing Then
-                mStream.Dispose()
-            End If
-
             zipFile.Close()
         End Try
     End Sub
