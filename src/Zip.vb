@@ -7,6 +7,7 @@ Imports System.Web.UI
 Public Class Zip
     Dim ms As MemoryStream
     Dim zipNewFile As ICSharpCode.SharpZipLib.Zip.ZipOutputStream
+    Dim entradas As New List(Of KeyValuePair(Of ICSharpCode.SharpZipLib.Zip.ZipEntry, Byte()))
 
     Public Shared Function CompressStreamsToByteArray(mStream As Stream, fileExtension As String) As Byte()
 
@@ -184,10 +185,9 @@ Public Class Zip
 
         compressedFile.DateTime = DateTime.Now
 
-        ' put the new file into the zip stream
-        zipNewFile.PutNextEntry(compressedFile)
-        zipNewFile.Write(fileAsByteArray, 0, fileAsByteArray.Length)
-        zipNewFile.CloseEntry()
+        ' The password only applies to entries written after it is set, so the entry is kept
+        ' until RetornaZipComPassWord writes it.
+        entradas.Add(New KeyValuePair(Of ICSharpCode.SharpZipLib.Zip.ZipEntry, Byte())(compressedFile, fileAsByteArray))
     End Sub
 
     Public Function RetornaZipComPassWord(PassWord As String) As Byte()
@@ -197,6 +197,13 @@ Public Class Zip
         zipNewFile.IsStreamOwner = True ''' default is true
 
         zipNewFile.UseZip64 = ICSharpCode.SharpZipLib.Zip.UseZip64.On
+
+        ' put the new files into the zip stream
+        For Each entrada In entradas
+            zipNewFile.PutNextEntry(entrada.Key)
+            zipNewFile.Write(entrada.Value, 0, entrada.Value.Length)
+            zipNewFile.CloseEntry()
+        Next
         zipNewFile.Finish()
 
         zipNewFile.Close()
