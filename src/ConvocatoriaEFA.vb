@@ -234,6 +234,9 @@ Public Class ConvocatoriaEFA
 
     Private Sub ApagaElemento()
         Me.Cursor = Cursors.WaitCursor
+        ' The row being removed is the current one, which keys or a previous delete may have moved
+        ' away from the last clicked row.
+        cElemento = DGOutrosElemtosActa.CurrentRow.Tag
 
         If Not cElemento.idElemento = 0 Then
             ActiveRecord(Of EquipaPedagogicaActasOutrosElementos).Delete(cElemento.idElemento)
@@ -254,6 +257,7 @@ Public Class ConvocatoriaEFA
 
     Private Sub ApagaOrdemTrabalhos()
         Me.Cursor = Cursors.WaitCursor
+        cTrabalho = DGOrdemTrabalhos.CurrentRow.Tag
         If cTrabalho.idTrabalho > 0 Then
             ActiveRecord(Of EquipaPedagogicaActasOrdemTrabalhos).Delete(cTrabalho.idTrabalho)
         End If
@@ -421,6 +425,9 @@ Public Class ConvocatoriaEFA
         Me.Cursor = Cursors.WaitCursor
 
         BtGravar.PerformClick()
+        ' A save that went through clears the form and disables "G"; a save that stopped at a
+        ' check leaves it enabled, and nothing is sent.
+        If BtGravar.Enabled Then Me.Cursor = Cursors.Default : Exit Sub
 
         Dim dicMensagens As New Dictionary(Of Boolean, String)
         dicMensagens(True) = "Email enviado com sucesso."

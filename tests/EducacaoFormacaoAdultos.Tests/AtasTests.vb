@@ -170,13 +170,24 @@ Public Class AtasTests
             Assert.Contains("Não indicou nenhuma Ordem de Trabalhos.", vistos)
             Assert.Equal(1, Conta("SELECT COUNT(*) FROM EquipaPedagogicaActas WHERE Fk_Turma = @p0", IdTurma))
 
+            ' "X" twice: the second removes the row that became current, in the grid and in the database
+            Exec(BdItem.Efa, "INSERT INTO EquipaPedagogicaActasOutrosElementos (Fk_EquipaPedagogicaActas, Disciplina, Professor) VALUES (@p0, 'Inglês', 'Pedro')", IdActa)
+            Exec(BdItem.Efa, "INSERT INTO EquipaPedagogicaActasOrdemTrabalhos (Fk_EquipaPedagogicaActas, OrdemTrabalhos) VALUES (@p0, 'Outro ponto')", IdActa)
             ClicaCelula(Lista, 0, 0)
             ClicaCelula(Conv(Of DataGridView)("DGOutrosElemtosActa"), 0, 0)
             vistos = Responde(Sub(f) Clica(f, "BtSim"))
             ClicaOndeSeVe(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "BtApagar")
             Assert.Contains("Apagar o Elemento seleccionado?", vistos)
+            Responde(Sub(f) Clica(f, "BtSim"))
+            ClicaOndeSeVe(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "BtApagar")
             Assert.Equal(0, Conta("SELECT COUNT(*) FROM EquipaPedagogicaActasOutrosElementos WHERE Fk_EquipaPedagogicaActas = @p0", IdActa))
             Assert.Empty(Linhas(Conv(Of DataGridView)("DGOutrosElemtosActa"), 1))
+            ClicaCelula(Conv(Of DataGridView)("DGOrdemTrabalhos"), 0, 0)
+            For i = 1 To 2
+                Responde(Sub(f) Clica(f, "BtSim"))
+                ClicaOndeSeVe(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "btApagarTrabalho")
+            Next
+            Assert.Equal(0, Conta("SELECT COUNT(*) FROM EquipaPedagogicaActasOrdemTrabalhos WHERE Fk_EquipaPedagogicaActas = @p0", IdActa))
         End Using
     End Sub
 
@@ -254,6 +265,26 @@ Public Class AtasTests
             UserHelper.EmailSMTP = cfg.ServidorSMTP : UserHelper.EmailLoginSMTP = cfg.LoginSMTP : UserHelper.EmailPasswSMTP = cfg.PasswordSMTP
             UserHelper.EmailEnableSSL = cfg.SSL : UserHelper.EmailPorta = cfg.Porta
             ClicaCelula(Lista, 0, 0)
+            ' a notice that fails a check is not sent. Every window is answered once while "E" runs; a timer
+            ' does not tick again inside its own tick, so a second one answers the windows opened from there.
+            Conv(Of MaskedTextBox)("txtHora").Text = ""
+            Dim recusa As New List(Of String), atendidas = SWF.Application.OpenForms.Cast(Of SWF.Form).ToList()
+            Dim atende = {New SWF.Timer With {.Interval = 100}, New SWF.Timer With {.Interval = 100}}
+            For Each t In atende
+                AddHandler t.Tick, Sub()
+                                       For Each f In SWF.Application.OpenForms.Cast(Of SWF.Form).Except(atendidas).Where(Function(x) x.Visible).ToList()
+                                           atendidas.Add(f)
+                                           recusa.AddRange(Textos(f))
+                                           Clica(f, If(f.Controls.Find("BtSim", True).Any(), "BtSim", "BtFechar"))
+                                       Next
+                                   End Sub
+                t.Start()
+            Next
+            Clica(Acha(Of SWF.Control)(Menu, "Convocatoria1"), "btnSend")
+            For Each t In atende : t.Stop() : Next
+            Assert.Contains("Hora inválida.", String.Join(vbLf, recusa))
+            Assert.DoesNotContain("Email enviado com sucesso.", recusa)
+            Conv(Of MaskedTextBox)("txtHora").Text = "14:30"
             Dim resultado As List(Of String) = Nothing
             Dim vistos = Responde(Sub(f)
                                       resultado = Responde(Sub(g) Clica(g, "BtFechar"))
