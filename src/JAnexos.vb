@@ -8,6 +8,7 @@ Public Class JAnexos
     Dim Linhas As New List(Of InovarServices.DALDTOs.DTODocumentosAnexoSumario)
 
     Dim dirtyWarning As New WarningOnDirty
+    Dim aAnexar As Boolean
 
     Public Overloads Sub PopulateForm()
         ' Change warnings stay off while the grid is filled, so loading rows does not mark the
@@ -37,8 +38,10 @@ Public Class JAnexos
 
     Private Sub BtNovo_Click(sender As Object, e As EventArgs) Handles BtNovo.Click
         ' Descriptions typed so far are saved first, because an upload reloads the grid from the
-        ' service and would drop them.
+        ' service and would drop them. The form stays open for the file dialog.
+        aAnexar = True
         BtGravar.PerformClick()
+        aAnexar = False
         OpenFileDialog1.ShowDialog()
     End Sub
 
@@ -134,6 +137,7 @@ Public Class JAnexos
 
         Cursor = Cursors.Default
 
+        If aAnexar Then Exit Sub
         Me.Close()
         Me.Dispose()
     End Sub

@@ -280,6 +280,9 @@ Public Class SumariosTests
                               End Sub)
                      Clica(f, "btAnexos")
                      Responde(Sub(a)
+                                  ' with a row listed, "+" saves and keeps the form open for the file
+                                  EscolheFicheiro(ficheiro)
+                                  ClicaOndeSeVe(a, "BtNovo")
                                   anexos = Linhas(Acha(Of DataGridView)(a, "DGAnexos"), 2)
                                   pergunta = Responde(Sub(p) Clica(p, "BtSim"))
                                   ClicaOndeSeVe(a, "btApagar")
@@ -292,10 +295,10 @@ Public Class SumariosTests
         DuploClique(Grelha("DGSumarios"), 0, 0)
         File.Delete(ficheiro)
         Assert.Equal("Não indicou o anexo que pretende apagar.", semAnexo)
-        Assert.Equal({"plano-" & Sufixo & ".txt|Plano"}, anexos)
+        Assert.Equal({"plano-" & Sufixo & ".txt|Plano", "plano-" & Sufixo & ".txt|"}, anexos)
         Assert.Contains("Apagar documento seleccionado.", pergunta)
-        Assert.Equal(0, depois)
-        Assert.Equal(0L, CLng(Valor(BdItem.Efa, "SELECT COUNT(*) FROM DocumentoSumario WHERE Fk_Sumario = @p0", Sumarios("Leitura de textos"))))
+        Assert.Equal(1, depois)
+        Assert.Equal(1L, CLng(Valor(BdItem.Efa, "SELECT COUNT(*) FROM DocumentoSumario WHERE Fk_Sumario = @p0", Sumarios("Leitura de textos"))))
     End Sub
 
     <Fact>
