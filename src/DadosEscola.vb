@@ -300,7 +300,7 @@ Partial Public Class DadosEscola
         EscolaDados.Fk_ServicosAdm = CInt(cmbTipoServicoAdministrativo.SelectedValue)
         EscolaDados.NomeServicosAdm = txtNomeServicoAdministrativo.Text
         EscolaDados.Nif = txtNIF.Text
-        EscolaDados.Nib = mkbNIB.Text
+        EscolaDados.Nib = Replace(mkbNIB.Text, "-", "")
         EscolaDados.NumAlvara = txtAlvara.Text
 
         ' tipoEnsino is set only by ValidaEscola. If the code field was never confirmed with

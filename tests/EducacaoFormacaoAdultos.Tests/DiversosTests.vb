@@ -120,7 +120,7 @@ Public Class DiversosTests
                 Assert.Contains("Dados Alterados com sucesso.", vistos)
             End Using
             Dim r = Tabela(BdItem.Ident, "SELECT * FROM Escola WHERE Pk_Escola = 1").Rows(0)
-            Assert.Equal({"Rua " & Sufixo, "401500", "Escola Básica e Secundária do Vale", "3", "2", "3", "0035-000-0000000000000-00", "15-03-2010"},
+            Assert.Equal({"Rua " & Sufixo, "401500", "Escola Básica e Secundária do Vale", "3", "2", "3", "0035000000000000000000", "15-03-2010"},
                          {r("Morada"), r("CodigoEscola"), r("NomeEscola"), r("Fk_CodigoPostal"), r("Fk_Dre"), r("Fk_Cae"), r("Nib"), CDate(r("DataPortaria")).ToString("dd-MM-yyyy")}.Select(Function(x) CStr(x)))
             Assert.Equal("Escola Básica e Secundária do Vale", Valor(BdItem.Ident, "SELECT NomeEscola FROM EscolasAgrupamento WHERE Pk_EscolaAgrupamento = 1"))
 
@@ -129,6 +129,7 @@ Public Class DiversosTests
             Using Abre(outro)
                 Assert.Equal("Rua " & Sufixo, Acha(Of TextBox)(outro, "txtMoradaEscola").Text)
                 Assert.Equal("Sintra", Acha(Of TextBox)(outro, "txtLocalidadeEscola").Text)
+                Assert.Equal("0035-000-0000000000000-00", Acha(Of MaskedTextBox)(outro, "mkbNIB").Text)
             End Using
         Finally
             Repoe(BdItem.Ident, "Escola", "Pk_Escola", antes)
