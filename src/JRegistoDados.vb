@@ -637,8 +637,8 @@ Public Class JRegistoDados
         Dim matricula As New InovarDal.DALEducacaoFormacaoAdultos.Matricula(Me.IDMatricula)
 
         matricula.Fk_EncarregadoEduc = dr_ID
-        matricula.TemComputador = iPC <> 0
-        matricula.TemInternet = iNet <> 0
+        matricula.TemComputador = iPC = 1
+        matricula.TemInternet = iNet = 1
         matricula.AlunoComNEE = ckbNecessEsp.Checked
         matricula.TipoContratoME = cmbContratoME.SelectedValue
 
