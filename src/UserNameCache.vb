@@ -10,6 +10,9 @@ Public Class UserNameCache
     Private Shared hash As Dictionary(Of Object, String)
 
     Public Shared Sub AddUserNameToCache(id As Object, name As String)
+        If hash Is Nothing Then
+            FillHash()
+        End If
         If hash.ContainsKey(id) Then
             hash(id) = name
         Else
@@ -31,7 +34,10 @@ Public Class UserNameCache
     End Property
 
     Private Shared Sub FillHash()
-        hash = New Dictionary(Of Object, String)
+        ' The names are gathered apart and the cache replaced only when every query has run:
+        ' readers meanwhile keep the previous names, and a failed query leaves the cache as it
+        ' was, so an unset one is filled again on the next lookup.
+        Dim nomes As New Dictionary(Of Object, String)
 
         Dim dt = DB.Select(LigacaoUtilizadorProfessor.Columns.Fk_Utilizador, Professor.Columns.Nome).
                           From(LigacaoUtilizadorProfessor.Schema).
@@ -48,8 +54,9 @@ Public Class UserNameCache
         For Each row As DataRow In dt.Rows
             ' The indexer overwrites rather than throws on a repeated id. Keys are boxed column
             ' values, so lookups must pass the same numeric type.
-            hash(row("Fk_Utilizador")) = CStr(row("Nome"))
+            nomes(row("Fk_Utilizador")) = CStr(row("Nome"))
         Next
+        hash = nomes
     End Sub
 
     Private Shared Function GetData(connectionString As String, query As String) As DataTable
