@@ -123,6 +123,8 @@ Public Class JRegistoProfessorNew
         End If
     End Function
     Private Sub BtNovo_Click(sender As Object, e As EventArgs) Handles BtNovo.Click
+        ' A new period has no record yet, whatever row was opened before.
+        _Pk_Docente = 0
         DGRegistoProfessor.Height = 126
         mskDataInicio.Text = _DataInicio
         mskDataFim.Text = _DataFim

@@ -315,6 +315,9 @@ Public Class CurriculosTests
             Dim antes As List(Of String) = Nothing, fora As List(Of String) = Nothing
             R(Sub(f)
                          antes = Linhas(G("DGRegistoProfessor", f), 0, 1, 2, 3)
+                         ' a period opened and left does not become the one "+" saves over
+                         DuploClique(G("DGRegistoProfessor", f), 0, 0)
+                         Clica(f, "BTVoltarATras")
                          Clica(f, "BtNovo")
                          Acha(Of ComboBox)(f, "CmbProfessor").SelectedValue = CInt(outro)
                          Acha(Of MaskedTextBox)(f, "mskDataInicio").Text = "01-02-2025"
@@ -328,6 +331,7 @@ Public Class CurriculosTests
             Assert.Equal({"Prof " & Suf & "|06-01-2025|19-12-2025|True"}, antes)
             Assert.Contains("Data fim inválida.", Texto(fora))
             Assert.Equal(1, Conta(BdItem.Efa, "SELECT COUNT(*) FROM ProfessorUfcd WHERE Fk_ModuloUfcdTurma = @p0 AND Fk_Professor = @p1 AND Inicio = '2025-02-01' AND Fim = '2025-06-30' AND Activo = 1", IdUfcdTurma, outro))
+            Assert.Equal(1, Conta(BdItem.Efa, "SELECT COUNT(*) FROM ProfessorUfcd WHERE Fk_ModuloUfcdTurma = @p0 AND Fk_Professor = @p1", IdUfcdTurma, IdProf))
             ' the first teacher's period deleted with "X", above the grid
             R(Sub(f)
                          ClicaCelula(G("DGRegistoProfessor", f), 0, 0)
