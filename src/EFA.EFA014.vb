@@ -100,7 +100,7 @@ Public Class EFA014
 
     Private Sub PreencheReport(idTurma As Integer)
 
-        Dim DTurma As New InovarDal.DALENSINOBASICO.Turma(idTurma)
+        Dim DTurma As New InovarDal.DALEducacaoFormacaoAdultos.Turma(idTurma)
 
         Dim dtCartaoEstudante As DataTable
 

@@ -32,7 +32,7 @@ Public Class EFA14
     Private Sub PreencheReport(idTurma As Integer)
         Using rptDoc As New EB081_CartaoAutorizacaoDeSaida_Fotografias
 
-            Dim turma As New DALENSINOBASICO.Turma(idTurma)
+            Dim turma As New DALEducacaoFormacaoAdultos.Turma(idTurma)
             Dim ds As DataTable = (New InovarServices.EducacaoFormacaoAdultos.EFAService).cartaoEstudante(idTurma)
 
             rptDoc.SetFormula("AnoLectivo", UserHelper.AnoLectivoTexto)

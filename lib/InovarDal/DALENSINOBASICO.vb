@@ -4,15 +4,6 @@ Imports SubSonic
 
 Namespace InovarDal.DALENSINOBASICO
 
-    Public Class Turma
-        Inherits ActiveRecord(Of Turma)
-        Public Shared ReadOnly Schema As New TableSchema.Table("Basico", "Turma", "Pk_Turma")
-        Public Sub New(keyID As Object)
-            MyBase.New(keyID)
-        End Sub
-        Public Property Designacao As String
-    End Class
-
     Public Class Configuracao
         Inherits ActiveRecord(Of Configuracao)
         Public Shared ReadOnly Schema As New TableSchema.Table("Basico", "Configuracao", "Pk_Configuracao")

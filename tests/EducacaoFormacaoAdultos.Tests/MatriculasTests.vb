@@ -422,7 +422,9 @@ Public Class MatriculasTests
             Dim anulacao = Imprime(GetType(EFA12), "anulacaomatricula.pdf", Nothing)
             Assert.Contains("Aluno " & Suf, anulacao)
             Assert.Contains("Brasileira", anulacao)
-            Assert.Contains("Aluno " & Suf, Imprime(GetType(EFA14), "cartao_estudante.pdf", Nothing))
+            Dim cartao = Imprime(GetType(EFA14), "cartao_estudante.pdf", Nothing)
+            Assert.Contains("Aluno " & Suf, cartao)
+            Assert.Contains("Comercial", cartao) ' the class's designation
         End Using
     End Sub
 
