@@ -103,6 +103,8 @@ Public Class ArranqueTests
 
     ' The setting of the address directory's stand-in, changed for a test in the settings ConfigurationManager holds.
     Private Shared Sub Enderecos(valor As String)
+        ' a read loads the settings where nothing has read them yet, so there is a copy to change
+        ConfigurationManager.AppSettings.Get("EnderecosAplicacoes")
         Dim sistema = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         Dim cfg = CType(sistema.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(sistema), Configuration)
         cfg.AppSettings.Settings("EnderecosAplicacoes").Value = valor
